@@ -102,6 +102,8 @@ Public Class frmMain
         Else
             JudoTimer.Messaging.Common.WriteLog("...New Manager")
             sManager = New Manager(True)
+            sWebServer = New WebServer
+            sWebServer.Start()
 
             JudoTimer.Messaging.Common.WriteLog("...New frmMatches")
             mFrmMatches = New frmMatches
@@ -178,6 +180,7 @@ Public Class frmMain
         If (Not sIsSatelliteCheckInStation) Then
             e.Cancel = Not PromptForSaveOnClose()
         End If
+        If Not e.Cancel AndAlso sWebServer IsNot Nothing Then sWebServer.Stop()
         JudoTimer.Messaging.Common.LogShutdown()
     End Sub
 
