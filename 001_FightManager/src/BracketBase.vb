@@ -22,10 +22,10 @@ Public MustInherit Class BracketBase
         ' An "L-" slot names the loser of an earlier fight. That fight must already be in
         ' mFightHash, or the lookup throws. If it was bye-called, its loser is a bye. "W-" slots
         ' are not checked, because the winner of a bye fight is the real player.
-        If p1.StartsWith("L-") AndAlso mFightHash(p1.Substring(2)).Status = FightRow.eStatus.ByeCalled Then
+        If p1.StartsWith("L-") AndAlso mFightHash(p1.Substring(2)).Status = FightRow.eStatus.Unnecessary Then
             p1 = "Bye"
         End If
-        If p2.StartsWith("L-") AndAlso mFightHash(p2.Substring(2)).Status = FightRow.eStatus.ByeCalled Then
+        If p2.StartsWith("L-") AndAlso mFightHash(p2.Substring(2)).Status = FightRow.eStatus.Unnecessary Then
             p2 = "Bye"
         End If
         f.Round = round
@@ -36,7 +36,7 @@ Public MustInherit Class BracketBase
 
         ' A single "Bye" on either side makes the whole fight bye-called.
         If p1 = "Bye" Or p2 = "Bye" Then
-            f.Status = FightRow.eStatus.ByeCalled
+            f.Status = FightRow.eStatus.Unnecessary
         End If
 
         AddFight(f)
@@ -48,14 +48,14 @@ Public MustInherit Class BracketBase
         Select Case BracketType
             Case JudoTimer.Messaging.Common.eBracketType.RoundRobin : Return New BracketRoundRobin(div)
             Case JudoTimer.Messaging.Common.eBracketType.Exhibition : Return New BracketExhibition(div)
-            Case JudoTimer.Messaging.Common.eBracketType.Best2out3 : Return New BracketBest2OutOf3(div)
-            Case JudoTimer.Messaging.Common.eBracketType.Single_Elimination : Return New BracketSingleElimination(div)
-            Case JudoTimer.Messaging.Common.eBracketType.Double_Elimination : Return New BracketDoubleElimination(div)
+            Case JudoTimer.Messaging.Common.eBracketType.Best2OutOf3 : Return New BracketBest2OutOf3(div)
+            Case JudoTimer.Messaging.Common.eBracketType.SingleElimination : Return New BracketSingleElimination(div)
+            Case JudoTimer.Messaging.Common.eBracketType.DoubleElimination : Return New BracketDoubleElimination(div)
             Case JudoTimer.Messaging.Common.eBracketType.DoubleKO8 : Return New BracketDoubleKO8(div)
-            Case JudoTimer.Messaging.Common.eBracketType.Ten_man_DKO : Return New BracketDoubleKO16(div)
+            Case JudoTimer.Messaging.Common.eBracketType.DoubleKO16 : Return New BracketDoubleKO16(div)
             Case JudoTimer.Messaging.Common.eBracketType.DoubleKO32 : Return New BracketDoubleKO32(div)
-            Case JudoTimer.Messaging.Common.eBracketType.Team_vs_Team : Return New BracketTeamVsTeam(div)
-            Case JudoTimer.Messaging.Common.eBracketType.Two_Pool_Plays_Off : Return New Bracket2Pool(div)
+            Case JudoTimer.Messaging.Common.eBracketType.TeamVsTeam : Return New BracketTeamVsTeam(div)
+            Case JudoTimer.Messaging.Common.eBracketType.DoublePool : Return New Bracket2Pool(div)
         End Select
 
         Return Nothing
@@ -440,7 +440,7 @@ Public MustInherit Class BracketBase
         e.Graphics.DrawString(str, fn, e.DrawBrush, x1 + (x2 - x1 - sz.Width) / 2, y)
     End Sub
 
-    Default ReadOnly Property Fight(id As String) As FightRow
+    Default ReadOnly Property Item(id As String) As FightRow
         Get
             If Not mFightHash.ContainsKey(id) Then Return Nothing
             Return mFightHash(id)

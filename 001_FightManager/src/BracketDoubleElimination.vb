@@ -510,7 +510,7 @@ Public Class BracketDoubleElimination
         ' An Unneeded tiebreaker means the first-place fight decided the title, so its winner is
         ' marked first.
         If mPlayoffMatches(2) IsNot Nothing Then
-            If mPlayoffMatches(2).Status = FightRow.eStatus.Unneeded Then
+            If mPlayoffMatches(2).Status = FightRow.eStatus.Unnecessary Then
                 g.DrawLine(e.DrawPen, x2, ymid, x2 + w, ymid)
                 DrawPlayerName(e, e.NameFont, f.Winner, x2, ymid, 1, True)
             Else
@@ -572,7 +572,7 @@ Public Class BracketDoubleElimination
         Player2Place = 0
         If f.Winner <> "" Then
             Dim FinalsMatch As FightRow = mFirstPlaceMatch
-            If mTieBreakerMatch.Status <> FightRow.eStatus.Unneeded Then FinalsMatch = mTieBreakerMatch
+            If mTieBreakerMatch.Status <> FightRow.eStatus.Unnecessary Then FinalsMatch = mTieBreakerMatch
             If f Is FinalsMatch Then
                 If f.Winner = f.Player1ID Then
                     Player1Place = 1

@@ -35,7 +35,7 @@ Public Class BracketDoubleKO16
 
     Public Overrides ReadOnly Property BracketTypeName() As String
         Get
-            Dim Name As String = JudoTimer.Messaging.Common.BracketTypeText(JudoTimer.Messaging.Common.eBracketType.DoubleKODraw16)
+            Dim Name As String = JudoTimer.Messaging.Common.BracketTypeText(JudoTimer.Messaging.Common.eBracketType.DoubleKO16)
 
             If IsSubBracket Then
                 ' As a sub-bracket, the "16" in the name is shown as "32".
@@ -95,7 +95,7 @@ Public Class BracketDoubleKO16
         End If
 
         For Each f In Fights
-            If Not f.Status = TournamentDB.FightRow.eStatus.TimeUp And Not f.Status = TournamentDB.FightRow.eStatus.Fought Then
+            If Not f.Status = TournamentDB.FightRow.eStatus.Done And Not f.Status = TournamentDB.FightRow.eStatus.Done Then
                 Return Nothing
             End If
         Next

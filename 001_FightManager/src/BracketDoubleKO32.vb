@@ -21,7 +21,7 @@ Public Class BracketDoubleKO32
     Public Overrides ReadOnly Property BracketTypeName As String
         Get
             ' Reuses the 16-player label with "16" swapped for "32".
-            Return Common.BracketTypeText(Common.eBracketType.DoubleElim16).Replace("16", "32")
+            Return JudoTimer.Messaging.Common.BracketTypeText(JudoTimer.Messaging.Common.eBracketType.DoubleKO16).Replace("16", "32")
         End Get
     End Property
 
@@ -41,7 +41,7 @@ Public Class BracketDoubleKO32
         If Fights.Count < 11 Then Return Nothing
 
         For Each f In Fights
-            If f.Status <> TournamentDB.FightRow.eStatus.Closed And f.Status <> TournamentDB.FightRow.eStatus.Finished Then
+            If f.Status <> TournamentDB.FightRow.eStatus.Unnecessary And f.Status <> TournamentDB.FightRow.eStatus.Done Then
                 Return Nothing
             End If
         Next f

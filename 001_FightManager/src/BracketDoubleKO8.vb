@@ -16,7 +16,7 @@ Public Class BracketDoubleKO8
 
     Public Overrides ReadOnly Property BracketTypeName As String
         Get
-            Return Common.BracketTypeText(Common.eBracketType.DoubleElim8)
+            Return JudoTimer.Messaging.Common.BracketTypeText(JudoTimer.Messaging.Common.eBracketType.DoubleKO8)
         End Get
     End Property
 
@@ -35,7 +35,7 @@ Public Class BracketDoubleKO8
         If Fights.Count < 11 Then Return Nothing
 
         For Each f In Fights
-            If f.Status <> TournamentDB.FightRow.eStatus.Closed And f.Status <> TournamentDB.FightRow.eStatus.Finished Then
+            If f.Status <> TournamentDB.FightRow.eStatus.Unnecessary And f.Status <> TournamentDB.FightRow.eStatus.Done Then
                 Return Nothing
             End If
         Next f

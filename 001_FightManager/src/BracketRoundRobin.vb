@@ -142,7 +142,7 @@ Public Class BracketRoundRobin
         ' result is Nothing because a fight is neither Completed nor Default.
         For Each fight As TournamentDB.FightRow In Fights
             'If only 1 fight isn't scored then we return nothing
-            If fight.Status <> TournamentDB.FightRow.eStatus.Completed And fight.Status <> TournamentDB.FightRow.eStatus.Default Then
+            If fight.Status <> TournamentDB.FightRow.eStatus.Done And fight.Status <> TournamentDB.FightRow.eStatus.Unnecessary Then
                 Return Nothing
             End If
         Next
@@ -151,7 +151,7 @@ Public Class BracketRoundRobin
         ' lower weight.
         winDatas.Sort()
         Dim winners As New List(Of String)
-        For Each data In winDatas
+        For Each data As WinData In winDatas
             winners.Add(data.PlayerID)
         Next
         Return winners

@@ -162,7 +162,7 @@ Public Class BracketSingleElimination
     Me.mNumRounds = CurrentFight.Round
 
     Select Case Me.ThirdPlaceMethod
-      Case FightManager.ThirdPlaceMethod.AwardBronzeToLoserOfFinal
+      Case FightManager.ThirdPlaceMethod.FightForIt
         Dim ThirdPlaceFight As TournamentDB.FightRow = sManager.NewFight(mDiv.ID)
         ThirdPlaceFight.Round = CurrentFight.Round
         ThirdPlaceFight.Index = 2
@@ -203,7 +203,7 @@ Public Class BracketSingleElimination
     Dim GoldFight As TournamentDB.FightRow = mFirstPlaceMatch  'default position...
     ' A tie-breaker replaces the final as the gold fight once it is no longer Pending.
     If mTieBreakerMatch IsNot Nothing Then
-      If mTieBreakerMatch.Status <> TournamentDB.FightRow.eStatus.Pending Then
+      If mTieBreakerMatch.Status <> TournamentDB.FightRow.eStatus.Unnecessary Then
         GoldFight = mTieBreakerMatch
       End If
     End If

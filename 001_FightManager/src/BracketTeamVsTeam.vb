@@ -129,7 +129,7 @@ Public Class BracketTeamVsTeam
 
             ' A time-up draw is tested before team membership, so it adds 1 for whichever team is
             ' passed in, and both teams get the point.
-            If f.Status = TournamentDB.FightRow.eStatus.TimeUp AndAlso Rules.DetermineWinner(f.Player1Score, f.Player2Score) = 0 Then
+            If f.Status = TournamentDB.FightRow.eStatus.Done AndAlso Rules.DetermineWinner(f.Player1Score, f.Player2Score) = 0 Then
                 Count += 1
             ElseIf Not String.IsNullOrEmpty(f.Winner) AndAlso Team.Competitors.ContainsKey(f.Winner) Then
                 ' Points are always taken from the winner's own score row.
@@ -247,7 +247,7 @@ Public Class BracketTeamVsTeam
 
         Dim HeadingNames As String() = {"Wght", "", "", "Y", "W", "I", "Win", "Pts", "", "", "Y", "W", "I", "Win", "Pts"}
 
-        Dim CheckIcon As Bitmap = My.Resources.ok
+        Dim CheckIcon As Bitmap = My.Resources.ok_Image
 
         For x = 0 To HeadingNames.Length - 1
             DrawStringCentered(e, e.NameFont, HeadingNames(x), mCols(x), mCols(x + 1), Y)
@@ -295,7 +295,7 @@ Public Class BracketTeamVsTeam
 
             ' Scores are shown only for fights that ended in time-up. The values 4 and 11 are the
             ' first score column of the left half and of the right half.
-            If f.Status = TournamentDB.FightRow.eStatus.TimeUp Then
+            If f.Status = TournamentDB.FightRow.eStatus.Done Then
                 RenderScore(e, 4, Y, DigitSize, CheckIcon, f.Player1Score, f.Player2Score)
                 RenderScore(e, 11, Y, DigitSize, CheckIcon, f.Player2Score, f.Player1Score)
             End If
@@ -313,7 +313,7 @@ Public Class BracketTeamVsTeam
                     TeamBPoints += ComputePoints(f.Player2Score, f.Player1Score)
 
                 Case Else
-                    If f.Status = TournamentDB.FightRow.eStatus.TimeUp Then
+                    If f.Status = TournamentDB.FightRow.eStatus.Done Then
                         TeamAPoints += 1
                         TeamBPoints += 1
                     End If

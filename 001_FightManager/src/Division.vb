@@ -276,7 +276,7 @@ Public Class Division
             ' A missing gender means the division is open to both. A string that is not an eGender
             ' name makes Enum.Parse throw.
             If mRow.IsGenderStrNull Then
-                Return eGender.Both
+                Return eGender.Mixed
             Else
                 Return CType(System.Enum.Parse(GetType(eGender), mRow.GenderStr), eGender)
             End If
@@ -557,7 +557,7 @@ Public Class Division
             ' finished.
             If Fights.Count = 0 Then Return False
             For Each fight In Fights
-                If fight.Status <> TournamentDB.FightRow.eStatus.Fought And fight.Status <> TournamentDB.FightRow.eStatus.DoneByForfeit Then
+                If fight.Status <> TournamentDB.FightRow.eStatus.Done And fight.Status <> TournamentDB.FightRow.eStatus.Unnecessary Then
                     Return False
                 End If
             Next
@@ -600,11 +600,11 @@ Public Class Division
             End If
         End If
 
-        If player.Gender <> Me.Gender And Me.Gender <> eGender.Both Then
+        If player.Gender <> Me.Gender And Me.Gender <> eGender.Mixed Then
             messages.Add(My.Resources.Warning_CompetitorWrongGender)
         End If
 
-        If Me.RankGeneral <> eRankGeneral.AllRank AndAlso player.RankGeneralNum <> Me.RankGeneral Then
+        If Me.RankGeneral <> eRankGeneral.AllRanks AndAlso player.RankGeneralNum <> Me.RankGeneral Then
             messages.Add(String.Format(My.Resources.Warning_CompetitorWrongRank, player.RankGeneralDescription, Me.RankGeneralDescription))
         End If
 
@@ -660,7 +660,7 @@ Public Class Division
             If Me.MinAge = targetMinAge Then
                 result = CType(2, Enums.Eligibility)
             Else
-                Return Enums.Eligibility.Never
+                Return Enums.Eligibility.NotEligible
             End If
         End If
 
@@ -670,17 +670,17 @@ Public Class Division
             If competitorGender = eGender.Female Then
                 result = CType(2, Enums.Eligibility)
             Else
-                Return Enums.Eligibility.Never
+                Return Enums.Eligibility.NotEligible
             End If
         End If
 
-        If competitorRank = RankGeneral Or RankGeneral = eRankGeneral.AllRank Then
+        If competitorRank = RankGeneral Or RankGeneral = eRankGeneral.AllRanks Then
             hardMatches += 1
         Else
             If competitorRank < RankGeneral Then
                 result = CType(2, Enums.Eligibility)
             Else
-                Return Enums.Eligibility.Never
+                Return Enums.Eligibility.NotEligible
             End If
         End If
 
@@ -690,12 +690,12 @@ Public Class Division
             If competitorWeight < MinWeight Then
                 result = CType(2, Enums.Eligibility)
             Else
-                Return Enums.Eligibility.Never
+                Return Enums.Eligibility.NotEligible
             End If
         End If
 
         If hardMatches < 2 Then
-            Return Enums.Eligibility.Never
+            Return Enums.Eligibility.NotEligible
         Else
             Return result
         End If
@@ -790,7 +790,7 @@ Public Class Division
 
     Public Sub RecomputeBracket()
         ' Pool brackets are never rebuilt here, even when the players change.
-        If BracketType = eBracketType.BracketType_Pool Then Return
+        If BracketType = eBracketType.DoublePool Then Return
         If MatchesStarted() Then Throw New Exception(My.Resources.Error_CannotChangeBracketOnceMatchesStarted)
         ' Generation errors are logged and swallowed. mBracket may then stay Nothing, and no
         ' change event is raised.
@@ -812,8 +812,8 @@ Public Class Division
         ' can become true.
         If mBracket.GetWinners() IsNot Nothing Then
             For Each fight In mBracket.Fights
-                If fight.TieBreaker And fight.Status <> TournamentDB.FightRow.eStatus.Fought Then
-                    fight.Status = TournamentDB.FightRow.eStatus.DoneByForfeit
+                If fight.TieBreaker And fight.Status <> TournamentDB.FightRow.eStatus.Done Then
+                    fight.Status = TournamentDB.FightRow.eStatus.Unnecessary
                 End If
             Next
             If mRow.FightRow IsNot Nothing Then
@@ -843,7 +843,7 @@ Public Class Division
 
             ' Kids is decided by the name alone unless an age category with that name exists. In
             ' that case, a MinAge below 17 decides.
-            Dim isKids As Boolean = Me.AgeGroup = eAgeGroup.Kids.ToString
+            Dim isKids As Boolean = Me.AgeGroup = eAgeGroup.Youth.ToString
             Dim dbAgeGroup = sManager.DB.AgeCategory.FindByName(Me.AgeGroup)
             If dbAgeGroup IsNot Nothing Then
                 isKids = dbAgeGroup.MinAge < 17
@@ -854,8 +854,8 @@ Public Class Division
                         ret = "Boys"
                     Case eGender.Female
                         ret = "Girls"
-                    Case eGender.Both
-                        ret = Common.GetEnumDescription(eAgeGroup.Kids)
+                    Case eGender.Mixed
+                        ret = Common.GetEnumDescription(eAgeGroup.Youth)
                 End Select
 
                 If Me.MinAge > 0 And Me.MaxAge > 0 Then
@@ -865,8 +865,8 @@ Public Class Division
                 ' A Masters or Juvenile group follows the gender word, as "Men's Masters". A group
                 ' not named Veterans, Adults, Masters or Juvenile goes in front as it is, as
                 ' "Seniors Men's".
-                If Me.AgeGroup = eAgeGroup.Veterans.ToString Then
-                    ret = Common.GetEnumDescription(eAgeGroup.Veterans) & " "
+                If Me.AgeGroup = eAgeGroup.Seniors.ToString Then
+                    ret = Common.GetEnumDescription(eAgeGroup.Seniors) & " "
                 ElseIf Me.AgeGroup <> eAgeGroup.Adults.ToString And Me.AgeGroup <> eAgeGroup.Masters.ToString And Me.AgeGroup <> eAgeGroup.Juvenile.ToString Then
                     ret = Me.AgeGroup & " "
                 End If
@@ -876,7 +876,7 @@ Public Class Division
                         ret += "Men's"
                     Case eGender.Female
                         ret += "Women's"
-                    Case eGender.Both
+                    Case eGender.Mixed
                         ret += My.Resources.Mixed
                 End Select
                 If Me.AgeGroup = eAgeGroup.Masters.ToString() Or Me.AgeGroup = eAgeGroup.Juvenile.ToString() Then
@@ -886,7 +886,7 @@ Public Class Division
 
             ret &= " "
 
-            If Me.RankGeneral = eRankGeneral.AllRank Then
+            If Me.RankGeneral = eRankGeneral.AllRanks Then
                 ret &= My.Resources.Rank_AllRanks
             Else
                 If mRow.RankCategoriesRow IsNot Nothing AndAlso Not mRow.RankCategoriesRow.IsNameNull Then
@@ -932,7 +932,7 @@ Public Class Division
     End Function
 
     Public Sub GenerateBracket()
-        If MatchesStarted() AndAlso Row.BracketType <> eBracketType.BracketType_Pool Then
+        If MatchesStarted() AndAlso Row.BracketType <> eBracketType.DoublePool Then
             Throw New Exception(My.Resources.Error_CannotChangeBracketOnceMatchesStarted)
         End If
         ' Each run starts again from the requested type, so the automatic changes below are
@@ -945,15 +945,15 @@ Public Class Division
         Dim orderNums As New List(Of Integer)
         ' An existing pool bracket keeps its fights. Only their order numbers are collected here
         ' and reapplied below.
-        If Me.BracketType = eBracketType.BracketType_Pool AndAlso mBracket IsNot Nothing Then
+        If Me.BracketType = eBracketType.DoublePool AndAlso mBracket IsNot Nothing Then
             For Each f As TournamentDB.FightRow In iFights
                 If Not f.IsOrderWithinTournamentNull Then orderNums.Add(f.OrderWithinTournament)
             Next
-        ElseIf mPlayerIDs.Count > 1 Or mRow.BracketType = eBracketType.BracketType_Pool Then
+        ElseIf mPlayerIDs.Count > 1 Or mRow.BracketType = eBracketType.DoublePool Then
             ' With exactly two players, type 3 becomes single elimination. With more than two,
             ' single elimination becomes round robin. The requested type is left as it was.
-            If mPlayerIDs.Count = 2 And Me.BracketType = CType(3, eBracketType) Then mRow.BracketType = eBracketType.BracketType_SingleElimination
-            If mPlayerIDs.Count > 2 And Me.BracketType = eBracketType.BracketType_SingleElimination Then mRow.BracketType = eBracketType.BracketType_RoundRobin
+            If mPlayerIDs.Count = 2 And Me.BracketType = CType(3, eBracketType) Then mRow.BracketType = eBracketType.SingleElimination
+            If mPlayerIDs.Count > 2 And Me.BracketType = eBracketType.SingleElimination Then mRow.BracketType = eBracketType.RoundRobin
             mBracket = BracketBase.AllocBracket(Me.BracketType, Me)
             For Each f As TournamentDB.FightRow In iFights
                 If Not f.IsOrderWithinTournamentNull Then orderNums.Add(f.OrderWithinTournament)

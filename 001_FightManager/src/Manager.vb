@@ -262,11 +262,11 @@ Partial Public Class Manager
             ElseIf winner = 2 Then
                 SetWinner(f, f.Player2ID)
             Else
-                If f.Player1Score.Status = Score.eStatus.Tie AndAlso
-                    f.Player2Score.Status = Score.eStatus.Tie AndAlso
+                If f.Player1Score.Status = JudoTimer.Messaging.Score.eStatus.HikiWake AndAlso
+                    f.Player2Score.Status = JudoTimer.Messaging.Score.eStatus.HikiWake AndAlso
                     d.BracketType = JudoTimer.Messaging.Common.eBracketType.Swiss Then
 
-                    f.Status = FightRow.eStatus.Complete
+                    f.Status = FightRow.eStatus.Done
                     d.CheckTieBreakerMatches()
                     RaiseEvent FightEnded(f)
                     d.RaiseChangedEvent(d.Bracket)
@@ -419,22 +419,22 @@ Partial Public Class Manager
 
         'If a competitor cancelled, close out their remaining fights as well.
         Dim isEmpty_CancelFight As String = ""
-        If f.Player1Score.Status = Score.eStatus.CancelFight Then isEmpty_CancelFight = f.Player1Score.PlayerID
-        If f.Player2Score.Status = Score.eStatus.CancelFight Then isEmpty_CancelFight = f.Player2Score.PlayerID
+        If f.Player1Score.Status = JudoTimer.Messaging.Score.eStatus.CancelFight Then isEmpty_CancelFight = f.Player1Score.PlayerID
+        If f.Player2Score.Status = JudoTimer.Messaging.Score.eStatus.CancelFight Then isEmpty_CancelFight = f.Player2Score.PlayerID
         If isEmpty_CancelFight <> "" Then
-            Dim emptyScore As Score = New Score With {.Status = Score.eStatus.Bye}
-            Dim CancelFightScore As Score = New Score With {.Status = Score.eStatus.NoShow}
+            Dim emptyScore As Score = New Score With {.Status = JudoTimer.Messaging.Score.eStatus.FusenGachi}
+            Dim CancelFightScore As Score = New Score With {.Status = JudoTimer.Messaging.Score.eStatus.NoShow}
 
             For Each f2 In d.Bracket.Fights
-                If f2.Status = FightRow.eStatus.Complete Then Continue For
+                If f2.Status = FightRow.eStatus.Done Then Continue For
 
                 If f2.Player1ID = isEmpty_CancelFight Then
-                    f2.Status = FightRow.eStatus.Complete
+                    f2.Status = FightRow.eStatus.Done
                     f2.SetScores(CancelFightScore, emptyScore)
                     RaiseEvent FightChanged(f2)
                 End If
                 If f2.Player2ID = isEmpty_CancelFight Then
-                    f2.Status = FightRow.eStatus.Complete
+                    f2.Status = FightRow.eStatus.Done
                     f2.SetScores(emptyScore, CancelFightScore)
                     RaiseEvent FightChanged(f2)
                 End If
@@ -442,7 +442,7 @@ Partial Public Class Manager
         End If
 
 
-        f.Status = FightRow.eStatus.Complete
+        f.Status = FightRow.eStatus.Done
 
         d.CheckTieBreakerMatches()
         RaiseEvent FightEnded(f)
@@ -452,7 +452,7 @@ Partial Public Class Manager
 
 
     Public Sub CheckFightStatus(ByVal f As FightRow)
-        If f.Status = FightRow.eStatus.Complete AndAlso f.Player1Score.HasNoScore AndAlso f.Player2Score.HasNoScore Then
+        If f.Status = FightRow.eStatus.Done AndAlso f.Player1Score.HasNoScore AndAlso f.Player2Score.HasNoScore Then
             'This fight is supposed to be complete but there are no scores.  That is bad.  So reset the fight.
             ResetFight(f)
         End If
@@ -463,31 +463,31 @@ Partial Public Class Manager
 
             Select Case mPlayers(f.Player1ID).Status
                 Case K.CompetitorStatus.NoShow
-                    f.Status = FightRow.eStatus.Complete
-                    f.SetScores(Score.eStatus.NoShow, Score.eStatus.Bye)
+                    f.Status = FightRow.eStatus.Done
+                    f.SetScores(JudoTimer.Messaging.Score.eStatus.NoShow, JudoTimer.Messaging.Score.eStatus.FusenGachi)
                     RaiseEvent FightChanged(f)
                 Case K.CompetitorStatus.Injured
-                    f.Status = FightRow.eStatus.Complete
-                    f.SetScores(Score.eStatus.Injured, Score.eStatus.Bye)
+                    f.Status = FightRow.eStatus.Done
+                    f.SetScores(JudoTimer.Messaging.Score.eStatus.InjuredWithdrawn, JudoTimer.Messaging.Score.eStatus.FusenGachi)
                     RaiseEvent FightChanged(f)
-                Case K.CompetitorStatus.Absent, K.CompetitorStatus.Present
-                    f.Status = FightRow.eStatus.Complete
-                    f.SetScores(Score.eStatus.NotSet, Score.eStatus.Bye)
+                Case K.CompetitorStatus.HadToLeave, K.CompetitorStatus.CheckedIn
+                    f.Status = FightRow.eStatus.Done
+                    f.SetScores(JudoTimer.Messaging.Score.eStatus.Blank, JudoTimer.Messaging.Score.eStatus.FusenGachi)
                     RaiseEvent FightChanged(f)
             End Select
 
             Select Case mPlayers(f.Player2ID).Status
                 Case K.CompetitorStatus.NoShow
-                    f.Status = FightRow.eStatus.Complete
-                    f.SetScores(Score.eStatus.Bye, Score.eStatus.NoShow)
+                    f.Status = FightRow.eStatus.Done
+                    f.SetScores(JudoTimer.Messaging.Score.eStatus.FusenGachi, JudoTimer.Messaging.Score.eStatus.NoShow)
                     RaiseEvent FightChanged(f)
                 Case K.CompetitorStatus.Injured
-                    f.Status = FightRow.eStatus.Complete
-                    f.SetScores(Score.eStatus.Bye, Score.eStatus.Injured)
+                    f.Status = FightRow.eStatus.Done
+                    f.SetScores(JudoTimer.Messaging.Score.eStatus.FusenGachi, JudoTimer.Messaging.Score.eStatus.InjuredWithdrawn)
                     RaiseEvent FightChanged(f)
-                Case K.CompetitorStatus.Absent, K.CompetitorStatus.Present
-                    f.Status = FightRow.eStatus.Complete
-                    f.SetScores(Score.eStatus.Bye, Score.eStatus.NotSet)
+                Case K.CompetitorStatus.HadToLeave, K.CompetitorStatus.CheckedIn
+                    f.Status = FightRow.eStatus.Done
+                    f.SetScores(JudoTimer.Messaging.Score.eStatus.FusenGachi, JudoTimer.Messaging.Score.eStatus.Blank)
                     RaiseEvent FightChanged(f)
             End Select
         End If
@@ -506,7 +506,7 @@ Partial Public Class Manager
 
     Public Sub ResetFight(ByVal f As FightRow)
         If f Is Nothing Then Return
-        f.Status = FightRow.eStatus.NotSet
+        f.Status = FightRow.eStatus.Normal
         If f.Winner <> "" Then
             Dim f2 = FindFight(f.WinnerToFight)
 
@@ -538,7 +538,7 @@ Partial Public Class Manager
             UpdateFightList()
             If FindFight(sManager.OnTheMatFightID(div.MatNumber)) Is Nothing And mFightList.Count > 0 Then
                 For Each f In mFightList
-                    If f.Status <> FightRow.eStatus.Complete And f.Status <> FightRow.eStatus.Need_TieBreaker Then
+                    If f.Status <> FightRow.eStatus.Done And f.Status <> FightRow.eStatus.Need_TieBreaker Then
                         OnTheMatFightID(f.MatNumber) = f.ID
                         Exit For
                     End If
@@ -659,7 +659,7 @@ Partial Public Class Manager
         Next
     End Sub
 
-    Public Function GetPlayerName(ByVal playerid As String, Optional order As JudoTimer.Messaging.Common.eNameOrder = JudoTimer.Messaging.Common.eNameOrder.useDefault) As String
+    Public Function GetPlayerName(ByVal playerid As String, Optional order As JudoTimer.Messaging.Common.eNameOrder = JudoTimer.Messaging.Common.eNameOrder.ByPreference) As String
         Dim result As String = ""
         If String.IsNullOrEmpty(playerid) Then Return ""
         If playerid.StartsWith("W-") Or playerid.StartsWith("L-") Then
@@ -688,8 +688,8 @@ Partial Public Class Manager
             'They are in a bye or just the player's sequence number (P2)
             Return playerid
         ElseIf mPlayers.ContainsKey(playerid) Then
-            Dim bLastNameFirst As Boolean = order = JudoTimer.Messaging.Common.eNameOrder.LastNameFirst
-            If order = JudoTimer.Messaging.Common.eNameOrder.useDefault Then bLastNameFirst = My.MySettings.Default.NameFormatFirstLast
+            Dim bLastNameFirst As Boolean = order = JudoTimer.Messaging.Common.eNameOrder.LastFirst
+            If order = JudoTimer.Messaging.Common.eNameOrder.ByPreference Then bLastNameFirst = My.MySettings.Default.NameFormatFirstLast
             Return mPlayers(playerid).GetFullName(bLastNameFirst)
         End If
         Return result
@@ -761,9 +761,9 @@ Partial Public Class Manager
                 mOrderWithinMat(f.MatNumber) = New List(Of FightRow)
             End If
             If f.Winner <> "" Or f.Player1ID = "Bye" Or f.Player2ID = "Bye" Then
-                f.Status = FightRow.eStatus.Complete
+                f.Status = FightRow.eStatus.Done
             ElseIf f.Status = FightRow.eStatus.Need_TieBreaker Then
-            ElseIf f.Status = FightRow.eStatus.Complete Then
+            ElseIf f.Status = FightRow.eStatus.Done Then
             Else
                 mOrderWithinMat(f.MatNumber).Add(f)
             End If
@@ -780,10 +780,10 @@ Partial Public Class Manager
                         f.Status = FightRow.eStatus.OnDeck
                         Me.OnDeckFightID(f.MatNumber) = f.ID
                     Case 2 'The third fight is In-the Hole (well it really is just in the bracket but...)
-                        f.Status = FightRow.eStatus.Bracketed
+                        f.Status = FightRow.eStatus.InTheHole
                         Me.InTheHoleFightID(f.MatNumber) = f.ID
                     Case Else 'All other fights are just pending, to be shown in other brackets
-                        f.Status = FightRow.eStatus.NotSet
+                        f.Status = FightRow.eStatus.Normal
                 End Select
             Next
             If mOrderWithinMat(matNum).Count < 3 Then
@@ -936,10 +936,14 @@ Partial Public Class Manager
 #Region "Add Defaults"
     Public Sub AddDefaultRankCategories()
         If DB.RankCategories.Count <= 0 Then
-            AddRankCategoryRow(1, JudoTimer.Messaging.Common.eRankGeneral.Beginner)
+            AddRankCategoryRow(1, JudoTimer.Messaging.Common.eRankGeneral.Novice)
             AddRankCategoryRow(2, JudoTimer.Messaging.Common.eRankGeneral.Intermediate)
             AddRankCategoryRow(3, JudoTimer.Messaging.Common.eRankGeneral.Advanced)
         End If
+    End Sub
+
+    Private Sub AddRankCategoryRow(sortOrder As Integer, rank As JudoTimer.Messaging.Common.eRankGeneral)
+        mDB.RankCategories.AddRankCategoriesRow(rank.ToString, sortOrder, GetEnumDescription(rank), CShort(rank))
     End Sub
 
     Public Sub SetDefaultRanksJudo()
@@ -968,9 +972,9 @@ Partial Public Class Manager
     End Sub
     Public Sub SetDefaultAgeCategories()
         mDB.AgeCategory.Rows.Clear()
-        mDB.AgeCategory.AddAgeCategoryRow(GetEnumDescription(JudoTimer.Messaging.Common.eAgeGroup.Kid), 0, 15)
-        mDB.AgeCategory.AddAgeCategoryRow(GetEnumDescription(JudoTimer.Messaging.Common.eAgeGroup.Adult), 16, 34)
-        mDB.AgeCategory.AddAgeCategoryRow(GetEnumDescription(JudoTimer.Messaging.Common.eAgeGroup.Older), 35, 99)
+        mDB.AgeCategory.AddAgeCategoryRow(GetEnumDescription(JudoTimer.Messaging.Common.eAgeGroup.Youth), 0, 15)
+        mDB.AgeCategory.AddAgeCategoryRow(GetEnumDescription(JudoTimer.Messaging.Common.eAgeGroup.Adults), 16, 34)
+        mDB.AgeCategory.AddAgeCategoryRow(GetEnumDescription(JudoTimer.Messaging.Common.eAgeGroup.Seniors), 35, 99)
     End Sub
 
     Private Sub AddRankRow(name As String, rankColor As Color, kids As Boolean, adults As Boolean, advanced As Boolean)
@@ -1005,7 +1009,7 @@ Partial Public Class Manager
     Public Sub Shuffle(ByVal alg As ShuffleAlgorithm, ByVal orderByClause As List(Of Common.OrderByValue))
         Dim lst As New List(Of FightRow)
         For Each f In mFightList
-            If f.Status = FightRow.eStatus.Complete Then
+            If f.Status = FightRow.eStatus.Done Then
                 lst.Add(f)
             End If
         Next
@@ -1060,7 +1064,7 @@ Partial Public Class Manager
                 For Each div In divList
                     If r >= div.Fights.Count Then Continue For
                     Dim f = div.Fights.Item(r)
-                    If f.Status = FightRow.eStatus.Complete Then Continue For
+                    If f.Status = FightRow.eStatus.Done Then Continue For
                     result.Add(f)
                 Next
             Next
@@ -1080,7 +1084,7 @@ Partial Public Class Manager
                     Loop
 
                     'Check if we should add the fight to the held queue.
-                    If f.Status <> FightRow.eStatus.Complete Then
+                    If f.Status <> FightRow.eStatus.Done Then
                         If FightsCanBeConsecutive(lastF, f) AndAlso Not FightDependsOnHeldFight(f) Then
                             'This wil be the next fight.
                             result.Add(f)
@@ -1126,7 +1130,7 @@ Partial Public Class Manager
                     For idx = 0 To maxOPF - 1
                         If opf.Item(div) < div.Fights.Count Then
                             Dim f = div.Fights.Item(opf.Item(div))
-                            If Not f.Status = FightRow.eStatus.Complete Then
+                            If Not f.Status = FightRow.eStatus.Done Then
                                 result.Add(f)
                             End If
                             opf.Item(div) += 1
@@ -1195,7 +1199,7 @@ Partial Public Class Manager
     End Sub
     Public Sub RaiseDBRowChangedOnServer(e As DBRowChangeEventArgs) Implements IDataSetSync.RaiseDBRowChangedOnServer
         If mClient IsNot Nothing Then 'Do not use mDSSync.IsMasterServer since that is always true at first.
-            mClient.RaiseTournamentDBRowChangedOnServer(e)
+            mClient.RaiseDBRowChangedOnServer(e)
         Else
             RaiseEvent DBRowChanged(Me, e)
         End If

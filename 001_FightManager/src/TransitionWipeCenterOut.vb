@@ -22,7 +22,7 @@ Public Class TransitionWipeCenterOut
         For i As Integer = 0 To TargetImg.Height - 1
             For j As Integer = 0 To TargetImg.Width - 1
                 Dim color As Integer = Math.Sqrt((j - xc) * (j - xc) + (i - yc) * (i - yc))
-                Runtime.InteropServices.Marshal.WriteInt16(Result.MaskBits.Scan0, offset + j * 2, color)
+                Runtime.InteropServices.Marshal.WriteInt16(Result.MaskBits.Scan0, offset + j * 2, CShort(color))
             Next
             offset += Result.MaskBits.Stride
         Next

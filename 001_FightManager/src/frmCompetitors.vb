@@ -140,9 +140,9 @@ Public Class frmCompetitors
                 Return IconID.Club
             Case Else
                 Select Case player.Status
-                    Case CompetitorStatus.WithDraw
+                    Case CompetitorStatus.HadToLeave
                         Return IconID.UserGray
-                    Case CompetitorStatus.Default,
+                    Case CompetitorStatus.Disqualified,
                          CompetitorStatus.NoShow,
                          CompetitorStatus.LateArrival
                         Return IconID.UserRed

@@ -70,7 +70,7 @@ Public Class frmEditCompetitor
         Me.cboStatus.SelectedItem = CompetitorStatus.CheckedIn
 
         If Common.sManager.TournamentInfo._Date.Date > Today Then
-            Me.cboStatus.SelectedItem = CompetitorStatus.PreCheckin
+            Me.cboStatus.SelectedItem = CompetitorStatus.PreRegistered
         End If
 
 
@@ -84,8 +84,8 @@ Public Class frmEditCompetitor
 
         ' Only Boys and Girls are listed at first. Both is added while a team is selected.
         Me.cboGender.Items.Clear()
-        Me.cboGender.AddValue(JudoTimer.Messaging.Common.eGender.Boys)
-        Me.cboGender.AddValue(JudoTimer.Messaging.Common.eGender.Girls)
+        Me.cboGender.AddValue(JudoTimer.Messaging.Common.eGender.Male)
+        Me.cboGender.AddValue(JudoTimer.Messaging.Common.eGender.Female)
 
         Me.cboRank.DataSource = Common.sManager.DB.Ranks
         Me.cboRank.DropDownStyle = ComboBoxStyle.DropDownList
@@ -159,7 +159,7 @@ Public Class frmEditCompetitor
 
         Me.txtLastName.Text = competitor.LastName
         Me.txtFirstName.Text = competitor.FirstName
-        If competitor.IsTeam Then Me.cboGender.AddValue(JudoTimer.Messaging.Common.eGender.Both) 'Mixed
+        If competitor.IsTeam Then Me.cboGender.AddValue(JudoTimer.Messaging.Common.eGender.Mixed) 'Mixed
         Me.cboGender.SelectedItem = competitor.Gender
         If Not competitor.IsAgeNull Then Me.txtAge.Text = competitor.Age.ToString
         If Not competitor.IsWeightNull Then Me.txtWeight.Text = competitor.Weight.ToString
@@ -274,7 +274,7 @@ Public Class frmEditCompetitor
                 Err = True
                 Me.ErrorProvider1.SetError(Me.cboGender, My.Resources.SelectGender)
             Else
-                Me.mCompetitor.Gender = JudoTimer.Messaging.Common.eGender.Both 'Team
+                Me.mCompetitor.Gender = JudoTimer.Messaging.Common.eGender.Mixed 'Team
                 Me.ErrorProvider1.SetError(Me.cboGender, Nothing)
             End If
         Else
@@ -431,7 +431,7 @@ Public Class frmEditCompetitor
             If division.CompetitorsAreTeams Then
                 ' A new team division opens with the widest limits: ages 1 to 99, weights 1 to
                 ' 999, all rank groups, and the gender chosen here.
-                division.RankGeneral = JudoTimer.Messaging.Common.eRankGeneral.AllABCD
+                division.RankGeneral = JudoTimer.Messaging.Common.eRankGeneral.AllRanks
                 division.MaxAge = 99
                 division.MaxWeight = 999
                 division.MinAge = 1
@@ -469,7 +469,7 @@ Public Class frmEditCompetitor
         ' If parsing fails, age and weight stay 0 and are checked for eligibility as 0.
         Integer.TryParse(Me.txtAge.Text, age)
         Decimal.TryParse(Me.txtWeight.Text, weight)
-        Dim gender As JudoTimer.Messaging.Common.eGender = JudoTimer.Messaging.Common.eGender.Both
+        Dim gender As JudoTimer.Messaging.Common.eGender = JudoTimer.Messaging.Common.eGender.Mixed
         If Me.cboGender.SelectedItem IsNot Nothing Then gender = CType(Me.cboGender.SelectedItem, JudoTimer.Messaging.Common.eGender)
         Dim rankGen As Integer = CType(Me.cboRankGeneral.SelectedValue, Integer)
         Dim teamIndiv As Integer = CType(Me.cboType.SelectedItem, Integer)
@@ -504,9 +504,9 @@ Public Class frmEditCompetitor
             ' teamIndiv 0 is individual here and 1 is team.
             If teamIndiv = 0 And Not d.CompetitorsAreTeams Then
                 Select Case d.CheckEligability(age, gender, weight, CType(rankGen, Short))
-                    Case Eligibility._Error
+                    Case Eligibility.Eligible
                         img = Me.ImageList1.Images(1)
-                    Case Eligibility.Ineligible
+                    Case Eligibility.NotEligible
                         ' Ineligible divisions are hidden unless Ctrl is held while the menu
                         ' opens. With Ctrl held they are listed with the error icon.
                         If Control.ModifierKeys <> Keys.Control Then
@@ -575,10 +575,10 @@ Public Class frmEditCompetitor
         ' The gender Both and the general rank AllABCD are offered only for teams. Switching to
         ' individual maps them to Boys and Black.
         If Me.cboType.SelectedItem = JudoTimer.Messaging.Common.IndividualOrTeam.Individual Then
-            If Me.cboGender.SelectedItem IsNot Nothing AndAlso Me.cboGender.SelectedItem = JudoTimer.Messaging.Common.eGender.Both Then Me.cboGender.SelectedItem = JudoTimer.Messaging.Common.eGender.Boys
+            If Me.cboGender.SelectedItem IsNot Nothing AndAlso Me.cboGender.SelectedItem = JudoTimer.Messaging.Common.eGender.Mixed Then Me.cboGender.SelectedItem = JudoTimer.Messaging.Common.eGender.Male
             If Me.cboGender.Items.Count = 3 Then Me.cboGender.Items.Remove(2)
 
-            If Me.RankComboValue = JudoTimer.Messaging.Common.eRankGeneral.AllABCD Then Me.RankComboValue = JudoTimer.Messaging.Common.eRankGeneral.Black
+            If Me.RankComboValue = JudoTimer.Messaging.Common.eRankGeneral.AllRanks Then Me.RankComboValue = JudoTimer.Messaging.Common.eRankGeneral.Advanced
 
             ' The team-only AllABCD entry is always appended last, at index RankCategories.Count,
             ' so removing that index removes only it.
@@ -587,9 +587,9 @@ Public Class frmEditCompetitor
             End If
 
         Else
-            If Me.cboGender.Items.Count = 2 Then Me.cboGender.AddValue(JudoTimer.Messaging.Common.eGender.Both)
+            If Me.cboGender.Items.Count = 2 Then Me.cboGender.AddValue(JudoTimer.Messaging.Common.eGender.Mixed)
             If Me.cboRankGeneral.Items.Count = Common.sManager.DB.RankCategories.Count Then
-                Me.cboRankGeneral.Items.Add(New Tuple(Of Short, String)(JudoTimer.Messaging.Common.eRankGeneral.AllABCD, Common.GetEnumDescription(JudoTimer.Messaging.Common.eRankGeneral.AllABCD)))
+                Me.cboRankGeneral.Items.Add(New Tuple(Of Short, String)(JudoTimer.Messaging.Common.eRankGeneral.AllRanks, Common.GetEnumDescription(JudoTimer.Messaging.Common.eRankGeneral.AllRanks)))
             End If
             ' Switching back to team restores the stored gender and general rank when editing an
             ' existing competitor.
@@ -598,9 +598,9 @@ Public Class frmEditCompetitor
                 Me.RankComboValue = Me.mCompetitor.RankGeneralNum
             End If
 
-            If Me.cboGender.SelectedItem Is Nothing Then Me.cboGender.SelectedItem = JudoTimer.Messaging.Common.eGender.Both
+            If Me.cboGender.SelectedItem Is Nothing Then Me.cboGender.SelectedItem = JudoTimer.Messaging.Common.eGender.Mixed
             If Me.cboRankGeneral.SelectedIndex = -1 Then
-                Me.RankComboValue = JudoTimer.Messaging.Common.eRankGeneral.AllABCD
+                Me.RankComboValue = JudoTimer.Messaging.Common.eRankGeneral.AllRanks
             End If
         End If
 
@@ -644,7 +644,7 @@ Public Class frmEditCompetitor
             ' AllABCD is only in the list while a team is selected, when there is one extra entry
             ' beyond RankCategories. Otherwise it falls back to Black, so the selection is never
             ' left empty by a team-only value.
-            If value = JudoTimer.Messaging.Common.eRankGeneral.AllABCD And Me.cboRankGeneral.Items.Count = Common.sManager.DB.RankCategories.Count Then value = JudoTimer.Messaging.Common.eRankGeneral.Black
+            If value = JudoTimer.Messaging.Common.eRankGeneral.AllRanks And Me.cboRankGeneral.Items.Count = Common.sManager.DB.RankCategories.Count Then value = JudoTimer.Messaging.Common.eRankGeneral.Advanced
             For Each rank As Tuple(Of Int16, String) In Me.cboRankGeneral.Items
                 If rank.Item1 = value Then Me.cboRankGeneral.SelectedItem = rank
             Next

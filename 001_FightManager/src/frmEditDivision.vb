@@ -100,7 +100,7 @@ Public Class frmEditDivision
             cboRank.Items.Add(it)
             If cat.IDNum = mDivision.RankGeneral Then cboRank.SelectedItem = it
         Next
-        it = New Tuple(Of Short, String)(1, GetEnumDescription(eRankGeneral.All))
+        it = New Tuple(Of Short, String)(1, GetEnumDescription(eRankGeneral.AllRanks))
         cboRank.Items.Add(it)
         cboRank.ValueMember = "Item1"
         cboRank.DisplayMember = "Item2"
@@ -282,13 +282,13 @@ Public Class frmEditDivision
             ' Used when the selected item is not an age category row. The index is compared with
             ' eAgeGroup values, and an empty box means no limit on that side.
             Select Case cboAgeGroup.SelectedIndex
-                Case eAgeGroup.Juniors
+                Case eAgeGroup.Adults
                     txtMinAge.Text = "16"
                     txtMaxAge.Text = "34"
-                Case eAgeGroup.Cadets
+                Case eAgeGroup.Youth
                     txtMinAge.Text = ""
                     txtMaxAge.Text = "15"
-                Case eAgeGroup.Vets
+                Case eAgeGroup.Seniors
                     txtMinAge.Text = "35"
                     txtMaxAge.Text = ""
             End Select

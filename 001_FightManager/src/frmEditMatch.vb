@@ -34,7 +34,7 @@ Public Class frmEditMatch
 		Panel2.UpdateScoreFromControls()
 		' Both scores empty and Player1 not reversed resets the fight; any other combination ends
 		' it.
-		If mFight.Player1Score.HasNoScore And mFight.Player2Score.HasNoScore AndAlso mFight.Player1Score.Status <> Score.eStatus.Reversed Then
+		If mFight.Player1Score.HasNoScore And mFight.Player2Score.HasNoScore AndAlso mFight.Player1Score.Status <> JudoTimer.Messaging.Score.eStatus.Reversed Then
 			Common.sManager.ResetFight(mFight)
 		Else
 			'always complete the fight........

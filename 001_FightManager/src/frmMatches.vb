@@ -164,7 +164,7 @@ Public Class frmMatches
                 c = Color.Black
             End If
             If lvi.SubItems(colMatch.Index).ForeColor <> c Then lvi.SubItems(colMatch.Index).ForeColor = c
-            If f.Status = TournamentDB.FightRow.eStatus.Done Or f.Status = TournamentDB.FightRow.eStatus.Bye Then
+            If f.Status = TournamentDB.FightRow.eStatus.Done Or f.Status = TournamentDB.FightRow.eStatus.Unnecessary Then
                 c = Color.DarkGray
             Else
                 c = Color.Black
@@ -172,7 +172,7 @@ Public Class frmMatches
             If lvi.ForeColor <> c Then lvi.ForeColor = c
 
             ' Cleared on every pass so errors fixed by a reorder do not linger.
-            f.ErrorLevel = Common.eErrorLevel.None
+            f.ErrorLevel = JudoTimer.Messaging.Common.eErrorLevel.None
             f.ErrorMessage = ""
             If f.Winner <> "" Then
                 iIcon = Images.CheckMark
@@ -192,14 +192,14 @@ Public Class frmMatches
                 If f.Player1ID.StartsWith("W-") Or f.Player1ID.StartsWith("L-") Then
                     If Not mFightListViewItems.ContainsKey(f.Player1ID.Substring(2)) OrElse (mFightListViewItems(f.Player1ID.Substring(2)).Index >= lvi.Index) Then
                         iIcon = Images.RedCircleBang
-                        f.ErrorLevel = Common.eErrorLevel.Severe
+                        f.ErrorLevel = JudoTimer.Messaging.Common.eErrorLevel.Critical
                         f.ErrorMessage = My.Resources.Error_MatchOrder
                     End If
                 End If
                 If f.Player2ID.StartsWith("W-") Or f.Player2ID.StartsWith("L-") Then
                     If Not mFightListViewItems.ContainsKey(f.Player2ID.Substring(2)) OrElse (mFightListViewItems(f.Player2ID.Substring(2)).Index >= lvi.Index) Then
                         iIcon = Images.RedCircleBang
-                        f.ErrorLevel = Common.eErrorLevel.Severe
+                        f.ErrorLevel = JudoTimer.Messaging.Common.eErrorLevel.Critical
                         f.ErrorMessage = My.Resources.Error_MatchOrder
                     End If
                 End If
@@ -215,7 +215,7 @@ Public Class frmMatches
                         Or ((f.Player1ID = f2.Player1ID Or f.Player1ID = f2.Player2ID) And f.Player1ID <> "Bye") _
                         Or ((f.Player2ID = f2.Player1ID Or f.Player2ID = f2.Player2ID) And f.Player2ID <> "Bye") Then
                         f.ErrorMessage = My.Resources.Warning_BackToBackMatches
-                        f.ErrorLevel = Common.eErrorLevel.Warning
+                        f.ErrorLevel = JudoTimer.Messaging.Common.eErrorLevel.Warning
                         iIcon = Images.Warning
                         ' An on-the-mat fight with a back-to-back warning still blinks between the
                         ' warning and the next-match icon.
@@ -227,7 +227,7 @@ Public Class frmMatches
             End If
             lvi.ImageIndex = iIcon
             ' Any error message takes over the tooltip set above.
-            If f.ErrorLevel <> Common.eErrorLevel.None Then
+            If f.ErrorLevel <> JudoTimer.Messaging.Common.eErrorLevel.None Then
                 lvi.ToolTipText = f.ErrorMessage
             End If
 
@@ -309,7 +309,7 @@ Public Class frmMatches
         Select Case f.Status
             Case TournamentDB.FightRow.eStatus.Done
                 Return My.Resources.Done
-            Case TournamentDB.FightRow.eStatus.Bye
+            Case TournamentDB.FightRow.eStatus.Unnecessary
                 Return ""
             Case TournamentDB.FightRow.eStatus.OnTheMat
                 Return My.Resources.OnTheMat & MatString
@@ -867,11 +867,11 @@ Public Class frmMatches
             Dim iError As Integer() = {Images.Normal, 0}
 
             Select Case f.ErrorLevel
-                Case Common.eErrorLevel.Severe
+                Case JudoTimer.Messaging.Common.eErrorLevel.Critical
                     iError(1) = Images.RedCircleBang
-                Case Common.eErrorLevel.Warning
+                Case JudoTimer.Messaging.Common.eErrorLevel.Warning
                     iError(1) = Images.Warning
-                Case Common.eErrorLevel.None
+                Case JudoTimer.Messaging.Common.eErrorLevel.None
                     iError(1) = Images.Normal
             End Select
 
@@ -989,7 +989,7 @@ Public Class frmMatches
 
         f = CType(lvi.Tag, RowData).Row
         f.Winner = ""
-        f.Status = TournamentDB.FightRow.eStatus.NotStartedYet
+        f.Status = TournamentDB.FightRow.eStatus.Normal
         f.Player1Score.Reset()
         f.Player2Score.Reset()
 

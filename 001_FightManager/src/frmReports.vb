@@ -131,7 +131,7 @@ Public Class frmReports
         AddReport(New rptClubRankings(rptClubRankings.RankBy.TotalPoints, rptClubRankings.GroupBy.Age, Nothing), ReportGroup.Rankings)
         AddReport(New rptClubRankings(rptClubRankings.RankBy.TotalPoints, rptClubRankings.GroupBy.Gender, Nothing), ReportGroup.Rankings)
         AddReport(New rptClubRankings(rptClubRankings.RankBy.TotalPoints, rptClubRankings.GroupBy.AgeAndGender, Nothing), ReportGroup.Rankings)
-        AddReport(New rptClubRankings(rptClubRankings.RankBy.MedalCount, Nothing), ReportGroup.Rankings)
+        AddReport(New rptClubRankings(rptClubRankings.RankBy.MedalCount), ReportGroup.Rankings)
         ' Besides the overall medal ranking, one medal ranking is added for each class.
         For Each cls As String In rptClubRankings.GetClasses
             AddReport(New rptClubRankings(rptClubRankings.RankBy.MedalCount, cls), ReportGroup.Rankings)

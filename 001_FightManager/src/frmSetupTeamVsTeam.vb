@@ -369,7 +369,7 @@ Public Class frmSetupTeamVsTeam
 
             ' When both scores are marked Hantei, each side's points are set to 1 and each team
             ' total rises by 1.
-            If fight.Player1Score.Status = Score.eStatus.Hantei And fight.Player2Score.Status = Score.eStatus.Hantei Then
+            If fight.Player1Score.Status = Score.eStatus.YuseiGachi And fight.Player2Score.Status = Score.eStatus.YuseiGachi Then
                 row.PlayerAPoints = 1
                 row.PlayerBPts = 1
                 teamAPoints += 1
@@ -802,7 +802,7 @@ Public Class frmSetupTeamVsTeam
 
         ' Fights with status Bout are left as they are. Any other fight is reset when it lacks a
         ' player or neither side has a score, and is ended with the entered scores otherwise.
-        If Not fight.Status = TournamentDB.FightRow.eStatus.Bout Then
+        If Not fight.Status = TournamentDB.FightRow.eStatus.OnTheMat Then
             If fight.IsPlayer1IDNull OrElse _
                 fight.IsPlayer2IDNull OrElse _
                 (fight.Player1Score.HasNoScore AndAlso

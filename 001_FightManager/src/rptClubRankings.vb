@@ -358,7 +358,7 @@ Public Class rptClubRankings
         Select Case status
             Case FightRow.eStatus.Done
                 Return My.Resources.Done
-            Case FightRow.eStatus.NotReady
+            Case FightRow.eStatus.Normal
                 Return ""
             Case FightRow.eStatus.OnTheMat
                 ' The mat number is shown only when there is more than one mat.

@@ -98,7 +98,7 @@ Public Class rptDivisionResults
             For idx As Integer = 0 To Me.mNumWinners - 1
                 ' Empty entries are left out of the measuring.
                 If Not String.IsNullOrEmpty(Me.mWinners(idx)) Then
-                    Dim size As SizeF = g.MeasureString(Common.sManager.GetPlayerName(Me.mWinners(idx), JudoTimer.Messaging.Common.eNameOrder.FamilyFirst), priv.NameFont)
+                    Dim size As SizeF = g.MeasureString(Common.sManager.GetPlayerName(Me.mWinners(idx), JudoTimer.Messaging.Common.eNameOrder.LastFirst), priv.NameFont)
                     priv.MaxNameWidth = Math.Max(priv.MaxNameWidth, size.Width)
                     priv.ImgHeight = Math.Max(priv.ImgHeight, size.Height)
                 End If
@@ -141,7 +141,7 @@ Public Class rptDivisionResults
 
         Using g As Graphics = Graphics.FromImage(bmpFinal)
             g.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
-            g.DrawString(e.Manager.GetPlayerName(Me.mWinners(place - 1), JudoTimer.Messaging.Common.eNameOrder.FamilyFirst), data.NameFont, Brushes.Black, data.NameHeight, 0)
+            g.DrawString(e.Manager.GetPlayerName(Me.mWinners(place - 1), JudoTimer.Messaging.Common.eNameOrder.LastFirst), data.NameFont, Brushes.Black, data.NameHeight, 0)
             If bmp IsNot Nothing Then
                 'Draw image
                 g.DrawImage(bmp, 0, 0, data.NameHeight, data.NameHeight)

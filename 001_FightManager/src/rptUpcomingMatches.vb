@@ -91,7 +91,7 @@ Public Class rptUpcomingMatches
             Case TournamentDB.FightRow.eStatus.Done
                 Return My.Resources.Done
 
-            Case TournamentDB.FightRow.eStatus.Undefined
+            Case TournamentDB.FightRow.eStatus.Normal
                 Return ""
 
             Case TournamentDB.FightRow.eStatus.OnTheMat

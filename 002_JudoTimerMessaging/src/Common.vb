@@ -32,6 +32,8 @@ Public Module Common
         Adults
         Youth
         Seniors
+        Masters
+        Juvenile
     End Enum
 
     <System.ComponentModel.TypeConverter(GetType(MyControls.ResourceEnumConverter))> _
@@ -53,6 +55,8 @@ Public Module Common
         <System.ComponentModel.Description("Double KO, 16-person")> DoubleKO16
         <System.ComponentModel.Description("Double Pool (6-8 people)")> DoublePool
         <System.ComponentModel.Description("Double KO, 32-person")> DoubleKO32
+        Swiss
+        <System.ComponentModel.Description("Sequential")> Sequencial
     End Enum
 
     Public Function BracketTypeText(ByVal bracket As eBracketType) As String

@@ -30,6 +30,10 @@ Public Module Enums
         Injured
         <Description("Had to leave")>
         HadToLeave
+        <Description("No show")>
+        NoShow
+        <Description("Late arrival")>
+        LateArrival
     End Enum
 
     Public Enum Eligibility

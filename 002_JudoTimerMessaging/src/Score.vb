@@ -38,6 +38,9 @@ Imports System.Runtime.Serialization
         <ComponentModel.Description("Win due to Waza-Ari plus opponent getting 3 shidos")> SogoGachi
         <ComponentModel.Description("Disqualified due to previous Hansoku-Make")> DisqualifiedDueToPreviousHansokuMake
         <ComponentModel.Description("Score tied - draw")> HikiWake
+        <ComponentModel.Description("Competitor cancelled; remaining matches forfeited")> CancelFight
+        <ComponentModel.Description("Competitor did not show up")> NoShow
+        <ComponentModel.Description("Decision reversed")> Reversed
     End Enum
 
     <ComponentModel.TypeConverter(GetType(MyControls.ResourceEnumConverter))> Private Enum ShortStatus

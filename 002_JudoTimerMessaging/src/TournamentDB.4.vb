@@ -135,6 +135,7 @@ Partial Public Class TournamentDB
             InTheHole
             Done
             Unnecessary
+            Need_TieBreaker
         End Enum
         Public Property Status() As eStatus
             Get
