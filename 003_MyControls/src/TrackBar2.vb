@@ -42,9 +42,9 @@ Public Class TrackBar2 : Inherits Windows.Forms.TrackBar
         End If
 
     End Sub
-    <ComponentModel.Browsable(True)>
-    <ComponentModel.Category("Appearance")>
-    <ComponentModel.DefaultValue(TickStyle.BottomRight)>
+    <System.ComponentModel.Browsable(True)>
+    <System.ComponentModel.Category("Appearance")>
+    <System.ComponentModel.DefaultValue(TickStyle.BottomRight)>
     Public Overloads Property TickStyle As TickStyle
         Get
             Return MyBase.TickStyle
