@@ -265,7 +265,7 @@ Public Class RulesBase
    ''' </summary>
    Public Shared Function GetRulesFileName() As String
       Dim strFilePath As New StringBuilder(500)
-      SHGetFolderPath(IntPtr.Zero, CSIDL.CSIDL_APPDATA, IntPtr.Zero, 0, strFilePath)
+      SHGetFolderPath(IntPtr.Zero, SpecialFolderType.ApplicationData, IntPtr.Zero, 0, strFilePath)
       If strFilePath.Length > 0 Then
          Dim strFolder As String = Path.Combine(strFilePath.ToString, "ObveMex")
          If Not Directory.Exists(strFolder) Then
@@ -1190,7 +1190,7 @@ Public Class RulesBase
                Select Case Layout
                   ' In Standard, the first shido gives the opponent a yuko through AdjustScore, so
                   ' it is dropped when UsesYuko is off.
-                  Case Enums.ScoreSystem.Standard
+                  Case Enums.ScoreSystem.Judo
                      ' 1 = 1 yuko to opponent
                      AdjustScore(Enums.ScoreLevel.Yuko, dir, otherPlayerScore, playerScore) ' adjust Yuko
                   Case Enums.ScoreSystem.JiuJitsu
@@ -1204,7 +1204,7 @@ Public Class RulesBase
                Select Case Layout
                   ' Standard, 1 to 2: swaps the opponent's yuko for a waza-ari. The waza-ari goes
                   ' through the awasete-ippon logic, so it can promote to an ippon.
-                  Case Enums.ScoreSystem.Standard
+                  Case Enums.ScoreSystem.Judo
                      ' 2 shido = 1 waza ari in place of the yuko
                      AdjustScore(Enums.ScoreLevel.Yuko, -1, otherPlayerScore, playerScore)
                      If dir = 1 Then
@@ -1226,7 +1226,7 @@ Public Class RulesBase
                   ' Standard, 2 to 3: removes the waza-ari given at two shidos and awards the
                   ' opponent HansokuGachi and an ippon. This happens regardless of
                   ' NumberOfShidosForHansakuMake.
-                  Case Enums.ScoreSystem.Standard
+                  Case Enums.ScoreSystem.Judo
                      ' 3 shido = waza ari -> remove waza ari penalty and set ippon, else add yuko penalty
                      AdjustScore(Enums.ScoreLevel.WazaAri, -1, otherPlayerScore, playerScore) ' Remove back previous 1 waza ari
                      If dir = 1 Then
@@ -1253,7 +1253,7 @@ Public Class RulesBase
 
          Case 4
             If dir = -1 AndAlso PenaltyAwardsPointsToOpponant Then
-               If Layout = Enums.ScoreSystem.Standard Then
+               If Layout = Enums.ScoreSystem.Judo Then
                   otherPlayerScore.WazaAri += 1 ' re-add back the Waza-Ari
                   otherPlayerScore.Ippon -= 1   ' remove the shido given Ippon
                ElseIf Layout = Enums.ScoreSystem.JiuJitsu Then
@@ -1268,7 +1268,7 @@ Public Class RulesBase
       End Select
 
       ' a player who reaches the number of shidos for hansaku-make is marked as such
-      If Layout = Enums.ScoreSystem.Standard OrElse Layout = Enums.ScoreSystem.JiuJitsu Then
+      If Layout = Enums.ScoreSystem.Judo OrElse Layout = Enums.ScoreSystem.JiuJitsu Then
          ' Only increases set this status; decreases rely on the reset earlier in the method.
          If dir = 1 AndAlso playerScore.Shido >= NumberOfShidosForHansakuMake Then
             playerScore.Status = Score.eStatus.HansokuMake4Shidos

@@ -45,7 +45,7 @@ Partial Public Class TournamentDB
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
-        Public Function AddCompetitorRow( _
+        Public Overloads Function AddCompetitorRow( _
                     ByVal ID As String,  _
                     ByVal LastName As String,  _
                     ByVal FirstName As String,  _
