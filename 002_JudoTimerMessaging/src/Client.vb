@@ -14,7 +14,7 @@ Public Class Client
     Private mUrl As String
 
     Public Sub New(ByVal ServerHost As String, ByVal ServerPort As Integer, ClientIP As String)
-        mUrl = String.Format("tcp://{0}:{1}/", ServerHost, PORT)
+        mUrl = String.Format("tcp://{0}:{1}/", ServerHost, ServerPort)
 
         Dim clientProvider As New BinaryClientFormatterSinkProvider()
         Dim serverProvider As New BinaryServerFormatterSinkProvider()
