@@ -46,6 +46,8 @@ Public Module Enums
         Sambo
         JiuJitsu_JJIF
         TomikiAkido
+        Simple
+        [Default]
     End Enum
 
 
@@ -78,6 +80,7 @@ Public Module Enums
         Ippon3
         Shido_Special
         TsukiAri
+        clearShido
     End Enum
 
 

@@ -38,6 +38,12 @@ Imports System.Runtime.Serialization
         <ComponentModel.Description("Win due to Waza-Ari plus opponent getting 3 shidos")> SogoGachi
         <ComponentModel.Description("Disqualified due to previous Hansoku-Make")> DisqualifiedDueToPreviousHansokuMake
         <ComponentModel.Description("Score tied - draw")> HikiWake
+        <ComponentModel.Description("Sono-mama")> Sonomama
+        <ComponentModel.Description("Toketa")> Toketa
+        <ComponentModel.Description("Hatten")> Hatten
+        <ComponentModel.Description("Mugen")> Mugen
+        <ComponentModel.Description("Ijo")> Ijo
+        <ComponentModel.Description("Win")> Win
     End Enum
 
     <ComponentModel.TypeConverter(GetType(MyControls.ResourceEnumConverter))> Private Enum ShortStatus

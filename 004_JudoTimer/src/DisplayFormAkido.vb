@@ -6,9 +6,9 @@ Partial Public Class DisplayFormAkido
     Public Event PlayerNameFocus(sender As Object, e As PlayerNameFocusEventArgs) Implements IDisplayForm.PlayerNameFocus
 
     ''' <summary>
-    ''' Starts at Standard, the one system SupportsScoreSystem accepts.
+    ''' Starts at TomikiAkido, the one system SupportsScoreSystem accepts.
     ''' </summary>
-    Dim mScoreSystem As Messaging.Enums.ScoreSystem = Messaging.Enums.ScoreSystem.Standard
+    Dim mScoreSystem As Messaging.Enums.ScoreSystem = Messaging.Enums.ScoreSystem.TomikiAkido
     Private mLeftPlayerDisp As New PlayerDisplay, mRightPlayerDisp As New PlayerDisplay
     Private WithEvents mHelper As DisplayFormHelper
 
@@ -85,7 +85,7 @@ Partial Public Class DisplayFormAkido
     End Property
 
     Public Function SupportsScoreSystem(sys As Messaging.Enums.ScoreSystem) As Boolean Implements IDisplayForm.SupportsScoreSystem
-        Return (sys = Messaging.Enums.ScoreSystem.Standard)
+        Return (sys = Messaging.Enums.ScoreSystem.TomikiAkido)
     End Function
 
     Public Sub SetLanguage() Implements IDisplayForm.SetLanguage

@@ -67,9 +67,9 @@ Public Class DisplayFormFreestyleJudo
     End Property
 
     Public Function SupportsScoreSystem(sys As Enums.ScoreSystem) As Boolean Implements IDisplayForm.SupportsScoreSystem
-        ' This form serves both FreestyleJudo and SpecialJudo. ScoreSystem starts as FreestyleJudo
+        ' This form serves both FreestyleJudo and FreeStyleJudoJuniors. ScoreSystem starts as FreestyleJudo
         ' until it is set.
-        Return (Enums.ScoreSystem.FreestyleJudo = sys) Or (Enums.ScoreSystem.SpecialJudo = sys)
+        Return (Enums.ScoreSystem.FreestyleJudo = sys) Or (Enums.ScoreSystem.FreeStyleJudoJuniors = sys)
     End Function
 
     Public Property IsMainDisplay As Boolean Implements IDisplayForm.IsMainDisplay

@@ -4,7 +4,7 @@ Public Class DisplayFormJiuJitsu
     Inherits Form
     Implements IDisplayForm
 
-    Dim mScoreSystem As Enums.ScoreSystem = Enums.ScoreSystem.eBasicWithSubmission
+    Dim mScoreSystem As Enums.ScoreSystem = Enums.ScoreSystem.JiuJitsu
 
     WithEvents mHelper As DisplayFormHelper
 
@@ -76,8 +76,8 @@ Public Class DisplayFormJiuJitsu
     End Property
 
     Public Function SupportsScoreSystem(sys As Enums.ScoreSystem) As Boolean Implements IDisplayForm.SupportsScoreSystem
-        ' Only eBasicWithSubmission is accepted, whatever ScoreSystem has been set to.
-        Return (sys = Enums.ScoreSystem.eBasicWithSubmission)
+        ' Only JiuJitsu is accepted, whatever ScoreSystem has been set to.
+        Return (sys = Enums.ScoreSystem.JiuJitsu)
     End Function
 
     Public Property IsMainDisplay As Boolean Implements IDisplayForm.IsMainDisplay

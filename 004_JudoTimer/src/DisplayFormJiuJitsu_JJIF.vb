@@ -8,7 +8,7 @@ Imports System.Drawing
 Public Class DisplayFormJiuJitsu_JJIF
     Implements IDisplayForm
 
-    Private mScoreSystem As JudoTimer.Messaging.Enums.ScoreSystem = JudoTimer.Messaging.Enums.ScoreSystem.IJF
+    Private mScoreSystem As JudoTimer.Messaging.Enums.ScoreSystem = JudoTimer.Messaging.Enums.ScoreSystem.JiuJitsu_JJIF
 
     Private WithEvents mHelper As DisplayFormHelper
     Public Event PlayerNameChanged As IDisplayForm.PlayerNameChangedEventHandler Implements IDisplayForm.PlayerNameChanged
@@ -107,9 +107,9 @@ Public Class DisplayFormJiuJitsu_JJIF
 
     ' Does this display support a particular scoring system?
     Public Function SupportsScoreSystem(ByVal sys As Messaging.Enums.ScoreSystem) As Boolean Implements IDisplayForm.SupportsScoreSystem
-        ' Only IJF is reported as supported, but the ScoreSystem setter accepts any value without
+        ' Only JiuJitsu_JJIF is reported as supported, but the ScoreSystem setter accepts any value without
         ' checking this.
-        Return (sys = Messaging.Enums.ScoreSystem.IJF)
+        Return (sys = Messaging.Enums.ScoreSystem.JiuJitsu_JJIF)
     End Function
 
 

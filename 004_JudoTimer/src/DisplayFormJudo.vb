@@ -12,7 +12,7 @@ Public Class DisplayFormJudo
     Public Event PlayerControlClick(ByVal sender As System.Object, ByVal e As PlayerControlClickEventArgs) Implements IDisplayForm.PlayerControlClick
     Public Event PlayerNameFocus(ByVal sender As Object, ByVal e As PlayerNameFocusEventArgs) Implements IDisplayForm.PlayerNameFocus
 
-    Private mScoreSystem As ScoreSystem = Enums.ScoreSystem.DefaultJudo
+    Private mScoreSystem As ScoreSystem = Enums.ScoreSystem.Judo
     Dim mLeftPlayerDisp As New PlayerDisplay
     Dim mRightPlayerDisp As New PlayerDisplay
 
@@ -96,7 +96,7 @@ Public Class DisplayFormJudo
     End Property
 
     Public Function SupportsScoreSystem(ByVal sys As ScoreSystem) As Boolean Implements IDisplayForm.SupportsScoreSystem
-        Return (sys = Enums.ScoreSystem.DefaultJudo)
+        Return (sys = Enums.ScoreSystem.Judo)
     End Function
 
     Public Sub SetLanguage() Implements IDisplayForm.SetLanguage

@@ -77,7 +77,7 @@ Public Class MainForm
         If Not String.IsNullOrEmpty(My.Settings.Score_Rules) Then
             SetRules(My.Settings.Score_Rules)
         Else
-            Dim sys As Enums.ScoreSystem = Enums.ScoreSystem.JudoIJF
+            Dim sys As Enums.ScoreSystem = Enums.ScoreSystem.Judo
             If [Enum].IsDefined(GetType(Enums.ScoreSystem), My.Settings.ScoreSystem) Then
                 sys = CInt([Enum].Parse(GetType(Enums.ScoreSystem), My.Settings.ScoreSystem))
             End If
@@ -134,11 +134,11 @@ Public Class MainForm
         ' Default rules are chosen only when bSetRules is True. JiuJitsu and JiuJitsuBJJ share the
         ' BJJ rules, and both freestyle variants share one display.
         Select Case sys
-            Case Enums.ScoreSystem.JudoIJF
+            Case Enums.ScoreSystem.Judo
                 mMainDisp = New DisplayFormJudo
                 mSecondDisp = New DisplayFormJudo
                 If bSetRules Then
-                    mRules = RulesBase.GetInstance(Of RulesJudoIJF2025)()
+                    mRules = RulesBase.GetInstance(Of RulesJudoIJFMens)()
                 End If
             Case Enums.ScoreSystem.JiuJitsu
                 mMainDisp = New DisplayFormJiuJitsu
@@ -146,13 +146,13 @@ Public Class MainForm
                 If bSetRules Then
                     mRules = RulesBase.GetInstance(Of RulesJiuJitsuBJJ)()
                 End If
-            Case Enums.ScoreSystem.JudoFreestyle
+            Case Enums.ScoreSystem.FreeStyleJudo
                 mMainDisp = New DisplayFormFreestyleJudo
                 mSecondDisp = New DisplayFormFreestyleJudo
                 If bSetRules Then
                     mRules = RulesBase.GetInstance(Of RulesJudoFreestyle)()
                 End If
-            Case Enums.ScoreSystem.JudoFreestyleJuniors
+            Case Enums.ScoreSystem.FreeStyleJudoJuniors
                 mMainDisp = New DisplayFormFreestyleJudo
                 mSecondDisp = New DisplayFormFreestyleJudo
                 If bSetRules Then
@@ -164,13 +164,13 @@ Public Class MainForm
                 If bSetRules Then
                     mRules = RulesBase.GetInstance(Of RulesSambo)()
                 End If
-            Case Enums.ScoreSystem.JiuJitsuBJJ
+            Case Enums.ScoreSystem.JiuJitsu
                 mMainDisp = New DisplayFormJiuJitsu
                 mSecondDisp = New DisplayFormJiuJitsu
                 If bSetRules Then
                     mRules = RulesBase.GetInstance(Of RulesJiuJitsuBJJ)()
                 End If
-            Case Enums.ScoreSystem.Akido
+            Case Enums.ScoreSystem.TomikiAkido
                 mMainDisp = New DisplayFormAkido
                 mSecondDisp = New DisplayFormAkido
                 If bSetRules Then
@@ -237,22 +237,22 @@ Public Class MainForm
         ' Both boxes hold these same item instances, so SelectedItem can be set from
         ' mScoreStatusDesc on either box. Hansoku carries Ijo as its opponent status, so choosing
         ' Hansoku for one player gives the other Ijo.
-        mScoreStatusDesc.Add(Score.eStatus.None, New ScoreStatusItem(Score.eStatus.None))
+        mScoreStatusDesc.Add(Score.eStatus.Blank, New ScoreStatusItem(Score.eStatus.Blank))
         mScoreStatusDesc.Add(Score.eStatus.Sonomama, New ScoreStatusItem(Score.eStatus.Sonomama))
         mScoreStatusDesc.Add(Score.eStatus.Toketa, New ScoreStatusItem(Score.eStatus.Toketa))
         mScoreStatusDesc.Add(Score.eStatus.Hatten, New ScoreStatusItem(Score.eStatus.Hatten))
         mScoreStatusDesc.Add(Score.eStatus.Mugen, New ScoreStatusItem(Score.eStatus.Mugen))
-        mScoreStatusDesc.Add(Score.eStatus.Hansoku, New ScoreStatusItem(Score.eStatus.Hansoku, Score.eStatus.Ijo))
+        mScoreStatusDesc.Add(Score.eStatus.HansokuMake4Shidos, New ScoreStatusItem(Score.eStatus.HansokuMake4Shidos, Score.eStatus.Ijo))
         mScoreStatusDesc.Add(Score.eStatus.Ijo, New ScoreStatusItem(Score.eStatus.Ijo))
         mScoreStatusDesc.Add(Score.eStatus.Win, New ScoreStatusItem(Score.eStatus.Win))
 
         ' None must stay first, because Reset selects index 0 to clear a status.
-        cboLeftPlayerStatus.Items.Add(mScoreStatusDesc(Score.eStatus.None))
+        cboLeftPlayerStatus.Items.Add(mScoreStatusDesc(Score.eStatus.Blank))
         cboLeftPlayerStatus.Items.Add(mScoreStatusDesc(Score.eStatus.Sonomama))
         cboLeftPlayerStatus.Items.Add(mScoreStatusDesc(Score.eStatus.Toketa))
         cboLeftPlayerStatus.Items.Add(mScoreStatusDesc(Score.eStatus.Hatten))
         cboLeftPlayerStatus.Items.Add(mScoreStatusDesc(Score.eStatus.Mugen))
-        cboLeftPlayerStatus.Items.Add(mScoreStatusDesc(Score.eStatus.Hansoku))
+        cboLeftPlayerStatus.Items.Add(mScoreStatusDesc(Score.eStatus.HansokuMake4Shidos))
         cboLeftPlayerStatus.Items.Add(mScoreStatusDesc(Score.eStatus.Ijo))
         cboLeftPlayerStatus.Items.Add(mScoreStatusDesc(Score.eStatus.Win))
 
@@ -396,7 +396,7 @@ Public Class MainForm
             Case Common.ControlID.OsaekomiPlayer
                 SetOsaekomiPlayer(e.PlayerNum)
             Case Common.ControlID.Score
-                AdjustScore(Enums.ScoreLevel.Score, e.PlayerNum, it)
+                AdjustScore(Enums.ScoreLevel.Point, e.PlayerNum, it)
             Case Common.ControlID.Advantage
                 AdjustScore(Enums.ScoreLevel.Advantage, e.PlayerNum, it)
             Case Common.ControlID.Yuko
@@ -595,7 +595,7 @@ Public Class MainForm
     ''' </summary>
     Private Sub StopMatchTime()
         If mOsaekomiTimer.IsRunning Then
-            If mOsaekomiTimer.Value >= mRules.OsaekomiWazaAriTime And mMainDisp.SupportsScoreSystem(Enums.ScoreSystem.JudoFreestyle) Then
+            If mOsaekomiTimer.Value >= mRules.OsaekomiWazaAriTime And mMainDisp.SupportsScoreSystem(Enums.ScoreSystem.FreeStyleJudo) Then
             Else
                 mbSonoMama = True
             End If
@@ -839,8 +839,8 @@ Public Class MainForm
             Next
             mScore(1).Osaekomi = False
             mScore(2).Osaekomi = False
-            mScore(1).Status = Score.eStatus.None
-            mScore(2).Status = Score.eStatus.None
+            mScore(1).Status = Score.eStatus.Blank
+            mScore(2).Status = Score.eStatus.Blank
             mbSonoMama = False
             mbOsaekomiScoreAwarded = False
             mOsaekmoiWazaAriSounded = False
@@ -978,7 +978,7 @@ Public Class MainForm
                     mScore(i).WazaAri = 0
                     mScore(i).Yuko = 0
                     mScore(i).TsukiAri = 0
-                    mScore(i).Status = Score.eStatus.None
+                    mScore(i).Status = Score.eStatus.Blank
                 Next
             End If
             If mRules.ResetShidoOnGoldenScoreRound Then
@@ -1005,8 +1005,8 @@ Public Class MainForm
             mbMatchOver = False
         Else
             'end of match is a draw
-            mScore(1).Status = Score.eStatus.Draw
-            mScore(2).Status = Score.eStatus.Draw
+            mScore(1).Status = Score.eStatus.HikiWake
+            mScore(2).Status = Score.eStatus.HikiWake
             EndFight()
         End If
     End Sub
@@ -1220,7 +1220,7 @@ Public Class MainForm
             If mScore(i).Status = Score.eStatus.Toketa Then
                 newRounnd = True
             End If
-            If mScore(i).Status = Score.eStatus.Hansoku Then
+            If mScore(i).Status = Score.eStatus.HansokuMake4Shidos Then
                 newRounnd = True
             End If
             If mScore(i).Status = Score.eStatus.Sonomama Then
@@ -1264,7 +1264,7 @@ Public Class MainForm
             ' The opponent's status is set through the other box, which runs that box's handler.
             ' The chain ends only because the forced status (Ijo for Hansoku) has no opponent
             ' status of its own.
-            If item.OponnentStatus <> Score.eStatus.None Then
+            If item.OponnentStatus <> Score.eStatus.Blank Then
                 cboRightPlayerStatus.SelectedItem = mScoreStatusDesc(item.OponnentStatus)
             End If
         End If
@@ -1279,7 +1279,7 @@ Public Class MainForm
         Dim item As ScoreStatusItem = TryCast(cboRightPlayerStatus.SelectedItem, ScoreStatusItem)
         If item IsNot Nothing Then
             ' Unlike the left box, this applies the opponent's status before this player's own.
-            If item.OponnentStatus <> Score.eStatus.None Then
+            If item.OponnentStatus <> Score.eStatus.Blank Then
                 cboLeftPlayerStatus.SelectedItem = mScoreStatusDesc(item.OponnentStatus)
             End If
             mScore(2).Status = item.Status
@@ -1304,13 +1304,13 @@ Public Class MainForm
         Public Sub New(ByVal status As Score.eStatus, ByVal OpponentStatus As Score.eStatus)
             mStatus = status
             mDesc = Score.GetScoreDescription(status)
-            If status = Score.eStatus.None Then
+            If status = Score.eStatus.Blank Then
                 mDesc = ""
             End If
             mOponStatus = OpponentStatus
         End Sub
         Public Sub New(ByVal status As Score.eStatus)
-            Me.New(status, Score.eStatus.None)
+            Me.New(status, Score.eStatus.Blank)
         End Sub
         Public ReadOnly Property Status() As Score.eStatus
             Get
@@ -1526,7 +1526,7 @@ Public Class MainForm
     ''' </summary>
     Private Sub GetCurrentMatch(Optional ByVal obj As Object = Nothing)
         Dim bHadFight As Boolean = mCurrentFight IsNot Nothing
-        mCurrentFight = GetFight(Messaging.Common.FightQueuePosition.Current)
+        mCurrentFight = GetFight(Messaging.Common.FightQueuePosition.OnTheMat)
         If mCurrentFight IsNot Nothing Then
             mScore(1).Name = mCurrentFight.Player1Name
             mScore(1).PlayerID = mCurrentFight.Player1ID

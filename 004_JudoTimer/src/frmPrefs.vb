@@ -469,7 +469,7 @@ Public Class frmPrefs
             ' Uses the saved host and port, not the text boxes. The host box is bound and updates
             ' on every change, but the port changes only after it passes ValidateHostPort.
             Dim ea As New EndpointAddress(String.Format("net.tcp://{0}:{1}/TournamentManager", My.Settings.ManagerHost, My.Settings.ManagerPort))
-            Dim currentFight As Fight = TournamentManagerClient.CreateInstance(TournamentManagerClient.DefaultBinding, ea).GetFight(1, Messaging.Common.FightQueuePosition.OnMat)
+            Dim currentFight As Fight = TournamentManagerClient.CreateInstance(TournamentManagerClient.DefaultBinding, ea).GetFight(1, Messaging.Common.FightQueuePosition.OnTheMat)
             If currentFight Is Nothing Then txtNetworkTestResult.Text = My.Resources.ReplyRecievedNoneOnMat Else txtNetworkTestResult.Text = String.Format(My.Resources.ReplyRecieved, currentFight.Player1Name, currentFight.Player2Name)
         Catch ex As Exception
             Messaging.Common.WriteAudit(ex)

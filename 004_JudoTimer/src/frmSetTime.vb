@@ -1,0 +1,35 @@
+''' <summary>
+''' Sets a clock by hand: minutes and seconds for the match clock, seconds for the hold clock.
+''' </summary>
+Public Class frmSetTime
+
+    Public Sub New(ByVal isMainTimer As Boolean)
+        ' This call is required by the designer.
+        InitializeComponent()
+
+        ' The hold clock counts only seconds.
+        numMinutes.Visible = isMainTimer
+        lblMinutes.Visible = isMainTimer
+        If Not isMainTimer Then
+            numSeconds.Maximum = 999
+        End If
+    End Sub
+
+    Public Property Value As TimeSpan
+        Get
+            Return New TimeSpan(0, CInt(numMinutes.Value), CInt(numSeconds.Value))
+        End Get
+        Set(value As TimeSpan)
+            If numMinutes.Visible Then
+                numMinutes.Value = Math.Min(numMinutes.Maximum, Math.Floor(CDec(value.TotalMinutes)))
+                numSeconds.Value = value.Seconds
+            Else
+                numSeconds.Value = Math.Min(numSeconds.Maximum, Math.Floor(CDec(value.TotalSeconds)))
+            End If
+        End Set
+    End Property
+
+    Private Sub frmSetTime_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+        If numMinutes.Visible Then numMinutes.Select(0, 3) Else numSeconds.Select(0, 3)
+    End Sub
+End Class
