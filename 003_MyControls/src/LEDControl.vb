@@ -9,6 +9,7 @@ Imports System.Drawing.Drawing2D
 ''' </summary>
 Public Class LEDControl
     Inherits Control
+    Implements System.ComponentModel.ISupportInitialize
 
     Public Enum Alignment
         ''' <summary>Centred across, digits at the top.</summary>
@@ -49,6 +50,16 @@ Public Class LEDControl
         MyBase.New()
         SetStyle(ControlStyles.UserPaint Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.ResizeRedraw Or ControlStyles.SupportsTransparentBackColor, True)
         Me.ForeColor = Color.Red
+    End Sub
+
+    ''' <summary>
+    ''' The designers bracket their property settings with these; each setter repaints already.
+    ''' </summary>
+    Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+    End Sub
+
+    Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+        Invalidate()
     End Sub
 
 #Region " Properties "

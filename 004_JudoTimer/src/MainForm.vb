@@ -176,6 +176,12 @@ Public Class MainForm
                 If bSetRules Then
                     mRules = RulesBase.GetInstance(Of RulesTomikiAkido)()
                 End If
+            Case Enums.ScoreSystem.JiuJitsu_JJIF
+                mMainDisp = New DisplayFormJiuJitsu_JJIF
+                mSecondDisp = New DisplayFormJiuJitsu_JJIF
+                If bSetRules Then
+                    mRules = RulesBase.GetInstance(Of RulesJiuJitsuBJJ)()
+                End If
         End Select
         Messaging.Common.gCurrentRules = mRules
 
