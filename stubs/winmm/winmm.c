@@ -2,8 +2,8 @@
  * Stand-in for the Windows winmm.dll, built as libwinmm.so so that Mono finds it for
  * JudoTimer.Common's PlaySound declaration (Lib "winmm.dll"), which sounds the end-of-match
  * buzzer and the osaekomi waza-ari ping. There is no sound card to drive here: PlaySound checks
- * that the file named by pszSound (SND_FILENAME) can be opened and read as a RIFF WAVE file and
- * reports success, as winmm does when it has started playing it. A NULL name stops playback,
+ * that the file named by pszSound can be opened and read as a RIFF WAVE file and reports success,
+ * as winmm does when it has started playing it. A NULL name stops playback,
  * which needs nothing here. Mono passes the name as UTF-8; backslashes from Windows-style paths
  * are read as slashes.
  */
@@ -11,8 +11,8 @@
 #include <stdlib.h>
 #include <string.h>
 
+#define SND_ALIAS 0x00010000
 #define SND_FILENAME 0x00020000
-#define SND_NODEFAULT 0x00000002
 
 static int read_wave(const char *name)
 {
@@ -37,10 +37,10 @@ int PlaySound(const char *pszSound, void *hmod, unsigned int fdwSound)
     (void)hmod;
     if (pszSound == NULL)
         return 1;
-    if (fdwSound & SND_FILENAME)
-        return read_wave(pszSound);
-    /* A system sound alias: winmm falls back to the default sound unless SND_NODEFAULT. */
-    return (fdwSound & SND_NODEFAULT) ? 0 : 1;
+    /* Without SND_ALIAS or SND_FILENAME winmm also takes a name that is no alias as a file. */
+    if ((fdwSound & SND_ALIAS) && !(fdwSound & SND_FILENAME))
+        return 0;
+    return read_wave(pszSound);
 }
 
 int PlaySoundA(const char *pszSound, void *hmod, unsigned int fdwSound)
