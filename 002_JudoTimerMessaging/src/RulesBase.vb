@@ -1080,6 +1080,10 @@ Public Class RulesBase
             ' nothing is defined, need to override this method in a special class for it
             Exit Select
 
+         Case Enums.ScoreLevel.clearShido
+            ' The timer's shift-click on the shido lamps: all of this player's shidos go at once.
+            playerScore.ClearShido(Me)
+
       End Select
    End Sub
 

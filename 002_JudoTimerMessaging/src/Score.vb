@@ -91,6 +91,8 @@ Imports System.Runtime.Serialization
             Else
                 ' Otherwise check TextOverrides by status name, then the short description
                 shortValue = CType(value, ShortStatus)
+                ' Statuses with no short form (the timer's and those added later) use their own text.
+                If Not [Enum].IsDefined(GetType(ShortStatus), shortValue) Then Return GetScoreDescription(value)
                 If Common.gCurrentRules?.TextOverrides IsNot Nothing AndAlso Common.gCurrentRules.TextOverrides.ContainsKey(shortValue.ToString()) Then
                     Return Common.gCurrentRules.TextOverrides(shortValue.ToString())
                 Else
