@@ -38,6 +38,12 @@ Imports System.Runtime.Serialization
         <ComponentModel.Description("Win due to Waza-Ari plus opponent getting 3 shidos")> SogoGachi
         <ComponentModel.Description("Disqualified due to previous Hansoku-Make")> DisqualifiedDueToPreviousHansokuMake
         <ComponentModel.Description("Score tied - draw")> HikiWake
+        <ComponentModel.Description("Sono-mama")> Sonomama
+        <ComponentModel.Description("Toketa")> Toketa
+        <ComponentModel.Description("Hatten")> Hatten
+        <ComponentModel.Description("Mugen")> Mugen
+        <ComponentModel.Description("Ijo")> Ijo
+        <ComponentModel.Description("Win")> Win
     End Enum
 
     <ComponentModel.TypeConverter(GetType(MyControls.ResourceEnumConverter))> Private Enum ShortStatus
@@ -85,6 +91,8 @@ Imports System.Runtime.Serialization
             Else
                 ' Otherwise check TextOverrides by status name, then the short description
                 shortValue = CType(value, ShortStatus)
+                ' Statuses with no short form (the timer's and those added later) use their own text.
+                If Not [Enum].IsDefined(GetType(ShortStatus), shortValue) Then Return GetScoreDescription(value)
                 If Common.gCurrentRules?.TextOverrides IsNot Nothing AndAlso Common.gCurrentRules.TextOverrides.ContainsKey(shortValue.ToString()) Then
                     Return Common.gCurrentRules.TextOverrides(shortValue.ToString())
                 Else
