@@ -105,20 +105,25 @@ Partial Public Class Manager
             tcpBinding.ReaderQuotas.MaxStringContentLength = 16777216
             tcpBinding.ReaderQuotas.MaxArrayLength = 16777216
             Try
-                Dim Address As String = String.Format("net.tcp://0.0.0.0:{0}", PortNumber)
+                Dim Address As String = String.Format("net.tcp://{0}:{1}", My.Settings.ServerHost, PortNumber)
                 JudoTimer.Messaging.Common.WriteLog("Trying to bind to address " & Address)
                 Dim addresses As New List(Of Uri)
                 addresses.Add(New Uri(Address))
                 mServiceHost = New ServiceHost(GetType(TournamentManagerService), addresses.ToArray)
                 mServiceHost.AddServiceEndpoint(GetType(ITournamentManager), tcpBinding, "TournamentManager")
 
-                ' Enable the ServiceDiscoveryBehavior for the service
-                Dim discoveryBehavior = New System.ServiceModel.Discovery.ServiceDiscoveryBehavior()
-                mServiceHost.Description.Behaviors.Add(discoveryBehavior)
+                ' Discovery is optional: the service opens without it, and clients fall back to the host they know.
+                Try
+                    ' Enable the ServiceDiscoveryBehavior for the service
+                    Dim discoveryBehavior = New System.ServiceModel.Discovery.ServiceDiscoveryBehavior()
+                    mServiceHost.Description.Behaviors.Add(discoveryBehavior)
 
-                ' Add UDP discovery endpoint
-                Dim udpEndpoint = New System.ServiceModel.Discovery.UdpDiscoveryEndpoint()
-                mServiceHost.AddServiceEndpoint(udpEndpoint)
+                    ' Add UDP discovery endpoint
+                    Dim udpEndpoint = New System.ServiceModel.Discovery.UdpDiscoveryEndpoint()
+                    mServiceHost.AddServiceEndpoint(udpEndpoint)
+                Catch ex As Exception
+                    JudoTimer.Messaging.Common.WriteAudit(ex)
+                End Try
                 mServiceHost.Open()
                 JudoTimer.Messaging.Common.WriteLog("Service successfully opened on " & Address)
             Catch ex As Exception

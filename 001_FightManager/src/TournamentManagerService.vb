@@ -134,7 +134,26 @@ Public Class TournamentManagerService
     End Sub
 
     Public Sub SendMessage(ByVal msg As String, ByVal TextColor As System.Drawing.Color) Implements ITournamentManager.SendMessage
-
+        If sMainForm.InvokeRequired Then
+            sMainForm.BeginInvoke(New Action(Of MessageEventArgs)(AddressOf sManager.RaiseMessageEvent), New MessageEventArgs(msg))
+        Else
+            sManager.RaiseMessageEvent(New MessageEventArgs(msg))
+        End If
+        For Each c As String In sClients.Keys
+            ThreadPool.QueueUserWorkItem(AddressOf SendMessageBackground, New Tuple(Of String, String, System.Drawing.Color)(c, msg, TextColor))
+        Next
+    End Sub
+    Private Shared Sub SendMessageBackground(ByVal obj As Object)
+        Dim args As Tuple(Of String, String, System.Drawing.Color) = obj
+        Dim cb As ITournamentManagerCallbacks = Nothing
+        Try
+            If sClients.TryGetValue(args.Item1, cb) Then
+                cb.OnMessage(args.Item2, args.Item3)
+            End If
+        Catch ex As Exception
+            JudoTimer.Messaging.Common.WriteAudit(ex)
+            RemoveClient(args.Item1)
+        End Try
     End Sub
 
 

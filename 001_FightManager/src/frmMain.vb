@@ -333,6 +333,18 @@ Public Class frmMain
         mMessagesForm.Show()
     End Sub
 
+    Private mChat As JudoTimer.Messaging.frmChat
+    ''' <summary>
+    ''' The Messenger talks through a client of this program's own service, like the timers do.
+    ''' </summary>
+    Private Sub mnuMessenger_Click(sender As Object, e As EventArgs) Handles mnuMessenger.Click
+        If mChat Is Nothing Then
+            Dim address As New System.ServiceModel.EndpointAddress(String.Format("net.tcp://{0}:{1}/TournamentManager", My.Settings.ServerHost, My.Settings.ServerPort))
+            mChat = New JudoTimer.Messaging.frmChat(Me, JudoTimer.Messaging.TournamentManagerClient.CreateInstance(JudoTimer.Messaging.TournamentManagerClient.DefaultBinding, address))
+        End If
+        mChat.Show(Me)
+    End Sub
+
     Private Sub mnuImportCompetitors_Click(sender As Object, e As EventArgs) Handles mnuImportCompetitors.Click
         ' Read CSV file
         Using dlg As New OpenFileDialog

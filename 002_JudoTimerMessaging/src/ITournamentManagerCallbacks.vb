@@ -5,6 +5,8 @@ Public Interface ITournamentManagerCallbacks
     Sub OnOnTheMatUpdated()
     <OperationContract(IsOneWay:=True)>
     Sub OnTournamentDBRowChange(ByVal e As DBRowChangeEventArgs)
+    <OperationContract(IsOneWay:=True)>
+    Sub OnMessage(ByVal msg As String, ByVal TextColor As Drawing.Color)
     ''' <summary>
     ''' Not one-way, unlike the notifications, so the server waits for the reply.
     ''' </summary>

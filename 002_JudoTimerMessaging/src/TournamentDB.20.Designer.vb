@@ -220,6 +220,7 @@ Public Class TournamentManagerClient
 
         Public Event OnTheMatChanged(sender As Object, e As EventArgs)
         Public Event TournamentDBRowChange(sender As Object, e As DBRowChangeEventArgs)
+        Public Event Message(msg As String, TextColor As Drawing.Color)
         Private mID As String
         Public Sub New(ByVal id As String)
             mID = id
@@ -230,6 +231,10 @@ Public Class TournamentManagerClient
 
         Public Sub OnTournamentDBRowChange(e As DBRowChangeEventArgs) Implements ITournamentManagerCallbacks.OnTournamentDBRowChange
             RaiseEvent TournamentDBRowChange(Me, e)
+        End Sub
+
+        Public Sub OnMessage(msg As String, TextColor As Drawing.Color) Implements ITournamentManagerCallbacks.OnMessage
+            RaiseEvent Message(msg, TextColor)
         End Sub
 
         Public Function GetID() As String Implements ITournamentManagerCallbacks.GetID
@@ -243,6 +248,7 @@ Public Class TournamentManagerClient
 
     Private mID As String
     Public Event OnTheMatChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Public Event Message(msg As String, TextColor As Drawing.Color)
 
 #Region "Constructors/Instantiation"
 
@@ -285,6 +291,9 @@ Public Class TournamentManagerClient
     End Sub
     Private Sub mCallbacks_TournamentDBRowChange(sender As Object, e As EventArgs) Handles mCallbacks.TournamentDBRowChange
         RaiseEvent DBRowChanged(Me, e)
+    End Sub
+    Private Sub mCallbacks_Message(msg As String, TextColor As Drawing.Color) Handles mCallbacks.Message
+        RaiseEvent Message(msg, TextColor)
     End Sub
     Public Sub BeginFight(id As String)
         Me.Channel.BeginFight(id)

@@ -39,6 +39,10 @@ Public Class frmChat
     End Sub
 
     Public Delegate Sub AddTextDelegate(msg As String, TextColor As Color)
+    Private Sub mClient_Message(msg As String, TextColor As Color) Handles mClient.Message
+        ' Callbacks come off the UI thread, and this window may have no handle yet; the main form has one.
+        mMainForm.BeginInvoke(New AddTextDelegate(AddressOf AddText), msg, TextColor)
+    End Sub
     Private Sub AddText(msg As String, TextColor As Color)
         ' The colour is set before appending so the new text takes it.
         rtfLog.SelectionColor = TextColor

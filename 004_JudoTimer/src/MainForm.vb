@@ -1481,6 +1481,7 @@ Public Class MainForm
         mnuNetworkConnect.Visible = False
         mnuNetworkDisconnect.Visible = True
         tmrNetwork.Stop()
+        Chat()
         If updateCurrentBatch Then
             System.Threading.ThreadPool.QueueUserWorkItem(AddressOf GetCurrentMatch)
         End If
@@ -1830,6 +1831,24 @@ Public Class MainForm
 
     Private Sub mnuNetworkGetCurrentMatch_Click(sender As Object, e As EventArgs) Handles mnuNetworkGetCurrentMatch.Click
         System.Threading.ThreadPool.QueueUserWorkItem(AddressOf GetCurrentMatch)
+    End Sub
+
+    Private mChat As frmChat
+    ''' <summary>
+    ''' Chat runs over the tournament manager connection, so each new connection gets its own
+    ''' window; it is made on connecting, so that incoming messages show it.
+    ''' </summary>
+    Private Function Chat() As frmChat
+        If mChat Is Nothing OrElse mChat.Tag IsNot Common.sClient Then
+            If mChat IsNot Nothing Then mChat.Dispose()
+            mChat = New frmChat(Me, Common.sClient)
+            mChat.Tag = Common.sClient
+        End If
+        Return mChat
+    End Function
+
+    Private Sub mnuMessenger_Click(sender As Object, e As EventArgs) Handles mnuMessenger.Click
+        Chat().Show(Me)
     End Sub
 
     Private Sub MainForm_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown

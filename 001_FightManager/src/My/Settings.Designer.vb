@@ -390,6 +390,18 @@ Namespace My
                 Me("DoubleKOOption") = value
             End Set
         End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("localhost")>  _
+        Public Property ServerHost() As String
+            Get
+                Return CType(Me("ServerHost"),String)
+            End Get
+            Set
+                Me("ServerHost") = value
+            End Set
+        End Property
     End Class
 End Namespace
 
