@@ -2,10 +2,12 @@
 ''' Sets a clock by hand: minutes and seconds for the match clock, seconds for the hold clock.
 ''' </summary>
 Public Class frmSetTime
+    Private mIsMainTimer As Boolean
 
     Public Sub New(ByVal isMainTimer As Boolean)
         ' This call is required by the designer.
         InitializeComponent()
+        mIsMainTimer = isMainTimer
 
         ' The hold clock counts only seconds.
         numMinutes.Visible = isMainTimer
@@ -20,7 +22,9 @@ Public Class frmSetTime
             Return New TimeSpan(0, CInt(numMinutes.Value), CInt(numSeconds.Value))
         End Get
         Set(value As TimeSpan)
-            If numMinutes.Visible Then
+            ' A clock that has run past its end reads below zero.
+            If value < TimeSpan.Zero Then value = TimeSpan.Zero
+            If mIsMainTimer Then
                 numMinutes.Value = Math.Min(numMinutes.Maximum, Math.Floor(CDec(value.TotalMinutes)))
                 numSeconds.Value = value.Seconds
             Else
@@ -30,6 +34,6 @@ Public Class frmSetTime
     End Property
 
     Private Sub frmSetTime_Shown(sender As Object, e As EventArgs) Handles Me.Shown
-        If numMinutes.Visible Then numMinutes.Select(0, 3) Else numSeconds.Select(0, 3)
+        If mIsMainTimer Then numMinutes.Select(0, 3) Else numSeconds.Select(0, 3)
     End Sub
 End Class
