@@ -50,6 +50,8 @@ Public Module Enums
         Sambo
         JiuJitsu_JJIF
         TomikiAkido
+        Simple
+        [Default]
     End Enum
 
 
@@ -82,6 +84,7 @@ Public Module Enums
         Ippon3
         Shido_Special
         TsukiAri
+        clearShido
     End Enum
 
 
