@@ -30,6 +30,10 @@ Public Module Enums
         Injured
         <Description("Had to leave")>
         HadToLeave
+        <Description("No show")>
+        NoShow
+        <Description("Late arrival")>
+        LateArrival
     End Enum
 
     Public Enum Eligibility
@@ -46,6 +50,8 @@ Public Module Enums
         Sambo
         JiuJitsu_JJIF
         TomikiAkido
+        Simple
+        [Default]
     End Enum
 
 
@@ -78,6 +84,7 @@ Public Module Enums
         Ippon3
         Shido_Special
         TsukiAri
+        clearShido
     End Enum
 
 
