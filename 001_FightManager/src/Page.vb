@@ -178,6 +178,8 @@ Public MustInherit Class Page
     ''' before the ToString fallback. Only Dictionary(Of String, Object) and derived types are
     ''' written as objects.
     ''' </summary>
+    <ThreadStatic> Private Shared mRowsBeingWritten As HashSet(Of Object)
+
     Protected Sub JSONify(sb As System.Text.StringBuilder, value As Object)
         If (value Is Nothing) Then
             sb.Append("null")
@@ -209,9 +211,17 @@ Public MustInherit Class Page
         ElseIf (value.GetType().IsEnum()) Then
             sb.Append(String.Format("""{0}""", JSONSanatize(Common.GetEnumDescription(value))))
         ElseIf (GetType(System.Data.DataRow).IsAssignableFrom(value.GetType())) Then
+            ' A row met again inside itself (a fight's Player1Score row leads back to the fight) is
+            ' written as null, so the accessors cannot recurse without end.
+            If mRowsBeingWritten Is Nothing Then mRowsBeingWritten = New HashSet(Of Object)
+            If Not mRowsBeingWritten.Add(value) Then
+                sb.Append("null")
+                Return
+            End If
             Dim dict As New Dictionary(Of String, Object)
             CopyRowToDictionary(value, dict)
             JSONify(sb, dict)
+            mRowsBeingWritten.Remove(value)
         ElseIf (value.GetType() Is GetType(Boolean)) Then
             ' Written in lowercase, because ToString would give "True".
             sb.Append(If(CBool(value), "true", "false"))

@@ -120,8 +120,9 @@ Public Class WebServer
                 Dim data = IO.File.ReadAllBytes(filePath)
                 ' The length is set before the body is written.
                 context.Response.ContentLength64 = data.Length
-                ostream.Write(data, 0, data.Length)
+                ' The status goes before the body too: once the body is written the headers are sent.
                 context.Response.StatusCode = 200
+                ostream.Write(data, 0, data.Length)
             End If
 
             ostream.Close()
