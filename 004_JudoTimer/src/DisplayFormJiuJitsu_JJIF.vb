@@ -24,27 +24,29 @@ Public Class DisplayFormJiuJitsu_JJIF
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-        mLeftPlayerDisp.ScorePanel = Nothing
+        mLeftPlayerDisp.ScorePanel = Panel2
         mLeftPlayerDisp.PlayerName = txtLeftPlayerName
-        mLeftPlayerDisp.ShidoLabel = Nothing
-        mLeftPlayerDisp.StatusLabel = Nothing
+        mLeftPlayerDisp.ShidoLabel = New Label
+        mLeftPlayerDisp.StatusLabel = New Label
         mLeftPlayerDisp.ledPoints = P1Total
         mLeftPlayerDisp.ledWazaAri = P1Wazari
         mLeftPlayerDisp.ledIppon = P1Ippon1
         mLeftPlayerDisp.ledIppon2 = P1Ippon2
         mLeftPlayerDisp.ledIppon3 = P1Ippon3
         mLeftPlayerDisp.ledShido = P1Shido
+        mLeftPlayerDisp.ledChui = P1Chui
 
-        mRightPlayerDisp.ScorePanel = Nothing
+        mRightPlayerDisp.ScorePanel = Panel1
         mRightPlayerDisp.PlayerName = txtRightPlayerName
-        mRightPlayerDisp.ShidoLabel = Nothing
-        mRightPlayerDisp.StatusLabel = Nothing
+        mRightPlayerDisp.ShidoLabel = New Label
+        mRightPlayerDisp.StatusLabel = New Label
         mRightPlayerDisp.ledPoints = P2Total
         mRightPlayerDisp.ledWazaAri = P2Wazari
         mRightPlayerDisp.ledIppon = P2Ippon1
         mRightPlayerDisp.ledIppon2 = P2Ippon2
         mRightPlayerDisp.ledIppon3 = P2Ippon3
         mRightPlayerDisp.ledShido = P2Shido
+        mRightPlayerDisp.ledChui = P2Chui
 
         mHelper = New DisplayFormHelper(Me, _
                                         Me.ImageList1, Me.ImageList2, _

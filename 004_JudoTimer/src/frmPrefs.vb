@@ -377,7 +377,8 @@ Public Class frmPrefs
         ' This refreshes the port error before the error texts are checked.
         ValidateHostPort()
         Dim bRet As Boolean = True
-        For Each ctl As Control In tabTimers.Controls
+        ' A copy is walked, since Mono's ErrorProvider adds its icon windows to this collection.
+        For Each ctl As Control In tabTimers.Controls.Cast(Of Control).ToArray()
             If Not String.IsNullOrEmpty(ErrorProvider1.GetError(ctl)) Then
                 If bJumpToFirstError Then
                     btnLogo.PerformClick()
