@@ -44,6 +44,9 @@ Imports System.Runtime.Serialization
         <ComponentModel.Description("Mugen")> Mugen
         <ComponentModel.Description("Ijo")> Ijo
         <ComponentModel.Description("Win")> Win
+        <ComponentModel.Description("Competitor cancelled; remaining matches forfeited")> CancelFight
+        <ComponentModel.Description("Competitor did not show up")> NoShow
+        <ComponentModel.Description("Decision reversed")> Reversed
     End Enum
 
     <ComponentModel.TypeConverter(GetType(MyControls.ResourceEnumConverter))> Private Enum ShortStatus
