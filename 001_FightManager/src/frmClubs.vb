@@ -17,6 +17,7 @@ Public Class frmClubs
     End Sub
 
     Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
+        UpdateRecord()
         Me.Close()
     End Sub
 
@@ -106,11 +107,20 @@ Public Class frmClubs
     End Sub
 
     Private Sub btnAddClub_Click(sender As Object, e As EventArgs) Handles btnAddClub.Click
-
+        Using frm As New frmClubData(Nothing)
+            If frm.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
+            Dim lvi As New ListViewItem(frm.ClubRow.Club)
+            lvi.Tag = frm.ClubRow
+            Me.lvwClubs.Items.Add(lvi).Selected = True
+        End Using
     End Sub
 
     Private Sub btnDeleteClub_Click(sender As Object, e As EventArgs) Handles btnDeleteClub.Click
-
+        If Me.lvwClubs.SelectedItems.Count = 0 Then Exit Sub
+        mCurClub = Nothing
+        CType(Me.lvwClubs.SelectedItems(0).Tag, TournamentDB.ClubDataRow).Delete()
+        Me.lvwClubs.SelectedItems(0).Remove()
+        ClearControls()
     End Sub
 
 End Class

@@ -678,9 +678,6 @@ Partial Class frmEditCompetitor
         'MenuStrip1
         '
         resources.ApplyResources(Me.MenuStrip1, "MenuStrip1")
-        Me.ErrorProvider1.SetError(Me.MenuStrip1, resources.GetString("MenuStrip1.Error"))
-        Me.ErrorProvider1.SetIconAlignment(Me.MenuStrip1, CType(resources.GetObject("MenuStrip1.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.ErrorProvider1.SetIconPadding(Me.MenuStrip1, CType(resources.GetObject("MenuStrip1.IconPadding"), Integer))
         Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileToolStripMenuItem})
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.RenderMode = System.Windows.Forms.ToolStripRenderMode.System

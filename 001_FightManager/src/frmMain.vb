@@ -317,6 +317,16 @@ Public Class frmMain
     End Sub
 
     Private Sub mnuClubs_Click(sender As Object, e As EventArgs) Handles mnuClubs.Click
+        Dim frm As New frmClubs
+        frm.ShowDialog(Me)
+    End Sub
+
+    Private Sub mnuAccidentReport_Click(sender As Object, e As EventArgs) Handles mnuAccidentReport.Click
+        mFrmMatches.mnuInjuryReport.PerformClick()
+    End Sub
+
+    Private Sub btnShowBracket_Click(sender As Object, e As EventArgs) Handles btnShowBracket.Click
+        mFrmCompetitors.btnShowBracket.PerformClick()
     End Sub
 
     Private Sub mnuRules_Click(sender As Object, e As EventArgs) Handles mnuRules.Click

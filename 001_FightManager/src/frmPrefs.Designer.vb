@@ -209,9 +209,6 @@ Partial Class frmPrefs
         Me.tabDisplay.Controls.Add(Me.Label3)
         Me.tabDisplay.Controls.Add(Me.GroupBox4)
         Me.tabDisplay.Controls.Add(Me.GroupBox1)
-        Me.ErrorProvider1.SetError(Me.tabDisplay, resources.GetString("tabDisplay.Error"))
-        Me.ErrorProvider1.SetIconAlignment(Me.tabDisplay, CType(resources.GetObject("tabDisplay.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.ErrorProvider1.SetIconPadding(Me.tabDisplay, CType(resources.GetObject("tabDisplay.IconPadding"), Integer))
         Me.tabDisplay.Name = "tabDisplay"
         Me.ToolTip1.SetToolTip(Me.tabDisplay, resources.GetString("tabDisplay.ToolTip"))
         Me.tabDisplay.UseVisualStyleBackColor = True
@@ -529,9 +526,6 @@ Partial Class frmPrefs
         Me.tabNetwork.Controls.Add(Me.txtNumMats)
         Me.tabNetwork.Controls.Add(Me.Label2)
         Me.tabNetwork.Controls.Add(Me.txtServerPort)
-        Me.ErrorProvider1.SetError(Me.tabNetwork, resources.GetString("tabNetwork.Error"))
-        Me.ErrorProvider1.SetIconAlignment(Me.tabNetwork, CType(resources.GetObject("tabNetwork.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.ErrorProvider1.SetIconPadding(Me.tabNetwork, CType(resources.GetObject("tabNetwork.IconPadding"), Integer))
         Me.tabNetwork.Name = "tabNetwork"
         Me.ToolTip1.SetToolTip(Me.tabNetwork, resources.GetString("tabNetwork.ToolTip"))
         Me.tabNetwork.UseVisualStyleBackColor = True
@@ -561,9 +555,6 @@ Partial Class frmPrefs
         '
         resources.ApplyResources(Me.tabRules, "tabRules")
         Me.tabRules.Controls.Add(Me.PnlRulesEditor1)
-        Me.ErrorProvider1.SetError(Me.tabRules, resources.GetString("tabRules.Error"))
-        Me.ErrorProvider1.SetIconAlignment(Me.tabRules, CType(resources.GetObject("tabRules.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.ErrorProvider1.SetIconPadding(Me.tabRules, CType(resources.GetObject("tabRules.IconPadding"), Integer))
         Me.tabRules.Name = "tabRules"
         Me.ToolTip1.SetToolTip(Me.tabRules, resources.GetString("tabRules.ToolTip"))
         Me.tabRules.UseVisualStyleBackColor = True
@@ -584,9 +575,6 @@ Partial Class frmPrefs
         resources.ApplyResources(Me.tabAllSettings, "tabAllSettings")
         Me.tabAllSettings.Controls.Add(Me.Label1)
         Me.tabAllSettings.Controls.Add(Me.txtMinTimeBetweenMatches)
-        Me.ErrorProvider1.SetError(Me.tabAllSettings, resources.GetString("tabAllSettings.Error"))
-        Me.ErrorProvider1.SetIconAlignment(Me.tabAllSettings, CType(resources.GetObject("tabAllSettings.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.ErrorProvider1.SetIconPadding(Me.tabAllSettings, CType(resources.GetObject("tabAllSettings.IconPadding"), Integer))
         Me.tabAllSettings.Name = "tabAllSettings"
         Me.ToolTip1.SetToolTip(Me.tabAllSettings, resources.GetString("tabAllSettings.ToolTip"))
         Me.tabAllSettings.UseVisualStyleBackColor = True

@@ -133,9 +133,6 @@ Partial Class frmSetupTeamVsTeam
         Me.tabSelectTeams.Controls.Add(Me.cboTeamB)
         Me.tabSelectTeams.Controls.Add(Me.cboTeamA)
         Me.tabSelectTeams.Controls.Add(Me.Label2)
-        Me.ErrorProvider1.SetError(Me.tabSelectTeams, resources.GetString("tabSelectTeams.Error"))
-        Me.ErrorProvider1.SetIconAlignment(Me.tabSelectTeams, CType(resources.GetObject("tabSelectTeams.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.ErrorProvider1.SetIconPadding(Me.tabSelectTeams, CType(resources.GetObject("tabSelectTeams.IconPadding"), Integer))
         Me.tabSelectTeams.Name = "tabSelectTeams"
         Me.ToolTip1.SetToolTip(Me.tabSelectTeams, resources.GetString("tabSelectTeams.ToolTip"))
         Me.tabSelectTeams.UseVisualStyleBackColor = True
@@ -184,9 +181,6 @@ Partial Class frmSetupTeamVsTeam
         '
         resources.ApplyResources(Me.tabSelectCompetitors, "tabSelectCompetitors")
         Me.tabSelectCompetitors.Controls.Add(Me.TableLayoutPanel1)
-        Me.ErrorProvider1.SetError(Me.tabSelectCompetitors, resources.GetString("tabSelectCompetitors.Error"))
-        Me.ErrorProvider1.SetIconAlignment(Me.tabSelectCompetitors, CType(resources.GetObject("tabSelectCompetitors.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.ErrorProvider1.SetIconPadding(Me.tabSelectCompetitors, CType(resources.GetObject("tabSelectCompetitors.IconPadding"), Integer))
         Me.tabSelectCompetitors.Name = "tabSelectCompetitors"
         Me.ToolTip1.SetToolTip(Me.tabSelectCompetitors, resources.GetString("tabSelectCompetitors.ToolTip"))
         Me.tabSelectCompetitors.UseVisualStyleBackColor = True
@@ -451,9 +445,6 @@ Partial Class frmSetupTeamVsTeam
         Me.tabSelectMatches.Controls.Add(Me.txtTeamAPoints)
         Me.tabSelectMatches.Controls.Add(Me.txtTeamAWins)
         Me.tabSelectMatches.Controls.Add(Me.dgvMatches)
-        Me.ErrorProvider1.SetError(Me.tabSelectMatches, resources.GetString("tabSelectMatches.Error"))
-        Me.ErrorProvider1.SetIconAlignment(Me.tabSelectMatches, CType(resources.GetObject("tabSelectMatches.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.ErrorProvider1.SetIconPadding(Me.tabSelectMatches, CType(resources.GetObject("tabSelectMatches.IconPadding"), Integer))
         Me.tabSelectMatches.Name = "tabSelectMatches"
         Me.ToolTip1.SetToolTip(Me.tabSelectMatches, resources.GetString("tabSelectMatches.ToolTip"))
         Me.tabSelectMatches.UseVisualStyleBackColor = True

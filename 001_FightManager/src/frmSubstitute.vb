@@ -94,7 +94,8 @@ Public Class frmSubstitute
     End Sub
 
     Private Sub cboCompetitor_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboCompetitor.SelectedIndexChanged
-        ' set the validation messages
+        ' set the validation messages; the designer's binding to the whole table shows DataRowViews until Load replaces it
+        If TypeOf cboCompetitor.SelectedItem IsNot TournamentDB.CompetitorRow Then Exit Sub
         Dim comp = CType(cboCompetitor.SelectedItem, TournamentDB.CompetitorRow)
         ' An empty message clears the error icon.
         ErrorProvider1.SetError(cboCompetitor, mDiv.GetEligabilityMessage(comp))
