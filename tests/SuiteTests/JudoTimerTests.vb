@@ -26,8 +26,23 @@ Public Class JudoTimerTests
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
             If f IsNot frm AndAlso f.Owner Is frm Then f.Dispose()
         Next
+        ' The window stops listening to the settings and rules; the settings go back to what is stored.
+        Dim handler As [Delegate] = [Delegate].CreateDelegate(GetType(ComponentModel.PropertyChangedEventHandler), frm,
+            GetType(MainForm).GetMethod("OnSettingsChanged", BindingFlags.NonPublic Or BindingFlags.Instance))
+        RemoveHandler Settings.PropertyChanged, CType(handler, ComponentModel.PropertyChangedEventHandler)
+        GetType(MainForm).GetProperty("mRules", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(frm, Nothing)
         frm.Dispose()
+        Settings.Reload()
     End Sub
+
+    ''' <summary>
+    ''' The timer's own settings (My.Settings in the program).
+    ''' </summary>
+    Private Shared ReadOnly Property Settings As Configuration.ApplicationSettingsBase
+        Get
+            Return CType(GetType(MainForm).Assembly.GetType("JudoTimer.My.MySettings").GetProperty("Default").GetValue(Nothing), Configuration.ApplicationSettingsBase)
+        End Get
+    End Property
 
 #Region "Helpers"
     ''' <summary>
@@ -176,6 +191,308 @@ Public Class JudoTimerTests
         Assert.True(CBool(Field("mbMatchOver")))
         Assert.NotNull(OpenForm("frmTieMatch"))
         Assert.True(CType(Field("btnNextMatch"), Button).Enabled)
+    End Sub
+
+    ''' <summary>
+    ''' A hold started for the left player (NumPad4) while the clock runs gives ippon at the rules'
+    ''' ippon time, which ends the match and stops the clock.
+    ''' </summary>
+    <Fact> Public Sub OsaekomiHeldToIpponTimeAwardsIppon()
+        UseRules(Of RulesJudoIJFMens)()
+        Key(Keys.Enter)
+        Key(Keys.NumPad4)
+        Assert.True(HoldTimer.IsRunning)
+        Assert.True(frm.mScore(1).Osaekomi)
+        Assert.Same(Board.Helper(1).OsaekomiImageNormal, Board.Helper(1).OsaekomiPointer.Image)
+        HoldTimer.Value = RulesBase.GetInstance(Of RulesJudoIJFMens)().OsaekomiIpponTime
+        WaitFor(Function() frm.mScore(1).Ippon = 1 AndAlso Not MainTimer.IsRunning)
+        Assert.Equal(1, frm.mScore(1).Ippon)
+        Assert.Equal("1", Ctl("ledLeftIppon").Text)
+        Assert.False(MainTimer.IsRunning)
+        Assert.False(HoldTimer.IsRunning)
+    End Sub
+
+    ''' <summary>
+    ''' A hold started with NumPad0 has no holder until the right player's arrow is clicked; toketa
+    ''' (NumPad0 again) at waza-ari time shows what the hold earned, and the Decimal key clears the
+    ''' hold clock.
+    ''' </summary>
+    <Fact> Public Sub OsaekomiHolderIsChosenAndToketaShowsTheScore()
+        UseRules(Of RulesJudoIJFMens)()
+        Key(Keys.Enter)
+        Key(Keys.NumPad0)
+        Assert.True(HoldTimer.IsRunning)
+        Assert.False(frm.mScore(1).Osaekomi Or frm.mScore(2).Osaekomi)
+        Click(Ctl("lblRightOsaekomiPointer"))
+        Assert.True(frm.mScore(2).Osaekomi)
+        HoldTimer.Value = RulesBase.GetInstance(Of RulesJudoIJFMens)().OsaekomiWazaAriTime
+        Key(Keys.NumPad0)
+        Assert.False(HoldTimer.IsRunning)
+        Assert.Equal("Waza-ari", frm.mScore(2).StatusText)
+        Assert.Equal("Waza-ari", Ctl("lblRightStatus").Text)
+        Key(Keys.Decimal)
+        Assert.Equal("", Board.Helper.OsaekomiTime)
+    End Sub
+
+    ''' <summary>
+    ''' A hold that reaches ippon time with no holder asks who held, and the ippon goes to the
+    ''' player chosen.
+    ''' </summary>
+    <Fact> Public Sub UnawardedOsaekomiGivesIpponToTheChosenPlayer()
+        UseRules(Of RulesJudoIJFMens)()
+        Key(Keys.Enter)
+        Key(Keys.NumPad0)
+        WhenShown("frmUnawardedOsaekomi", Sub(dlg)
+                                              CType(dlg.Controls.Find("btnPlayer2", True)(0), RadioButton).PerformClick()
+                                              CType(dlg.Controls.Find("btnOK", True)(0), Button).PerformClick()
+                                          End Sub)
+        HoldTimer.Value = RulesBase.GetInstance(Of RulesJudoIJFMens)().OsaekomiIpponTime
+        WaitFor(Function() frm.mScore(2).Ippon = 1)
+        Assert.Equal(1, frm.mScore(2).Ippon)
+        Assert.Equal(0, frm.mScore(1).Ippon)
+        Assert.False(MainTimer.IsRunning)
+        Assert.Null(OpenForm("frmTieMatch"))
+    End Sub
+
+    ''' <summary>
+    ''' Left clicks on a waza-ari digit add, a right click takes one back; a second waza-ari is
+    ''' awasete ippon.
+    ''' </summary>
+    <Fact> Public Sub ScoresByClickReachAwaseteIppon()
+        UseRules(Of RulesJudoIJFMens)()
+        Click(Ctl("ledLeftWazaAri"))
+        Click(Ctl("ledLeftWazaAri"))
+        Assert.Equal("2", Ctl("ledLeftWazaAri").Text)
+        Assert.Equal("Waza-ari awasete ippon", Ctl("lblLeftStatus").Text)
+        Click(Ctl("ledLeftWazaAri"), MouseButtons.Right)
+        Assert.Equal(1, frm.mScore(1).WazaAri)
+        Click(Ctl("ledRightYuko"))
+        Assert.Equal("1", Ctl("ledRightYuko").Text)
+    End Sub
+
+    ''' <summary>
+    ''' The shido key (K for the right player) lights one shido lamp a press; the rules' count of
+    ''' shidos is hansoku-make, which the opponent wins.
+    ''' </summary>
+    <Fact> Public Sub ShidosByKeyEndInHansokuMake()
+        UseRules(Of RulesJudoIJFMens)()
+        Key(Keys.K)
+        Assert.Equal(1, frm.mScore(2).Shido)
+        Assert.NotEqual(CType(Ctl("lblRightShido1"), Label).ImageIndex, CType(Ctl("lblRightShido2"), Label).ImageIndex)
+        For i As Integer = 2 To RulesBase.GetInstance(Of RulesJudoIJFMens)().NumberOfShidosForHansakuMake
+            Key(Keys.K)
+        Next
+        Assert.Equal(Score.eStatus.HansokuMake4Shidos, frm.mScore(2).Status)
+        Assert.Equal(Score.eStatus.HansokuGachi, frm.mScore(1).Status)
+    End Sub
+
+    ''' <summary>
+    ''' Under rules where ippon stops the clock, the ippon key stops a running clock.
+    ''' </summary>
+    <Fact> Public Sub IpponByKeyStopsTheClock()
+        UseRules(Of RulesJudoIJFMens)()
+        Dim rules As New RulesMetaData(RulesBase.GetInstance(Of RulesJudoIJFMens)())
+        rules.Scores09_IpponStopsClock = True
+        Try
+            Key(Keys.Enter)
+            Key(Keys.D7)
+            Assert.Equal(1, frm.mScore(2).Ippon)
+            Assert.False(MainTimer.IsRunning)
+        Finally
+            rules.Scores09_IpponStopsClock = False
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The point buttons of the jiu-jitsu board add their number of points, and win by submission
+    ''' gives the ippon.
+    ''' </summary>
+    <Fact> Public Sub ScoresByButtonOnTheJiuJitsuBoard()
+        UseRules(Of RulesJiuJitsuBJJ)()
+        Assert.IsType(Of DisplayFormJiuJitsu)(Board)
+        Click(Ctl("btnLeft3Point"))
+        Assert.Equal(3, frm.mScore(1).Points)
+        Assert.Equal("3", Ctl("ledLeftPoints").Text.Trim())
+        Click(Ctl("btnRightWinBySubmission"))
+        Assert.Equal(1, frm.mScore(2).Ippon)
+    End Sub
+
+    ''' <summary>
+    ''' Choosing hansoku for the left player in the status box gives the right player ijo, and both
+    ''' show on the board.
+    ''' </summary>
+    <Fact> Public Sub PlayerStatusHansokuGivesTheOpponentIjo()
+        Dim left As ComboBox = CType(Field("cboLeftPlayerStatus"), ComboBox)
+        Dim right As ComboBox = CType(Field("cboRightPlayerStatus"), ComboBox)
+        left.SelectedItem = left.Items.Cast(Of MainForm.ScoreStatusItem).First(Function(it) it.Status = Score.eStatus.HansokuMake4Shidos)
+        Assert.Equal(Score.eStatus.HansokuMake4Shidos, frm.mScore(1).Status)
+        Assert.Equal(Score.eStatus.Ijo, frm.mScore(2).Status)
+        Assert.Equal(Score.eStatus.Ijo, CType(right.SelectedItem, MainForm.ScoreStatusItem).Status)
+        Assert.Equal(frm.mScore(2).StatusText, Ctl("lblRightStatus").Text)
+    End Sub
+
+    ''' <summary>
+    ''' Ends the match by letting a short clock run out with the score tied, and answers the tie
+    ''' dialog with the given choice.
+    ''' </summary>
+    Private Sub EndTiedMatch(choice As String)
+        MainTimer.Length = TimeSpan.FromMilliseconds(200)
+        MainTimer.Reset()
+        Key(Keys.Enter)
+        WaitFor(Function() OpenForm("frmTieMatch") IsNot Nothing)
+        Dim tie As Form = OpenForm("frmTieMatch")
+        Check(tie, choice)
+        CType(tie.Controls.Find("btnOK", True)(0), Button).PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>
+    ''' A tie at the end of time goes to golden score (the rules' tie-break time on a gold board),
+    ''' to a winner, to a draw or to the next round, as chosen in the tie dialog.
+    ''' </summary>
+    <Theory>
+    <InlineData("btnGoldenScore")>
+    <InlineData("btnPlayer1Wins")>
+    <InlineData("btnDraw")>
+    <InlineData("btnNextRound")>
+    Public Sub TieMatchIsResolvedAsChosen(choice As String)
+        UseRules(Of RulesJudoIJFMens)()
+        Dim rules As New RulesMetaData(RulesBase.GetInstance(Of RulesJudoIJFMens)())
+        rules.Misc07_NumberOfRounds = If(choice = "btnNextRound", 2, 1)
+        Try
+            EndTiedMatch(choice)
+            Select Case choice
+                Case "btnGoldenScore"
+                    Assert.True(CBool(Field("mbGoldenScoreRound")))
+                    Assert.Equal("3:00", Board.Helper.MatchTime)
+                    Dim boardForm As Form = CType(Board, Form)
+                    boardForm.Refresh()
+                    Dim centre As Color = CType(boardForm.BackgroundImage, Bitmap).GetPixel(boardForm.Width \ 2, boardForm.Height - 5)
+                    Assert.True(centre.R > 100 AndAlso centre.G > 80, "gold background")
+                Case "btnPlayer1Wins"
+                    Assert.Equal(Score.eStatus.Win, frm.mScore(1).Status)
+                Case "btnDraw"
+                    Assert.Equal(Score.eStatus.HikiWake, frm.mScore(1).Status)
+                    Assert.Equal(Score.eStatus.HikiWake, frm.mScore(2).Status)
+                Case "btnNextRound"
+                    Assert.Equal(2, Board.Helper.Round)
+                    Assert.Equal("5:00", Board.Helper.MatchTime)
+            End Select
+        Finally
+            rules.Misc07_NumberOfRounds = 1
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Next Match after a decided match clears the scores, statuses and clock for the next one.
+    ''' </summary>
+    <Fact> Public Sub NextMatchClearsTheBoard()
+        UseRules(Of RulesJudoIJFMens)()
+        Key(Keys.D1)
+        Key(Keys.S)
+        Assert.Equal("1", Ctl("ledLeftIppon").Text)
+        CType(Field("btnNextMatch"), Button).PerformClick()
+        Assert.Equal(0, frm.mScore(1).Ippon)
+        Assert.Equal(0, frm.mScore(1).Shido)
+        Assert.Equal(" ", Ctl("ledLeftIppon").Text)
+        Assert.Equal("5:00", Board.Helper.MatchTime)
+    End Sub
+
+    ''' <summary>
+    ''' The Rules menu lists the rule sets by family; picking one changes the rules, the board and
+    ''' the clock, and is remembered in the settings.
+    ''' </summary>
+    <Fact> Public Sub RulesAreChosenFromTheMenu()
+        Dim mnuPresets As ToolStripMenuItem = CType(Field("mnuPresets"), ToolStripMenuItem)
+        Run("mnuPresets_DropDownOpening", mnuPresets, EventArgs.Empty)
+        Dim all As IEnumerable(Of ToolStripMenuItem) = CType(Field("mnuRules"), ToolStripMenuItem).DropDownItems.OfType(Of ToolStripMenuItem)
+        all = all.Concat(all.SelectMany(Function(m) m.DropDownItems.OfType(Of ToolStripMenuItem)))
+        Dim sambo As ToolStripMenuItem = all.First(Function(m) TypeOf m.Tag Is RulesSambo)
+        sambo.PerformClick()
+        Assert.IsType(Of DisplayFormSambo)(Board)
+        Assert.Equal(RulesBase.GetInstance(Of RulesSambo)().Name, Settings("Score_Rules"))
+        Assert.Equal(RulesBase.GetInstance(Of RulesSambo)().MatchTime, MainTimer.Value)
+    End Sub
+
+    ''' <summary>
+    ''' The match time and osaekomi presets change the rules in use; the clock shows the new time
+    ''' and the menus tick the chosen preset.
+    ''' </summary>
+    <Fact> Public Sub PresetsSetMatchAndOsaekomiTimes()
+        UseRules(Of RulesJudoIJFMens)()
+        Dim rules As RulesBase = RulesBase.GetInstance(Of RulesJudoIJFMens)()
+        Dim times() As TimeSpan = {rules.MatchTime, rules.OsaekomiYukoTime, rules.OsaekomiWazaAriTime, rules.OsaekomiIpponTime}
+        Try
+            Dim item3 As ToolStripMenuItem = CType(Field("mnuPresetMatchTimes"), ToolStripMenuItem).DropDownItems.OfType(Of ToolStripMenuItem).First(Function(m) CStr(m.Tag) = "3:00")
+            item3.PerformClick()
+            Assert.Equal("3:00", Board.Helper.MatchTime)
+            Dim hold As ToolStripMenuItem = CType(Field("mnuOsaekomi_10_20"), ToolStripMenuItem)
+            hold.PerformClick()
+            Assert.Equal(TimeSpan.FromSeconds(CInt(CStr(hold.Tag).Split("/"c)(2))), rules.OsaekomiIpponTime)
+            Run("mnuPresets_DropDownOpening", Field("mnuPresets"), EventArgs.Empty)
+            Assert.True(item3.Checked)
+            Assert.True(hold.Checked)
+        Finally
+            rules.MatchTime = times(0)
+            rules.OsaekomiYukoTime = times(1)
+            rules.OsaekomiWazaAriTime = times(2)
+            rules.OsaekomiIpponTime = times(3)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Restrictions offered by the rules show as a banner on the board: "No chokes or arm locks".
+    ''' </summary>
+    <Fact> Public Sub RestrictionsShowOnTheBoard()
+        UseRules(Of RulesJiuJitsuBJJ)()
+        Dim chokes As ToolStripMenuItem = CType(Field("NoChokesToolStripMenuItem"), ToolStripMenuItem)
+        Assert.True(chokes.Visible OrElse Not chokes.Owner.Visible)
+        chokes.Checked = True
+        CType(Field("NoArmLocksToolStripMenuItem"), ToolStripMenuItem).Checked = True
+        Assert.Equal("No chokes or arm locks", Board.Helper.RestrictionsText.ToLowerInvariant().Replace("no ", "No "))
+    End Sub
+
+    ''' <summary>
+    ''' Each layout a rule set names gets its own scoreboard.
+    ''' </summary>
+    <Theory>
+    <InlineData(Enums.ScoreSystem.Judo, GetType(DisplayFormJudo))>
+    <InlineData(Enums.ScoreSystem.JiuJitsu, GetType(DisplayFormJiuJitsu))>
+    <InlineData(Enums.ScoreSystem.FreeStyleJudo, GetType(DisplayFormFreestyleJudo))>
+    <InlineData(Enums.ScoreSystem.Sambo, GetType(DisplayFormSambo))>
+    <InlineData(Enums.ScoreSystem.TomikiAkido, GetType(DisplayFormAkido))>
+    <InlineData(Enums.ScoreSystem.JiuJitsu_JJIF, GetType(DisplayFormJiuJitsu_JJIF))>
+    Public Sub EachLayoutGetsItsScoreboard(layout As Enums.ScoreSystem, board As Type)
+        Dim rules As RulesBase = RulesBase.GetInstance(Of RulesJudoAAU2010)()
+        Dim old As Enums.ScoreSystem = rules.Layout
+        rules.Layout = layout
+        Try
+            Run("SetRules", rules.Name)
+            Application.DoEvents()
+            Dim shown As Form = Assert.Single(frm.MdiChildren)
+            Assert.IsType(board, shown)
+            Assert.True(shown.Visible)
+            Key(Keys.D7)
+            Assert.Equal("Player 2", shown.Controls.Find("txtRightPlayerName", True)(0).Text)
+        Finally
+            rules.Layout = old
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A name typed on the board is the player's name, on the second display too; while typing,
+    ''' the shortcut keys do not score.
+    ''' </summary>
+    <Fact> Public Sub PlayerNamesAreTypedOnTheBoard()
+        Dim name As TextBox = CType(Ctl("txtLeftPlayerName"), TextBox)
+        name.Focus()
+        Application.DoEvents()
+        name.Text = "Kano"
+        Key(Keys.D1)
+        Assert.Equal("Kano", frm.mScore(1).Name)
+        Assert.Equal(0, frm.mScore(1).Ippon)
+        Dim second As IDisplayForm = CType(Field("mSecondDisp"), IDisplayForm)
+        Assert.Equal("Kano", second.Helper.PlayerName(1))
     End Sub
 
 End Class
