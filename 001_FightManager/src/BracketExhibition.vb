@@ -25,6 +25,10 @@ Public Class BracketExhibition
         End Get
     End Property
 
+    Protected Overrides Function NumberOfByeSlots(ByVal NumPlayers As Integer) As Integer
+        Return 0
+    End Function
+
     Protected Overrides Sub v_GenerateBracket(ByVal players As System.Collections.Generic.List(Of String))
         For ix As Integer = 1 To players.Count - 1
             Dim Fight As TournamentDB.FightRow = sManager.NewFight(mDiv.ID)

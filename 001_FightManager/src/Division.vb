@@ -952,8 +952,8 @@ Public Class Division
         ElseIf mPlayerIDs.Count > 1 Or mRow.BracketType = eBracketType.DoublePool Then
             ' With exactly two players, type 3 becomes single elimination. With more than two,
             ' single elimination becomes round robin. The requested type is left as it was.
-            If mPlayerIDs.Count = 2 And Me.BracketType = CType(3, eBracketType) Then mRow.BracketType = eBracketType.SingleElimination
-            If mPlayerIDs.Count > 2 And Me.BracketType = eBracketType.SingleElimination Then mRow.BracketType = eBracketType.RoundRobin
+            If mPlayerIDs.Count = 2 And Me.BracketType = CType(3, eBracketType) Then mRow.BracketType = eBracketType.Best2OutOf3
+            If mPlayerIDs.Count > 2 And Me.BracketType = eBracketType.Best2OutOf3 Then mRow.BracketType = eBracketType.RoundRobin
             mBracket = BracketBase.AllocBracket(Me.BracketType, Me)
             For Each f As TournamentDB.FightRow In iFights
                 If Not f.IsOrderWithinTournamentNull Then orderNums.Add(f.OrderWithinTournament)
