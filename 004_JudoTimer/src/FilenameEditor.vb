@@ -14,7 +14,7 @@ Public Class FilenameEditor
         Dim wavFile As New OpenFileDialog
 
         ' Only properties named Sound... are limited to wav files; any other name lists all files.
-        If context.PropertyDescriptor.Name.StartsWith("Sound") Then wavFile.Filter = My.Resources.Sound_Files & " (*.wav)|*.WAV"
+        If context.PropertyDescriptor.Name.StartsWith("Sound") Then wavFile.Filter = My.Resources.Sound_Files & " (*.wav)|*.wav;*.WAV"
 
         wavFile.FileName = CStr(value)
         If wavFile.ShowDialog = DialogResult.OK Then

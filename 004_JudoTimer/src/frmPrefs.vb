@@ -330,7 +330,7 @@ Public Class frmPrefs
         If lvwSounds.SelectedItems.Count = 0 Then Return
         Dim ofd As New OpenFileDialog
 
-        ofd.Filter = My.Resources.Sound_Files & " (*.wav)|*.WAV"
+        ofd.Filter = My.Resources.Sound_Files & " (*.wav)|*.wav;*.WAV"
         ofd.FileName = txtBuzzerFileName.Text
         If ofd.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
             txtBuzzerFileName.Text = ofd.FileName
@@ -508,6 +508,8 @@ Public Class frmPrefs
         ' row refreshes its shown value.
         grdKeyBindings.SelectedGridItem.PropertyDescriptor.SetValue(grdKeyBindings.SelectedObject, mPreviewKey)
         grdKeyBindings.SelectedGridItem.Select()
+        ' Mono's grid shows the new value only once it is refreshed.
+        grdKeyBindings.Refresh()
     End Sub
 
     Private Sub grdKeyBindings_SelectedGridItemChanged(sender As Object, e As SelectedGridItemChangedEventArgs) Handles grdKeyBindings.SelectedGridItemChanged

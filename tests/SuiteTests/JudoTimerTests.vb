@@ -495,4 +495,112 @@ Public Class JudoTimerTests
         Assert.Equal("Kano", second.Helper.PlayerName(1))
     End Sub
 
+    ''' <summary>
+    ''' Second Display opens the size and position window over the second board: a width typed
+    ''' there keeps the 4:3 aspect, Apply shows the board, the margins shift its layout and Close
+    ''' hides it again.
+    ''' </summary>
+    <Fact> Public Sub SecondDisplayOpensSizesAndCloses()
+        Settings("Display_2ndDispAspect") = "4:3"
+        Menu("mnuOpen2ndDisplay")
+        Dim sizePos As Form = OpenForm("frmWindowSizePos")
+        Dim second As Form = CType(Field("mSecondDisp"), Form)
+        CType(sizePos.Controls.Find("numWidth", True)(0), NumericUpDown).Value = 640
+        Assert.Equal(480, CInt(CType(sizePos.Controls.Find("numHeight", True)(0), NumericUpDown).Value))
+        CType(sizePos.Controls.Find("btnApply", True)(0), Button).PerformClick()
+        Application.DoEvents()
+        Assert.True(second.Visible)
+        Assert.Equal(New Size(640, 480), second.Size)
+        Dim clock As Control = second.Controls.Find("ledMatchTime", True)(0)
+        Dim top As Integer = clock.Top
+        Settings("Display_2ndDispMargin_Top") = 60
+        Assert.True(clock.Top > top)
+        Menu("mnuClose2ndDisplay")
+        Assert.False(second.Visible)
+    End Sub
+
+    ''' <summary>
+    ''' Preferences take effect at once: a player colour recolours the board, a key assigned to a
+    ''' task does it, a chosen logo shows, and the sounds play from the chosen or shipped files.
+    ''' </summary>
+    <Fact> Public Sub PreferencesAreApplied()
+        UseRules(Of RulesJudoIJFMens)()
+        Settings("Color_Player1") = Color.DarkRed
+        Assert.Equal(Color.DarkRed, Board.Helper(1).BackgroundColor)
+        Settings("Keyboard_Player1WazaAriUp") = Keys.F9
+        Key(Keys.F9)
+        Assert.Equal(1, frm.mScore(1).WazaAri)
+        Dim logo As String = IO.Path.Combine(IO.Path.GetTempPath(), "jt-logo.png")
+        Using bmp As New Bitmap(8, 8)
+            bmp.Save(logo, Imaging.ImageFormat.Png)
+        End Using
+        Settings("LogoFile") = logo
+        Assert.NotNull(Board.Helper.Logo)
+        Dim buzzer As String = SettingsMetaData.GetSoundFileName(JudoTimer.Common.SoundID.EndOfMatch)
+        Assert.True(IO.File.Exists(buzzer))
+        Settings("Sound_OsaekomiWazaAri") = buzzer
+        Assert.Equal(buzzer, SettingsMetaData.GetSoundFileName(JudoTimer.Common.SoundID.OsaekomiWazaAri))
+        Assert.True(JudoTimer.Common.PlaySound(buzzer, IntPtr.Zero, &H20001))
+    End Sub
+
+    ''' <summary>
+    ''' The keys captured in the preferences are shown with their modifiers.
+    ''' </summary>
+    <Fact> Public Sub PreferencesCaptureAKey()
+        Using prefs As New frmPrefs()
+            Dim box As TextBox = CType(prefs.Controls.Find("txtKeyPreview", True)(0), TextBox)
+            Dim e As New KeyEventArgs(Keys.F9 Or Keys.Control)
+            GetType(frmPrefs).GetMethod("txtKeyPreview_KeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(prefs, {box, e})
+            Assert.True(e.SuppressKeyPress)
+            Assert.StartsWith((Keys.F9 Or Keys.Control).ToString(), box.Text)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Help > About shows the program's name and version.
+    ''' </summary>
+    <Fact> Public Sub AboutShowsTheProgram()
+        Menu("mnuAbout")
+        Application.DoEvents()
+        Dim about As Form = OpenForm("frmAbout")
+        Assert.Contains("Judo Timer", about.Controls.Find("lblProductName", True)(0).Text)
+        Assert.StartsWith("Version ", about.Controls.Find("lblVersion", True)(0).Text)
+    End Sub
+
+    ''' <summary>
+    ''' Answers the file dialog (Mono's own window) with a file name.
+    ''' </summary>
+    Private Shared Sub AnswerFileDialog(file As String)
+        WhenShown("DialogForm", Sub(dlg)
+                                    Dim all As New List(Of Control)
+                                    Dim walk As Action(Of Control) = Sub(c)
+                                                                         all.Add(c)
+                                                                         For Each child As Control In c.Controls
+                                                                             walk(child)
+                                                                         Next
+                                                                     End Sub
+                                    walk(dlg)
+                                    all.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                                    all.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Save" OrElse b.Text.Replace("&", "") = "Open").PerformClick()
+                                End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Exported preferences, imported again, bring back the colours and rules they held.
+    ''' </summary>
+    <Fact> Public Sub PreferencesAreExportedAndImported()
+        UseRules(Of RulesJudoIJFMens)()
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "jt-test.Scoreboard.xml")
+        IO.File.Delete(file)
+        AnswerFileDialog(file)
+        Menu("ExportPreferencesToolStripMenuItem")
+        Assert.True(IO.File.Exists(file))
+        Settings("Color_Player1") = Color.Green
+        UseRules(Of RulesSambo)()
+        AnswerFileDialog(file)
+        Menu("ImportPreferencesToolStripMenuItem")
+        Assert.Equal(Color.RoyalBlue.ToArgb(), Board.Helper(1).BackgroundColor.ToArgb())
+        Assert.IsType(Of DisplayFormJudo)(Board)
+    End Sub
+
 End Class
