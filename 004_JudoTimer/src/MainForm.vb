@@ -208,6 +208,9 @@ Public Class MainForm
         mSecondDisp.IsMainDisplay = False
         mSecondDisp.Helper.SwapPlayerSides = My.Settings.Display_SecondDispPlayerOneOnRight
         mSecondDisp.Helper.Logo = _logo
+        ' Scores and names reach a display only once it has a handle, so the second display gets
+        ' them when it is first shown.
+        AddHandler CType(mSecondDisp, Form).Shown, Sub() UpdateDisplays()
         If visSec Then
             CType(mSecondDisp, Form).Size = secSize
             CType(mSecondDisp, Form).Location = secLoc
@@ -235,6 +238,8 @@ Public Class MainForm
         mMainTimer.Length = mRules.MatchTime
         mMainTimer.CountDown = True
         mMainTimer.Format = "m\:ss"
+        ' Shows the match time on the clock before the first start.
+        mMainTimer.Reset()
         mOsaekomiTimer.Length = mRules.OsaekomiIpponTime
         mOsaekomiTimer.Format = "s"
         mScore(1).Name = My.Resources.Player1

@@ -137,7 +137,7 @@ Public Class JudoTimerTests
 
     ''' <summary>
     ''' The main window builds its scoreboard from the settings (IJF judo by default) and shows it
-    ''' inside itself, with the players' names.
+    ''' inside itself, with the players' names and the match time.
     ''' </summary>
     <Fact> Public Sub MainFormStartsAndShowsTheJudoScoreboard()
         Dim board As Form = Assert.Single(frm.MdiChildren)
@@ -145,6 +145,7 @@ Public Class JudoTimerTests
         Assert.True(board.Visible)
         Assert.Equal("Player 1", board.Controls.Find("txtLeftPlayerName", True)(0).Text)
         Assert.Equal("Player 2", board.Controls.Find("txtRightPlayerName", True)(0).Text)
+        Assert.Equal("5:00", Me.Board.Helper.MatchTime)
     End Sub
 
     ''' <summary>
@@ -496,12 +497,14 @@ Public Class JudoTimerTests
     End Sub
 
     ''' <summary>
-    ''' Second Display opens the size and position window over the second board: a width typed
+    ''' Second Display opens the size and position window over the second board, which shows the
+    ''' score so far with player 1 on the right: a width typed
     ''' there keeps the 4:3 aspect, Apply shows the board, the margins shift its layout and Close
     ''' hides it again.
     ''' </summary>
     <Fact> Public Sub SecondDisplayOpensSizesAndCloses()
         Settings("Display_2ndDispAspect") = "4:3"
+        Key(Keys.D2)
         Menu("mnuOpen2ndDisplay")
         Dim sizePos As Form = OpenForm("frmWindowSizePos")
         Dim second As Form = CType(Field("mSecondDisp"), Form)
@@ -511,6 +514,8 @@ Public Class JudoTimerTests
         Application.DoEvents()
         Assert.True(second.Visible)
         Assert.Equal(New Size(640, 480), second.Size)
+        Assert.Equal("1", second.Controls.Find("ledRightWazaAri", True)(0).Text)
+        Assert.Equal("Player 1", second.Controls.Find("txtRightPlayerName", True)(0).Text)
         Dim clock As Control = second.Controls.Find("ledMatchTime", True)(0)
         Dim top As Integer = clock.Top
         Settings("Display_2ndDispMargin_Top") = 60
