@@ -162,6 +162,12 @@ Public Class frmImportSettings
     End Class
 
 
+    ' Mono's grid combo cells show the raw value (a number, or nothing for a DataColumn), so the names are looked up here.
+    Private Sub DataGridView1_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs) Handles DataGridView1.CellFormatting
+        Dim item = If(e.ColumnIndex = 0, _fileColumns, _dataColumns).FirstOrDefault(Function(c) Equals(If(e.ColumnIndex = 0, CObj(c.ColumnNumber), c.Column), e.Value))
+        If item IsNot Nothing Then e.Value = item.ColumnName : e.FormattingApplied = True
+    End Sub
+
     Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
         My.Settings.ImportTextEncoding = TextEncoding.CodePage
         DialogResult = DialogResult.OK
