@@ -168,6 +168,13 @@ Public Class frmImportSettings
         If item IsNot Nothing Then e.Value = item.ColumnName : e.FormattingApplied = True
     End Sub
 
+    ' And a name chosen in a cell is stored as its value again (Mono stores the name itself).
+    Private Sub DataGridView1_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellValueChanged
+        Dim cell = DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex)
+        Dim item = If(e.ColumnIndex = 0, _fileColumns, _dataColumns).FirstOrDefault(Function(c) c.ColumnName.Equals(cell.Value))
+        If item IsNot Nothing Then cell.Value = If(e.ColumnIndex = 0, CObj(item.ColumnNumber), item.Column)
+    End Sub
+
     Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
         My.Settings.ImportTextEncoding = TextEncoding.CodePage
         DialogResult = DialogResult.OK
