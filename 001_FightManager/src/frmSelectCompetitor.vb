@@ -3,11 +3,12 @@ Imports JudoTimer.Messaging.TournamentDB
 Public Class frmSelectCompetitor
 
     Private Sub frmSelectCompetitor_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        BindingSource1.DataSource = sManager.DB.Competitor
         ' Column bindings come from the typed table; with AutoGenerateColumns off, only these two
         ' columns show.
         colFirstName1.DataPropertyName = sManager.DB.Competitor.FirstNameColumn.ColumnName
         colLastName1.DataPropertyName = sManager.DB.Competitor.LastNameColumn.ColumnName
+        ' Bound after the columns have their properties: Mono leaves the cells blank otherwise.
+        BindingSource1.DataSource = sManager.DB.Competitor
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click

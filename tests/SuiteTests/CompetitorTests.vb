@@ -8,18 +8,24 @@ Public Class CompetitorTests
     Private Shared Function NewCompetitorsForm() As frmCompetitors
         sRules = RulesBase.GetInstance(FightManager.My.MySettings.Default.Rules)
         sManager = New Manager(True)
+        sWeightClasses = New List(Of String) From {"Light", "Open"}
+        sRankClasses = New List(Of String) From {"Novice"}
         Dim frm As New frmCompetitors
         frm.Show()
         Return frm
     End Function
 
-    ''' <summary>Runs action; every modal dialog it opens meanwhile is handed once to answer, which closes it.</summary>
+    ''' <summary>
+    ''' Runs action; every modal dialog it opens meanwhile is handed once to answer, which closes it. A dialog is answered
+    ''' only once it runs its own message loop (Mono pumps messages, and so ticks the timer, while it shows the dialog).
+    ''' </summary>
     Private Shared Sub WithDialogs(action As Action, answer As Action(Of Form))
         Dim answered As New HashSet(Of Form)
-        Using t As New Timer With {.Interval = 200}
+        Using t As New Timer With {.Interval = 100}
             AddHandler t.Tick, Sub()
-                                   Dim dlg = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
-                                   If dlg IsNot Nothing AndAlso answered.Add(dlg) Then dlg.BeginInvoke(Sub() answer(dlg))
+                                   Dim loops = New Diagnostics.StackTrace().GetFrames().Count(Function(f) f.GetMethod().Name = "RunLoop")
+                                   Dim modal = Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal AndAlso f.Visible).ToList
+                                   If modal.Count > 0 AndAlso loops = modal.Count AndAlso answered.Add(modal.Last) Then modal.Last.BeginInvoke(Sub() answer(modal.Last))
                                End Sub
             t.Start()
             action()
@@ -51,6 +57,197 @@ Public Class CompetitorTests
         Assert.Equal("Tanaka Yuki", Listed(frm))
         Dim c = sManager.DB.Competitor.Single
         Assert.Equal("Kodokan Tokyo 24 70", String.Join(" ", c.ClubDataRow.Club, c.ClubDataRow.City, c.Age, c.Weight))
+        frm.Close()
+    End Sub
+
+    Private Shared Function AddCompetitor(first As String, last As String, Optional isTeam As Boolean = False) As TournamentDB.CompetitorRow
+        Dim c = sManager.NewCompetitor()
+        c.FirstName = first
+        c.LastName = last
+        c.Age = 20
+        c.Weight = 70 + sManager.Players.Count
+        c.Gender = JudoTimer.Messaging.Common.eGender.Male
+        c.IsTeam = isTeam
+        sManager.AddPlayer(c)
+        Return c
+    End Function
+
+    ''' <summary>A division holding the named new competitors, added through the competitors window's Add division.</summary>
+    Private Shared Function AddDivision(frm As frmCompetitors, description As String, ParamArray names As String()) As Division
+        WithDialogs(AddressOf frm.btnAddDivision.PerformClick,
+                    Sub(dlg)
+                        DirectCast(dlg, frmEditDivision).txtDesc.Text = description
+                        DirectCast(dlg, frmEditDivision).btnOK.PerformClick()
+                    End Sub)
+        Dim div = sManager.Divisions.Values.Single(Function(d) d.Description = description)
+        For Each name In names
+            div.AddPlayerID(div.PlayerIDs.Count, AddCompetitor(name, "X").ID)
+        Next
+        Return div
+    End Function
+
+    Private Shared Function DivisionNode(frm As frmCompetitors, div As Division) As TreeNode
+        Return frm.treDivisions.Nodes.Cast(Of TreeNode).Single(Function(n) n.Tag Is div)
+    End Function
+
+    Private Shared Function Members(frm As frmCompetitors, div As Division) As String
+        Return String.Join(",", DivisionNode(frm, div).Nodes.Cast(Of TreeNode).Select(Function(n) CType(n.Tag, TournamentDB.CompetitorRow).FirstName).OrderBy(Function(n) n)) & "/" &
+               String.Join(",", div.PlayerIDs.Select(Function(id) sManager.Players(id).FirstName).OrderBy(Function(n) n))
+    End Function
+
+    <Fact> Public Sub CompetitorEditedThenDeletedFromTheList()
+        Dim frm = NewCompetitorsForm()
+        AddCompetitor("Ann", "Abe")
+        frm.lvwPlayers.Items(0).Selected = True
+        WithDialogs(AddressOf frm.btnEditPlayer.PerformClick,
+                    Sub(dlg)
+                        DirectCast(dlg, frmEditCompetitor).txtFirstName.Text = "Anna"
+                        DirectCast(dlg, frmEditCompetitor).btnOK.PerformClick()
+                    End Sub)
+        Assert.Equal("Abe Anna", Listed(frm))
+        WithDialogs(AddressOf frm.btnDeletePlayer.PerformClick, Sub(dlg) dlg.DialogResult = DialogResult.OK)
+        Assert.Equal("", Listed(frm))
+        Assert.Equal(0, sManager.Players.Count)
+        frm.Close()
+    End Sub
+
+    <Fact> Public Sub PhotoFromAFileIsShownAndKept()
+        Dim frm = NewCompetitorsForm()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "fma-photo.png")
+        Using bmp As New Bitmap(30, 40)
+            bmp.Save(file, Imaging.ImageFormat.Png)
+        End Using
+        Dim c = AddCompetitor("Ann", "Abe")
+        frm.lvwPlayers.Items(0).Selected = True
+        Dim shown As Size
+        WithDialogs(AddressOf frm.btnEditPlayer.PerformClick,
+                    Sub(dlg)
+                        Dim ed = DirectCast(dlg, frmEditCompetitor)
+                        ed.txtPhotoFileName.Text = file
+                        shown = ed.PictureBox1.Image.Size
+                        ed.btnOK.PerformClick()
+                    End Sub)
+        Assert.Equal(New Size(30, 40), shown)
+        Assert.Equal(file, c.PhotoFileName)
+        IO.File.Delete(file)
+        frm.Close()
+    End Sub
+
+    <Fact> Public Sub ExistingCompetitorSelectedInTheDialogIsTheOneSaved()
+        Dim frm = NewCompetitorsForm()
+        AddCompetitor("Ann", "Abe")
+        Dim ben = AddCompetitor("Ben", "Bo")
+        WithDialogs(AddressOf frm.btnAddPlayer.PerformClick,
+                    Sub(dlg)
+                        If TypeOf dlg Is frmSelectCompetitor Then
+                            Dim sel = DirectCast(dlg, frmSelectCompetitor)
+                            sel.grdCompetitors.Rows(1).Selected = True
+                            sel.btnOK.PerformClick()
+                        ElseIf TypeOf dlg Is frmEditCompetitor Then
+                            Dim ed = DirectCast(dlg, frmEditCompetitor)
+                            ed.mnuSelectExisting.PerformClick()
+                            ed.txtWeight.Text = "88"
+                            ed.btnOK.PerformClick()
+                        End If
+                    End Sub)
+        Assert.Equal(2, sManager.Players.Count)
+        Assert.Equal(88D, ben.Weight)
+        frm.Close()
+    End Sub
+
+    <Fact> Public Sub ListSortsByTheClickedColumnAndHidesAndShowsColumns()
+        Dim frm = NewCompetitorsForm()
+        AddCompetitor("Cy", "Abe")
+        AddCompetitor("Ann", "Cole")
+        AddCompetitor("Ben", "Bo")
+        Dim click = GetType(ListView).GetMethod("OnColumnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        click.Invoke(frm.lvwPlayers, {New ColumnClickEventArgs(1)})
+        Assert.Equal("Cole Ann;Bo Ben;Abe Cy", Listed(frm))
+        click.Invoke(frm.lvwPlayers, {New ColumnClickEventArgs(1)})
+        Assert.Equal("Abe Cy;Bo Ben;Cole Ann", Listed(frm))
+        Cursor.Position = frm.lvwPlayers.PointToScreen(New Point(5, 5))
+        For Each hide In {True, False}
+            frm.CompetitorContextMenuStrip.Show(frm.lvwPlayers, 5, 5)
+            frm.CompetitorContextMenuStrip.Items(1).PerformClick()
+            frm.CompetitorContextMenuStrip.Close()
+            Assert.Equal(hide, frm.lvwPlayers.Columns(1).Width = 0)
+        Next
+        frm.Close()
+    End Sub
+
+    <Fact> Public Sub ClubsAreListedAddedEditedAndDeleted()
+        NewCompetitorsForm().Close()
+        sManager.DB.ClubData.AddClubDataRow("Kodokan", "", "", "", "", "", "", "")
+        Using clubs As New frmClubs
+            clubs.Show()
+            Assert.Equal("Kodokan", clubs.lvwClubs.Items(0).Text)
+            WithDialogs(AddressOf clubs.btnAddClub.PerformClick,
+                        Sub(dlg)
+                            DirectCast(dlg, frmClubData).txtClub.Text = "Budokwai"
+                            DirectCast(dlg, frmClubData).btnOK.PerformClick()
+                        End Sub)
+            clubs.lvwClubs.Items(0).Selected = True
+            clubs.txtCity.Text = "Tokyo"
+            clubs.lvwClubs.Items(1).Selected = True
+            clubs.btnDeleteClub.PerformClick()
+            clubs.btnClose.PerformClick()
+        End Using
+        Assert.Equal("Kodokan Tokyo", String.Join(";", sManager.DB.ClubData.Select(Function(c) c.Club & " " & c.City)))
+    End Sub
+
+    <Fact> Public Sub DivisionsAreAddedEditedAndDeleted()
+        Dim frm = NewCompetitorsForm()
+        Dim div = AddDivision(frm, "Boys")
+        frm.treDivisions.SelectedNode = DivisionNode(frm, div)
+        WithDialogs(AddressOf frm.btnEditDivision.PerformClick,
+                    Sub(dlg)
+                        DirectCast(dlg, frmEditDivision).txtDesc.Text = "Boys Open"
+                        DirectCast(dlg, frmEditDivision).btnOK.PerformClick()
+                    End Sub)
+        Assert.Equal("Boys Open", DivisionNode(frm, div).Text)
+        WithDialogs(AddressOf frm.btnDeleteDivision.PerformClick, Sub(dlg) dlg.DialogResult = DialogResult.OK)
+        Assert.Empty(sManager.Divisions)
+        Assert.Equal(0, frm.treDivisions.Nodes.Count)
+        frm.Close()
+    End Sub
+
+    <Fact> Public Sub WeightTableAddsOneDivisionPerRow()
+        Dim frm = NewCompetitorsForm()
+        WithDialogs(AddressOf frm.btnAddDivision.PerformClick,
+                    Sub(dlg)
+                        If TypeOf dlg Is frmWeights Then
+                            DirectCast(dlg, frmWeights).Table.Rows.Add(0, 60, "Light")
+                            DirectCast(dlg, frmWeights).Table.Rows.Add(61, 80, "Heavy")
+                            DirectCast(dlg, frmWeights).btnCancel.PerformClick()
+                        ElseIf TypeOf dlg Is frmEditDivision Then
+                            Dim ed = DirectCast(dlg, frmEditDivision)
+                            ed.chkEnterMultiple.Checked = True
+                            ed.chkMultiWeights.Checked = True
+                            ed.btnWeights.PerformClick()
+                            ed.txtDesc.Text = "Boys"
+                            ed.btnOK.PerformClick()
+                            ed.btnCancel.PerformClick()
+                        End If
+                    End Sub)
+        Assert.Equal("0-60 Light;61-80 Heavy", String.Join(";", sManager.Divisions.Values.Select(Function(d) d.MinWeight & "-" & d.MaxWeight & " " & d.WeightClass).OrderBy(Function(t) t)))
+        frm.Close()
+    End Sub
+
+    <Fact> Public Sub DivisionMemberRemovedAndSubstituted()
+        Dim frm = NewCompetitorsForm()
+        Dim div = AddDivision(frm, "Open", "Cy", "Ann", "Ben")
+        frm.treDivisions.SelectedNode = DivisionNode(frm, div).Nodes.Cast(Of TreeNode).Single(Function(n) n.Text.Contains("Cy"))
+        WithDialogs(AddressOf frm.mnuDivCtxRemoveCompetitor.PerformClick, Sub(dlg) dlg.DialogResult = DialogResult.OK)
+        Assert.Equal("Ann,Ben/Ann,Ben", Members(frm, div))
+        AddCompetitor("Dee", "X")
+        frm.treDivisions.SelectedNode = DivisionNode(frm, div).Nodes.Cast(Of TreeNode).Single(Function(n) n.Text.Contains("Ann"))
+        WithDialogs(AddressOf frm.mnuDivCtxSubstituteCompetitor.PerformClick,
+                    Sub(dlg)
+                        Dim subst = DirectCast(dlg, frmSubstitute)
+                        subst.cboCompetitor.SelectedItem = subst.cboCompetitor.Items.Cast(Of TournamentDB.CompetitorRow).Single(Function(p) p.FirstName = "Dee")
+                        subst.btnOK.PerformClick()
+                    End Sub)
+        Assert.Equal("Ben,Dee/Ben,Dee", Members(frm, div))
         frm.Close()
     End Sub
 
