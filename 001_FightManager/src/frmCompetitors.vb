@@ -172,6 +172,8 @@ Public Class frmCompetitors
             sManager.AddDefaultRankCategories()
         End If
 
+        ' Mono sorts each added node while a sorter is set; the sorter is set again below.
+        treDivisions.TreeViewNodeSorter = Nothing
         For Each div As Division In sManager.Divisions.Values
             ' Add division to the tree view
             Dim node As New TreeNode
@@ -1035,7 +1037,10 @@ Public Class frmCompetitors
             End If
         End If
 
-        ' Add the player to the division. 
+        ' Add the player to the division. Mono also sorts on Insert while a sorter is set, so the sorter is
+        ' put aside until the node is in place.
+        Dim sorter = DivNode.TreeView.TreeViewNodeSorter
+        DivNode.TreeView.TreeViewNodeSorter = Nothing
         DivNode.TreeView.Sorted = False
 
         ' A drop on the division node itself puts the player at the top. A drop on a competitor
@@ -1056,6 +1061,7 @@ Public Class frmCompetitors
         ' Sorted was switched off just before the Insert calls because a sorted TreeView ignores
         ' the index passed to Insert and places the node by its sorter. It is switched back on
         ' once the node sits at the chosen position.
+        DivNode.TreeView.TreeViewNodeSorter = sorter
         DivNode.TreeView.Sorted = True
 
         ' Ensure that the newly created node is visible to
