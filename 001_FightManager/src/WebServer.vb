@@ -46,6 +46,8 @@ Public Class WebServer
             _thread.Start()
 
         Catch ex As Exception
+            ' A listener that failed to start (the port is taken) is dropped, so Stop has nothing to stop.
+            _listener = Nothing
         End Try
 
     End Sub
