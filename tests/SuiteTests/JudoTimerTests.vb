@@ -608,4 +608,27 @@ Public Class JudoTimerTests
         Assert.IsType(Of DisplayFormJudo)(Board)
     End Sub
 
+    ''' <summary>
+    ''' Matte during a hold freezes it (sono-mama) and hajime resumes it; under sambo rules the
+    ''' holder gets 2 points at waza-ari time and 2 more at ippon time, where the hold ends.
+    ''' </summary>
+    <Fact> Public Sub OsaekomiSonoMamaResumesAndSamboHoldScoresPoints()
+        UseRules(Of RulesSambo)()
+        Key(Keys.Enter)
+        Key(Keys.NumPad6)
+        Key(Keys.Enter)
+        Assert.False(HoldTimer.IsRunning)
+        Assert.True(CBool(Field("mbSonoMama")))
+        Key(Keys.Enter)
+        Assert.True(HoldTimer.IsRunning)
+        Dim rules As RulesBase = RulesBase.GetInstance(Of RulesSambo)()
+        HoldTimer.Value = rules.OsaekomiWazaAriTime
+        WaitFor(Function() frm.mScore(2).Points = 2)
+        Assert.Equal("2", Ctl("ledRightPoints").Text.Trim())
+        HoldTimer.Value = rules.OsaekomiIpponTime
+        WaitFor(Function() Not HoldTimer.IsRunning)
+        Assert.Equal(4, frm.mScore(2).Points)
+        Assert.Equal(0, frm.mScore(1).Points)
+    End Sub
+
 End Class
