@@ -305,7 +305,7 @@ Partial Class DisplayFormAkido
         Me.lblRightTsukiAri.Location = New System.Drawing.Point(342, 0)
         Me.lblRightTsukiAri.Margin = New System.Windows.Forms.Padding(6, 0, 6, 0)
         Me.lblRightTsukiAri.Name = "lblRightTsukiAri"
-        Me.lblRightTsukiAri.Size = New System.Drawing.Size(102, 115)
+        Me.lblRightTsukiAri.Size = New System.Drawing.Size(102, 120)
         Me.lblRightTsukiAri.TabIndex = 13
         Me.lblRightTsukiAri.Text = "T"
         Me.lblRightTsukiAri.TextAlign = System.Drawing.ContentAlignment.TopCenter
@@ -490,7 +490,7 @@ Partial Class DisplayFormAkido
         Me.lblLeftTsukiAri.Location = New System.Drawing.Point(337, 0)
         Me.lblLeftTsukiAri.Margin = New System.Windows.Forms.Padding(6, 0, 6, 0)
         Me.lblLeftTsukiAri.Name = "lblLeftTsukiAri"
-        Me.lblLeftTsukiAri.Size = New System.Drawing.Size(103, 115)
+        Me.lblLeftTsukiAri.Size = New System.Drawing.Size(103, 120)
         Me.lblLeftTsukiAri.TabIndex = 13
         Me.lblLeftTsukiAri.Text = "T"
         Me.lblLeftTsukiAri.TextAlign = System.Drawing.ContentAlignment.TopCenter

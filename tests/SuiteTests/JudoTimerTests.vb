@@ -631,4 +631,20 @@ Public Class JudoTimerTests
         Assert.Equal(0, frm.mScore(1).Points)
     End Sub
 
+    ''' <summary>
+    ''' On the aikido board a click on a tsuki-ari digit scores it, and a click on the T gives that
+    ''' player the tanto, shown by the T's reversed colours.
+    ''' </summary>
+    <Fact> Public Sub AikidoTsukiAriAndTanto()
+        UseRules(Of RulesTomikiAkido)()
+        Click(Ctl("ledRightTsukiAri"))
+        Assert.Equal("1", Ctl("ledRightTsukiAri").Text)
+        Click(Ctl("lblLeftTsukiAri"))
+        Click(Ctl("lblRightTsukiAri"))
+        Assert.False(frm.mScore(1).HasTanto)
+        Assert.True(frm.mScore(2).HasTanto)
+        Assert.Equal(Board.Helper(2).BackgroundColor, Ctl("lblRightTsukiAri").ForeColor)
+        Assert.Equal(Board.Helper(1).BackgroundColor, Ctl("lblLeftTsukiAri").BackColor)
+    End Sub
+
 End Class
