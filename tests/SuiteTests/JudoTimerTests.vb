@@ -23,6 +23,7 @@ Public Class JudoTimerTests
         For Each name As String In {"mMainTimer", "mOsaekomiTimer"}
             CType(Field(name), MyTimer).StopTimer()
         Next
+        CType(Field("mAnimationTimer"), Timers.Timer).Stop()
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
             If f IsNot frm AndAlso f.Owner Is frm Then f.Dispose()
         Next
