@@ -281,7 +281,7 @@ Partial Public Class Manager
 
             'Check if the division is now complete.
             Dim winners = d.Bracket.GetWinners
-            If d.IsDone And Not wasComplete Then
+            If d.IsDone And Not wasComplete AndAlso winners IsNot Nothing Then
                 Dim args As New MessageEventArgs(d.Description, MessageEventArgs.MessageIcon.DivisionComplete)
                 args.Division = d
                 Dim placings = d.Bracket.WinnerRanks

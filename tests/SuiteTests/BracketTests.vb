@@ -143,4 +143,33 @@ Public Class BracketTests
         Assert.True(div.IsDone)
         Assert.Equal("L1", Winners(div).Split(","c)(0))
     End Sub
+    <Fact> Public Sub TeamVsTeamCountsEachTeamsWinsAndPoints()
+        Dim div = NewDivision(BT.TeamVsTeam, 4)
+        Dim bracket = CType(div.Bracket, BracketTeamVsTeam)
+        For i = 1 To 4
+            sManager.Players(Id("L" & i)).Club = If(i Mod 2 = 1, "Red", "Blue")
+        Next
+        For Each club In {"Red", "Blue"}
+            Dim t = sManager.NewCompetitor()
+            t.FirstName = club
+            t.LastName = "Team"
+            t.Club = club
+            t.IsTeam = True
+            sManager.AddPlayer(t)
+        Next
+        ' As frmSetupTeamVsTeam's Finish sets the teams and adds one fight per pairing.
+        bracket.TeamA = sManager.Teams(0)
+        bracket.TeamB = sManager.Teams(1)
+        For Each pair In {({"L1", "L2"}), ({"L3", "L4"})}
+            Dim f = sManager.NewFight(div.ID)
+            f.Player1ID = Id(pair(0))
+            f.Player2ID = Id(pair(1))
+            bracket.AddFight(f)
+        Next
+        EnterResult(bracket.Fights(0), Id("L1"))
+        Assert.Null(bracket.GetWinners)
+        EnterResult(bracket.Fights(1), Id("L4"))
+        Assert.Equal(1, bracket.GetWinCount(bracket.TeamA))
+        Assert.Equal(10, bracket.GetPointCount(bracket.TeamB))
+    End Sub
 End Class
