@@ -693,7 +693,7 @@ Partial Public Class Manager
             'They are in a bye or just the player's sequence number (P2)
             Return playerid
         ElseIf mPlayers.ContainsKey(playerid) Then
-            Dim bLastNameFirst As Boolean = order = JudoTimer.Messaging.Common.eNameOrder.LastFirst
+            Dim bLastNameFirst As Boolean = order <> JudoTimer.Messaging.Common.eNameOrder.LastFirst
             If order = JudoTimer.Messaging.Common.eNameOrder.ByPreference Then bLastNameFirst = My.MySettings.Default.NameFormatFirstLast
             Return mPlayers(playerid).GetFullName(bLastNameFirst)
         End If

@@ -127,6 +127,10 @@ Public Class frmBracket
 
     Private Sub PrintDocument1_PrintPage(sender As System.Object, e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         Dim curBracket As BracketBase = CType(mBracketsToPrint(mPrtBracketNum), BracketBase)
+        ' libgdiplus (Mono) places printed text in points whatever the page unit, so the page is
+        ' drawn in points scaled to hundredths of an inch, which keeps the names on their lines.
+        e.Graphics.PageUnit = GraphicsUnit.Point
+        e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
         ' A multi-page bracket on portrait paper is drawn as horizontal strips on one sheet, so
         ' setting the page to PageCount below makes the paging step move straight on to the next
         ' bracket.
@@ -188,7 +192,8 @@ Public Class frmBracket
         End If
 
         ' Margins are set to the printable area, so MarginBounds covers everything the printer can
-        ' reach.
+        ' reach. Mono reports no printable area (an empty one); the default margins then stay.
+        If e.PageSettings.PrintableArea.IsEmpty Then Return
         e.PageSettings.Margins.Left = CInt(e.PageSettings.PrintableArea.X)
         e.PageSettings.Margins.Right = CInt(e.PageSettings.PaperSize.Width - e.PageSettings.PrintableArea.Right)
 

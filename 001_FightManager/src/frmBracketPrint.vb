@@ -31,7 +31,10 @@ Public Class frmBracketPrint
     Private Sub btnPreview_Click(sender As Object, e As EventArgs) Handles btnPreview.Click
 
         Dim PgSetupDlg As New PrintPreviewDialog With {.Document = mPrintDoc}
+        ' Mono's preview leaves its own controller on the document, after which Print only previews.
+        Dim controller = mPrintDoc.PrintController
         PgSetupDlg.ShowDialog(Me)
+        mPrintDoc.PrintController = controller
 
     End Sub
 

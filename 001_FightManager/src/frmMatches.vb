@@ -246,11 +246,11 @@ Public Class frmMatches
             If lvi.SubItems(2).Text <> strMatch Then
                 lvi.SubItems(2).Text = strMatch
             End If
-            If lvi.SubItems(4).Text <> Common.sManager.GetPlayerName(f.Player1ID, 0) Then
-                lvi.SubItems(4).Text = Common.sManager.GetPlayerName(f.Player1ID, 0)
+            If lvi.SubItems(4).Text <> Common.sManager.GetPlayerName(f.LeftPlayerID, 0) Then
+                lvi.SubItems(4).Text = Common.sManager.GetPlayerName(f.LeftPlayerID, 0)
             End If
-            If lvi.SubItems(5).Text <> Common.sManager.GetPlayerName(f.Player2ID, 0) Then
-                lvi.SubItems(5).Text = Common.sManager.GetPlayerName(f.Player2ID, 0)
+            If lvi.SubItems(5).Text <> Common.sManager.GetPlayerName(f.RightPlayerID, 0) Then
+                lvi.SubItems(5).Text = Common.sManager.GetPlayerName(f.RightPlayerID, 0)
             End If
             If lvi.SubItems(colMat.Index).Text <> f.MatNumber.ToString Then
                 lvi.SubItems(Me.colMat.Index).Text = f.MatNumber.ToString
@@ -988,7 +988,7 @@ Public Class frmMatches
         lvi = lvwMatches.SelectedItems(0)
 
         f = CType(lvi.Tag, RowData).Row
-        f.Winner = ""
+        Common.sManager.ResetFight(f)
         f.Status = TournamentDB.FightRow.eStatus.Normal
         f.Player1Score.Reset()
         f.Player2Score.Reset()
