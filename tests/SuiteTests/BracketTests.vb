@@ -172,4 +172,144 @@ Public Class BracketTests
         Assert.Equal(1, bracket.GetWinCount(bracket.TeamA))
         Assert.Equal(10, bracket.GetPointCount(bracket.TeamB))
     End Sub
+    ''' <summary>The match queue as frmMain shows it once a tournament is open.</summary>
+    Private Shared Function Queue() As frmMatches
+        Dim frm As New frmMatches
+        frm.Show()
+        frm.OnFileLoad()
+        Return frm
+    End Function
+
+    Private Shared Function Item(frm As frmMatches, f As FightRow) As ListViewItem
+        Return frm.lvwMatches.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(2).Text.StartsWith(FightManager.My.Resources.Match & " " & f.MatchNum & ","))
+    End Function
+
+    <Fact> Public Sub MatchQueueSwapsSidesAndResetsAResult()
+        Dim div = NewDivision(BT.SingleElimination, 4)
+        Dim frm = Queue()
+        Dim f = div.Fights(0)
+        Item(frm, f).Selected = True
+        frm.btnSwapPlayerSides.PerformClick()
+        Assert.True(f.SwapSides)
+        Assert.Equal(sManager.GetPlayerName(f.Player2ID, 0), Item(frm, f).SubItems(frm.colPlayer1.Index).Text)
+        EnterResult(f, f.Player1ID)
+        Dim nextFight = div.Bracket(f.WinnerToFight)
+        Assert.Contains(f.Player1ID, {nextFight.Player1ID, nextFight.Player2ID})
+        frm.mnuResetMatch.PerformClick()
+        Assert.Equal("", f.Winner)
+        Assert.Contains("W-" & f.ID, {nextFight.Player1ID, nextFight.Player2ID})
+        frm.Close()
+    End Sub
+
+    <Fact> Public Sub MatchQueueAssignsAMatAndShowsOneMat()
+        Dim div = NewDivision(BT.RoundRobin, 4)
+        Dim frm = Queue()
+        sManager.NumberOfMats = 2
+        Dim f = div.Fights(3)
+        Item(frm, f).Selected = True
+        frm.mnuMat2.PerformClick()
+        Assert.Equal(2, f.MatNumber)
+        frm.cboMatNumber.SelectedIndex = 2
+        Assert.Equal(1, frm.lvwMatches.Items.Count)
+        frm.cboMatNumber.SelectedIndex = 0
+        Assert.Equal(6, frm.lvwMatches.Items.Count)
+        sManager.NumberOfMats = 1
+        frm.Close()
+    End Sub
+
+    <Fact> Public Sub DraggingAMatchToTheTopPutsItFirstInTheQueue()
+        Dim div = NewDivision(BT.RoundRobin, 4)
+        Dim frm = Queue()
+        Dim f = div.Fights(4)
+        ' As ListViewExt2 moves a dropped row.
+        GetType(MyControls.ListViewExt2).GetMethod("MoveItem", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.lvwMatches, {Item(frm, f), 0})
+        Assert.Same(f, sManager.FightList(0))
+        Assert.Equal(1, f.OrderWithinTournament)
+        Assert.Same(Item(frm, f), frm.lvwMatches.Items(0))
+        frm.Close()
+    End Sub
+
+    <Fact> Public Sub ShuffleOrdersTheQueueByEachOption()
+        NewDivision(BT.SingleElimination, 4)
+        Dim kids As New Division()
+        kids.Description = "Kids"
+        kids.Gender = JudoTimer.Messaging.Common.eGender.Male
+        kids.MinAge = 5 : kids.MaxAge = 12 : kids.MinWeight = 0 : kids.MaxWeight = 999
+        sManager.AddDivision(kids)
+        For i = 5 To 8
+            Dim c = sManager.NewCompetitor()
+            c.FirstName = "P" : c.LastName = "L" & i : c.Age = 10 : c.Weight = 30
+            c.Gender = JudoTimer.Messaging.Common.eGender.Male
+            sManager.AddPlayer(c)
+            kids.AddPlayerID(kids.PlayerIDs.Count, c.ID)
+        Next
+        kids.BracketType = BT.SingleElimination
+        ' Each option of frmShuffleOptions handed to Manager.Shuffle as frmMatches' Shuffle does;
+        ' the last one also sorts the divisions by age, oldest first.
+        Dim expected = {"Open1 Open2 Kids1 Open3 Open4 Kids2 Kids3 Kids4", "Open1 Kids1 Open2 Kids2 Open3 Kids3 Open4 Kids4",
+                        "Open1 Open2 Kids1 Kids2 Open3 Open4 Kids3 Kids4", "Kids1 Open1 Kids2 Open2 Kids3 Open3 Kids4 Open4"}
+        For k = 0 To 3
+            Using opt As New frmShuffleOptions
+                opt.Show()
+                opt.cboAlgorithm.SelectedIndex = {0, 1, 2, 1}(k)
+                If k = 3 Then
+                    opt.cboOrder1.SelectedItem = OrderByField.Age
+                    opt.cboDir1.SelectedItem = OrderByDirection.Decending
+                End If
+                sManager.Shuffle(opt.Algorithm, opt.OrderByClause)
+            End Using
+            Assert.Equal(expected(k), String.Join(" ", sManager.FightList.Select(Function(f) f.DivisionRow.Description & f.MatchNum)))
+        Next
+    End Sub
+
+    <Fact> Public Sub InjuryReportAndMatchDataAreKeptWithTheMatch()
+        Dim div = NewDivision(BT.RoundRobin, 4)
+        Dim f = div.Fights(0)
+        Using frm As New frmAccidentReport(f)
+            frm.Show()
+            frm.txtCompetitor.SelectedIndex = 1
+            frm.txtMedic.Text = "Dr. Ito"
+            frm.txtDescription.Text = "Sprained wrist"
+            frm.chkTransportedToMedicalFacility.Checked = True
+            frm.txtMedicalFacility.Text = "City Hospital"
+            frm.btnOK.PerformClick()
+        End Using
+        Dim report = f.GetAccidentReportRows.Single
+        Assert.Equal(f.Player2ID, report.InjuredPlayerID)
+        Assert.Equal("City Hospital", report.MedicalFacility)
+        Using frm As New frmAccidentReport(f)
+            Assert.Equal("Sprained wrist", frm.txtDescription.Text)
+        End Using
+        Using rv As New frmRecordView(f)
+            Dim fields = ComponentModel.TypeDescriptor.GetProperties(rv.PropertyGrid1.SelectedObject)
+            Assert.Equal(f.Player1ID, fields("Player1ID").GetValue(rv.PropertyGrid1.SelectedObject))
+        End Using
+    End Sub
+    <Fact> Public Sub BracketViewPagesAndPrintsEveryBracketToAFile()
+        Dim div = NewDivision(BT.DoubleElimination, 6)
+        Dim other = New Division With {.Description = "Open 2"}
+        sManager.AddDivision(other)
+        other.AddPlayerID(0, Id("L1"))
+        other.AddPlayerID(1, Id("L2"))
+        Using frm As New frmBracket(div)
+            frm.Show()
+            frm.btnNextPage.PerformClick()
+            frm.btnNextPage.PerformClick()
+            Assert.False(frm.btnNextPage.Enabled)
+            Assert.True(frm.btnPrevPage.Enabled)
+            ' As btnPrint_Click prepares the document and frmBracketPrint prints it, here to a file.
+            Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "fm-brackets.ps")
+            frm.PrintDocument1.PrinterSettings.PrintToFile = True
+            frm.PrintDocument1.PrinterSettings.PrintFileName = file
+            Using dlg As New frmBracketPrint(frm.PrintDocument1, div.Bracket, 1)
+                GetType(frmBracket).GetField("mPrintDlg", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(frm, dlg)
+                dlg.Show()
+                dlg.btnAllBrackets.Checked = True
+                dlg.btnOK.PerformClick()
+            End Using
+            ' One sheet per bracket: the double elimination's three pages are printed as strips.
+            Assert.Equal(2, IO.File.ReadAllLines(file).Count(Function(l) l.StartsWith("%%Page:")))
+            IO.File.Delete(file)
+        End Using
+    End Sub
 End Class
