@@ -146,8 +146,25 @@ Public Class frmPrefs
         My.Settings.MatNumber = CInt(txtMatNbr.Value)
     End Sub
 
+    ''' <summary>
+    ''' Mono's bindings do not follow the settings' PropertyChanged, so the colour swatches bound
+    ''' to a changed colour (all in GroupBox1) read it again.
+    ''' </summary>
+    Private Sub Settings_PropertyChanged(sender As Object, e As PropertyChangedEventArgs)
+        For Each ctl As Control In GroupBox1.Controls
+            For Each b As Binding In ctl.DataBindings
+                If b.BindingMemberInfo.BindingField = e.PropertyName Then b.ReadValue()
+            Next
+        Next
+    End Sub
+
+    Private Sub frmPrefs_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        RemoveHandler My.Settings.PropertyChanged, AddressOf Settings_PropertyChanged
+    End Sub
+
     Private Sub frmPrefs_Load(sender As Object, e As EventArgs) Handles Me.Load
         mRm = New System.ComponentModel.ComponentResourceManager(GetType(frmPrefs))
+        AddHandler My.Settings.PropertyChanged, AddressOf Settings_PropertyChanged
         grdAllSettings.SelectedObject = New SettingsMetaData
         grdKeyBindings.SelectedObject = New KeyboardSettingsWrapper
         ' Moves the tab control up to 46 and grows it by the same amount, so its bottom edge stays
