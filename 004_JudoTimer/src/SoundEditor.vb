@@ -557,6 +557,58 @@ Public Class SettingsMetaData
     End Property
 
     <Category("Keyboard")>
+    <DisplayName("Player 1 Tsuki-Ari Up")>
+    <Description("Key to add Tsuki-Ari to player 1's score")>
+    <DefaultValue(GetType(Keys), "None")>
+    Public Property Keyboard_Player1_30TsukiAriUp() As Keys
+        Get
+            Return My.Settings.Keyboard_Player1TsukiAriUp
+        End Get
+        Set(ByVal value As Keys)
+            My.Settings.Keyboard_Player1TsukiAriUp = value
+        End Set
+    End Property
+
+    <Category("Keyboard")>
+    <DisplayName("Player 1 Tsuki-Ari Down")>
+    <Description("Key to subtract Tsuki-Ari from player 1's score")>
+    <DefaultValue(GetType(Keys), "None")>
+    Public Property Keyboard_Player1_31TsukiAriDown() As Keys
+        Get
+            Return My.Settings.Keyboard_Player1TsukiAriDown
+        End Get
+        Set(ByVal value As Keys)
+            My.Settings.Keyboard_Player1TsukiAriDown = value
+        End Set
+    End Property
+
+    <Category("Keyboard")>
+    <DisplayName("Player 2 Tsuki-Ari Up")>
+    <Description("Key to add Tsuki-Ari to player 2's score")>
+    <DefaultValue(GetType(Keys), "None")>
+    Public Property Keyboard_Player2_30TsukiAriUp() As Keys
+        Get
+            Return My.Settings.Keyboard_Player2TsukiAriUp
+        End Get
+        Set(ByVal value As Keys)
+            My.Settings.Keyboard_Player2TsukiAriUp = value
+        End Set
+    End Property
+
+    <Category("Keyboard")>
+    <DisplayName("Player 2 Tsuki-Ari Down")>
+    <Description("Key to subtract Tsuki-Ari from player 2's score")>
+    <DefaultValue(GetType(Keys), "None")>
+    Public Property Keyboard_Player2_31TsukiAriDown() As Keys
+        Get
+            Return My.Settings.Keyboard_Player2TsukiAriDown
+        End Get
+        Set(ByVal value As Keys)
+            My.Settings.Keyboard_Player2TsukiAriDown = value
+        End Set
+    End Property
+
+    <Category("Keyboard")>
     <DisplayName("Reset")>
     <Description("Key to reset clock and scores")>
     <DefaultValue(GetType(Keys), "Ctrl+R")>

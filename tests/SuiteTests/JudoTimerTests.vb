@@ -633,13 +633,17 @@ Public Class JudoTimerTests
     End Sub
 
     ''' <summary>
-    ''' On the aikido board a click on a tsuki-ari digit scores it, and a click on the T gives that
-    ''' player the tanto, shown by the T's reversed colours.
+    ''' On the aikido board a click on a tsuki-ari digit scores it, as does a tsuki-ari key set in the
+    ''' key grid, and a click on the T gives that player the tanto, shown by the T's reversed colours.
     ''' </summary>
     <Fact> Public Sub AikidoTsukiAriAndTanto()
         UseRules(Of RulesTomikiAkido)()
         Click(Ctl("ledRightTsukiAri"))
         Assert.Equal("1", Ctl("ledRightTsukiAri").Text)
+        Dim keyGrid As New KeyboardSettingsWrapper()
+        keyGrid.Keyboard_Player1_30TsukiAriUp = Keys.T
+        Key(Keys.T)
+        Assert.Equal("1", Ctl("ledLeftTsukiAri").Text)
         Click(Ctl("lblLeftTsukiAri"))
         Click(Ctl("lblRightTsukiAri"))
         Assert.False(frm.mScore(1).HasTanto)
