@@ -49,8 +49,11 @@ Public Class BracketTests
         Using frm As New frmEditMatch(f)
             frm.Show()
             Dim panel = If(frm.Panel1.Score Is If(winner = f.Player1ID, f.Player1Score, f.Player2Score), frm.Panel1, frm.Panel2)
+            Dim other = If(panel Is frm.Panel1, frm.Panel2, frm.Panel1)
             panel.txtIppon.SelectedItem = 1
             panel.btnWinBySubmission.Checked = True
+            other.txtIppon.SelectedItem = 0
+            other.btnWinBySubmission.Checked = False
             frm.btnOK.PerformClick()
         End Using
     End Sub
@@ -84,9 +87,14 @@ Public Class BracketTests
         Assert.Equal(FightRow.eStatus.Done, semi.Status)
         Assert.Equal(winner, semi.Winner)
         Assert.Contains(winner, {final.Player1ID, final.Player2ID})
+        ' The result edited: the other competitor takes the place in the final.
+        winner = semi.Player1ID
+        EnterResult(semi, winner)
+        Assert.Contains(winner, {final.Player1ID, final.Player2ID})
+        Assert.DoesNotContain(semi.Player2ID, {final.Player1ID, final.Player2ID})
         PlayAll(div)
         Assert.True(div.IsDone)
-        Assert.Equal("L2,L4,L1", Winners(div))
+        Assert.Equal("L1,L2,L3", Winners(div))
     End Sub
 
     <Fact> Public Sub DoubleEliminationSendsTheLoserToTheLosersBracket()
