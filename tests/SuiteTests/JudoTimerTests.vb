@@ -23,6 +23,7 @@ Public Class JudoTimerTests
         For Each name As String In {"mMainTimer", "mOsaekomiTimer"}
             CType(Field(name), MyTimer).StopTimer()
         Next
+        CType(Field("mAnimationTimer"), Timers.Timer).Stop()
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
             If f IsNot frm AndAlso f.Owner Is frm Then f.Dispose()
         Next
@@ -606,6 +607,49 @@ Public Class JudoTimerTests
         Menu("ImportPreferencesToolStripMenuItem")
         Assert.Equal(Color.RoyalBlue.ToArgb(), Board.Helper(1).BackgroundColor.ToArgb())
         Assert.IsType(Of DisplayFormJudo)(Board)
+    End Sub
+
+    ''' <summary>
+    ''' Matte during a hold freezes it (sono-mama) and hajime resumes it; under sambo rules the
+    ''' holder gets 2 points at waza-ari time and 2 more at ippon time, where the hold ends.
+    ''' </summary>
+    <Fact> Public Sub OsaekomiSonoMamaResumesAndSamboHoldScoresPoints()
+        UseRules(Of RulesSambo)()
+        Key(Keys.Enter)
+        Key(Keys.NumPad6)
+        Key(Keys.Enter)
+        Assert.False(HoldTimer.IsRunning)
+        Assert.True(CBool(Field("mbSonoMama")))
+        Key(Keys.Enter)
+        Assert.True(HoldTimer.IsRunning)
+        Dim rules As RulesBase = RulesBase.GetInstance(Of RulesSambo)()
+        HoldTimer.Value = rules.OsaekomiWazaAriTime
+        WaitFor(Function() frm.mScore(2).Points = 2)
+        Assert.Equal("2", Ctl("ledRightPoints").Text.Trim())
+        HoldTimer.Value = rules.OsaekomiIpponTime
+        WaitFor(Function() Not HoldTimer.IsRunning)
+        Assert.Equal(4, frm.mScore(2).Points)
+        Assert.Equal(0, frm.mScore(1).Points)
+    End Sub
+
+    ''' <summary>
+    ''' On the aikido board a click on a tsuki-ari digit scores it, as does a tsuki-ari key set in the
+    ''' key grid, and a click on the T gives that player the tanto, shown by the T's reversed colours.
+    ''' </summary>
+    <Fact> Public Sub AikidoTsukiAriAndTanto()
+        UseRules(Of RulesTomikiAkido)()
+        Click(Ctl("ledRightTsukiAri"))
+        Assert.Equal("1", Ctl("ledRightTsukiAri").Text)
+        Dim keyGrid As New KeyboardSettingsWrapper()
+        keyGrid.Keyboard_Player1_30TsukiAriUp = Keys.T
+        Key(Keys.T)
+        Assert.Equal("1", Ctl("ledLeftTsukiAri").Text)
+        Click(Ctl("lblLeftTsukiAri"))
+        Click(Ctl("lblRightTsukiAri"))
+        Assert.False(frm.mScore(1).HasTanto)
+        Assert.True(frm.mScore(2).HasTanto)
+        Assert.Equal(Board.Helper(2).BackgroundColor, Ctl("lblRightTsukiAri").ForeColor)
+        Assert.Equal(Board.Helper(1).BackgroundColor, Ctl("lblLeftTsukiAri").BackColor)
     End Sub
 
 End Class
