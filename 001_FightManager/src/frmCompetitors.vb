@@ -829,8 +829,9 @@ Public Class frmCompetitors
             ' to indicate which divisions this player is part of 
             Dim player = CType(lvwPlayers.SelectedItems(0).Tag, CompetitorRow)
             ' A tree selection on some other node is cleared so the tree does not show an
-            ' unrelated selection.
-            If (Not treDivisions.SelectedNode Is Nothing) AndAlso (Not treDivisions.SelectedNode.Tag Is player) Then
+            ' unrelated selection, when the selection is made in the list: a division selected in
+            ' the tree selects its players here, and must stay selected for its menu and buttons.
+            If lvwPlayers.Focused AndAlso (Not treDivisions.SelectedNode Is Nothing) AndAlso (Not treDivisions.SelectedNode.Tag Is player) Then
                 treDivisions.SelectedNode = Nothing
             End If
             ' loop all divisions in the treeview 

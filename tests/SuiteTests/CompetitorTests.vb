@@ -91,8 +91,8 @@ Public Class CompetitorTests
     End Function
 
     Private Shared Function Members(frm As frmCompetitors, div As Division) As String
-        Return String.Join(",", DivisionNode(frm, div).Nodes.Cast(Of TreeNode).Select(Function(n) CType(n.Tag, TournamentDB.CompetitorRow).FirstName).OrderBy(Function(n) n)) & "/" &
-               String.Join(",", div.PlayerIDs.Select(Function(id) sManager.Players(id).FirstName).OrderBy(Function(n) n))
+        Return String.Join(",", DivisionNode(frm, div).Nodes.Cast(Of TreeNode).Select(Function(n) CType(n.Tag, TournamentDB.CompetitorRow).FirstName)) & "/" &
+               String.Join(",", div.PlayerIDs.Select(Function(id) sManager.Players(id).FirstName))
     End Function
 
     <Fact> Public Sub CompetitorEditedThenDeletedFromTheList()
@@ -233,21 +233,33 @@ Public Class CompetitorTests
         frm.Close()
     End Sub
 
-    <Fact> Public Sub DivisionMemberRemovedAndSubstituted()
+    <Fact> Public Sub CompetitorsDraggedIntoADivisionSortedRemovedAndSubstituted()
         Dim frm = NewCompetitorsForm()
-        Dim div = AddDivision(frm, "Open", "Cy", "Ann", "Ben")
-        frm.treDivisions.SelectedNode = DivisionNode(frm, div).Nodes.Cast(Of TreeNode).Single(Function(n) n.Text.Contains("Cy"))
+        Dim div = AddDivision(frm, "Open", "Cy", "Ann")
+        Dim ben = AddCompetitor("Ben", "X")
+        ' The drag from the list carries a DragItem with the competitors; it is dropped on the division's node.
+        Dim drag = frm.GetType.GetNestedType("DragItem", Reflection.BindingFlags.NonPublic)
+        Dim item = Activator.CreateInstance(drag)
+        CType(drag.GetField("Players").GetValue(item), IList).Add(ben)
+        Dim at = frm.treDivisions.PointToScreen(DivisionNode(frm, div).Bounds.Location)
+        Dim drop = frm.GetType.GetMethod("treDivisions_DragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        drop.Invoke(frm, {frm.treDivisions, New DragEventArgs(New DataObject(item), 0, at.X + 2, at.Y + 2, DragDropEffects.All, DragDropEffects.Copy)})
+        Assert.Equal("Ben,Cy,Ann/Ben,Cy,Ann", Members(frm, div))
+        frm.treDivisions.SelectedNode = DivisionNode(frm, div)
+        frm.mnuDivSortByFirstName.PerformClick()
+        Assert.Equal("Ann,Ben,Cy/Ann,Ben,Cy", Members(frm, div))
+        frm.treDivisions.SelectedNode = DivisionNode(frm, div).Nodes(2)
         WithDialogs(AddressOf frm.mnuDivCtxRemoveCompetitor.PerformClick, Sub(dlg) dlg.DialogResult = DialogResult.OK)
         Assert.Equal("Ann,Ben/Ann,Ben", Members(frm, div))
         AddCompetitor("Dee", "X")
-        frm.treDivisions.SelectedNode = DivisionNode(frm, div).Nodes.Cast(Of TreeNode).Single(Function(n) n.Text.Contains("Ann"))
+        frm.treDivisions.SelectedNode = DivisionNode(frm, div).Nodes(0)
         WithDialogs(AddressOf frm.mnuDivCtxSubstituteCompetitor.PerformClick,
                     Sub(dlg)
                         Dim subst = DirectCast(dlg, frmSubstitute)
                         subst.cboCompetitor.SelectedItem = subst.cboCompetitor.Items.Cast(Of TournamentDB.CompetitorRow).Single(Function(p) p.FirstName = "Dee")
                         subst.btnOK.PerformClick()
                     End Sub)
-        Assert.Equal("Ben,Dee/Ben,Dee", Members(frm, div))
+        Assert.Equal("Dee,Ben/Dee,Ben", Members(frm, div))
         frm.Close()
     End Sub
 
