@@ -68,7 +68,8 @@ Public Class WebServer
     End Property
 
     Private Sub Listen()
-        While (True)
+        ' Stop drops the listener; the thread then ends here rather than spinning until it is aborted.
+        While _listener IsNot Nothing
             Try
                 Dim ctx = _listener.GetContext()
                 Threading.ThreadPool.QueueUserWorkItem(AddressOf Me.processRequest, ctx)
