@@ -602,7 +602,8 @@ Public Class frmCompetitors
     Private Sub AddTeamNodesToDivNode(div As Division, Node As TreeNode)
         ' Only teams that exist in the bracket are added. Each node's Tag is the team's competitor
         ' record, matching other code that casts level-1 tags to CompetitorRow.
-        If div.BracketType = eBracketType.TeamVsTeam Then
+        ' A division without its two teams yet has no bracket.
+        If div.BracketType = eBracketType.TeamVsTeam AndAlso div.Bracket IsNot Nothing Then
             Dim b = CType(div.Bracket, BracketTeamVsTeam)
             If Not b.TeamA Is Nothing Then
                 ' Add the first Team to the division 

@@ -263,4 +263,33 @@ Public Class CompetitorTests
         frm.Close()
     End Sub
 
+    <Fact> Public Sub TeamVsTeamSetupPairsTheTeamsMembers()
+        Dim frm = NewCompetitorsForm()
+        Dim div As New Division With {.Description = "Reds v Blues", .BracketType = JudoTimer.Messaging.Common.eBracketType.TeamVsTeam, .CompetitorsAreTeams = True}
+        div.Row.Rules = sRules
+        sManager.AddDivision(div)
+        For Each team In {AddCompetitor("", "Reds", True), AddCompetitor("", "Blues", True)}
+            div.AddPlayerID(div.PlayerIDs.Count, team.ID)
+        Next
+        Dim ann = AddCompetitor("Ann", "A"), ben = AddCompetitor("Ben", "B")
+        Using tvt As New frmSetupTeamVsTeam(div)
+            tvt.Show()
+            tvt.btnNext.PerformClick()
+            tvt.lstAvailableCompetitors.Items.Cast(Of ListViewItem).Single(Function(i) i.Tag Is ann).Selected = True
+            tvt.btnAddToTeamA.PerformClick()
+            tvt.lstAvailableCompetitors.Items.Cast(Of ListViewItem).Single(Function(i) i.Tag Is ben).Selected = True
+            tvt.btnAddToTeamB.PerformClick()
+            tvt.btnNext.PerformClick()
+            Dim fights = CType(tvt.BindingSource1.DataSource, TournamentDB.FightViewDataTable)
+            Dim row = fights.NewFightViewRow()
+            row.PlayerA = ann.ID
+            row.PlayerB = ben.ID
+            fights.AddFightViewRow(row)
+            tvt.btnFinish.PerformClick()
+        End Using
+        Assert.Equal("Reds/Blues", CType(div.Bracket, BracketTeamVsTeam).TeamA.TeamCompetitorRecord.LastName & "/" & CType(div.Bracket, BracketTeamVsTeam).TeamB.TeamCompetitorRecord.LastName)
+        Assert.Equal("Ann/Ben", String.Join(";", div.Fights.Select(Function(f) sManager.Players(f.Player1ID).FirstName & "/" & sManager.Players(f.Player2ID).FirstName)))
+        frm.Close()
+    End Sub
+
 End Class
