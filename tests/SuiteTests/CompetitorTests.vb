@@ -111,7 +111,7 @@ Public Class CompetitorTests
         frm.Close()
     End Sub
 
-    <Fact> Public Sub PhotoFromAFileIsShownAndKept()
+    <Fact> Public Sub PhotoFromAFileAndFromTheWebcamAreKept()
         Dim frm = NewCompetitorsForm()
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "fma-photo.png")
         Using bmp As New Bitmap(30, 40)
@@ -125,10 +125,22 @@ Public Class CompetitorTests
                         Dim ed = DirectCast(dlg, frmEditCompetitor)
                         ed.txtPhotoFileName.Text = file
                         shown = ed.PictureBox1.Image.Size
-                        ed.btnOK.PerformClick()
+                        ed.btnShowPhoto.Checked = True
+                        ed.btnStartStopVideo.PerformClick()
+                        ' The capture waits for the live picture while the dialog runs.
+                        Dim later As New Timer With {.Interval = 1000}
+                        AddHandler later.Tick, Sub()
+                                                   later.Dispose()
+                                                   ed.btnCaptureImage.PerformClick()
+                                                   ed.btnOK.PerformClick()
+                                               End Sub
+                        later.Start()
                     End Sub)
         Assert.Equal(New Size(30, 40), shown)
         Assert.Equal(file, c.PhotoFileName)
+        Using ms As New IO.MemoryStream(Convert.FromBase64String(c.Photo)), photo As New Bitmap(ms)
+            Assert.True(photo.Width > 0)
+        End Using
         IO.File.Delete(file)
         frm.Close()
     End Sub
