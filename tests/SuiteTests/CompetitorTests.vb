@@ -304,4 +304,27 @@ Public Class CompetitorTests
         frm.Close()
     End Sub
 
+    <Fact> Public Sub CompetitorsImportedFromACsvFileThroughTheColumnMapping()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "fma-import.csv")
+        IO.File.WriteAllText(file, "First Name,Last Name,Age,Weight,Gender,Belt,Team,Phone" & vbLf & "Ann,Abe,12,40kg,F,Yellow,Kodokan,555-1" & vbLf & "Ben,Bo,13,95 lbs,M,Orange,Budokwai,555-2")
+        Dim main As New frmMain
+        Dim mapping As String = Nothing
+        WithDialogs(Sub() main.GetType.GetMethod("ImportCompetitorsStep1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main, {file}),
+                    Sub(dlg)
+                        Dim settings = DirectCast(dlg, frmImportSettings)
+                        mapping = String.Join(",", settings.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).FormattedValue & "=" & r.Cells(1).FormattedValue))
+                        ' Phone is unmapped by choosing the blank field in its cell.
+                        settings.DataGridView1.CurrentCell = settings.DataGridView1.Rows(7).Cells(1)
+                        settings.DataGridView1.BeginEdit(False)
+                        DirectCast(settings.DataGridView1.EditingControl, ComboBox).SelectedIndex = 0
+                        settings.DataGridView1.EndEdit()
+                        settings.btnOK.PerformClick()
+                    End Sub)
+        Assert.Equal("First Name=First Name,Last Name=Last Name,Age=Age,Weight=Weight,Gender=Gender,Belt=Rank,Team=Club,Phone=Phone", mapping)
+        Assert.Equal("Ann Abe 12 88.2 Female Kodokan;Ben Bo 13 95 Male Budokwai", String.Join(";", sManager.DB.Competitor.Select(Function(c) String.Join(" ", c.FirstName, c.LastName, c.Age, c.Weight, c.Gender, c.Club))))
+        Assert.True(sManager.DB.Competitor.All(Function(c) c.IsPhoneNumberNull))
+        Assert.Equal(2, sManager.DB.ClubData.Count)
+        IO.File.Delete(file)
+    End Sub
+
 End Class
