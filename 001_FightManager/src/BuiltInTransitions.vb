@@ -29,15 +29,15 @@ Public MustInherit Class MaskedTransition
             Me.TempImage = New Bitmap(TargetImage.Width, TargetImage.Height, PixelFormat.Format32bppRgb)
 
             ' The mask is only raw 16-bit storage, read and written through its locked bits and
-            ' never drawn.
-            Me.MaskImage = New Bitmap(TargetImage.Width, TargetImage.Height, PixelFormat.Format16bppGrayScale)
+            ' never drawn; each row's 16-bit values fill the first half of a 32-bit row (libgdiplus has no 16-bit format).
+            Me.MaskImage = New Bitmap(TargetImage.Width, TargetImage.Height, PixelFormat.Format32bppRgb)
             'Copy orig image to destination bitmap 
             Using g As Graphics = Graphics.FromImage(Me.TempImage)
                 Dim rect = New Rectangle(0, 0, TargetImage.Width, TargetImage.Height)
                 g.DrawImage(OrigImg, rect, 0, 0, OrigImg.Width, OrigImg.Height, GraphicsUnit.Pixel)
                 ' The mask stays locked for the life of Data, so its Scan0 is valid on every
                 ' frame; Dispose unlocks it.
-                Me.MaskBits = Me.MaskImage.LockBits(rect, ImageLockMode.ReadWrite, PixelFormat.Format16bppGrayScale)
+                Me.MaskBits = Me.MaskImage.LockBits(rect, ImageLockMode.ReadWrite, PixelFormat.Format32bppRgb)
             End Using
         End Sub
 
@@ -165,7 +165,7 @@ Public MustInherit Class MaskedTransition
             Next
         Else
             Dim hlpr As New ImageHelpers.ImageHelper
-            hlpr.MaskImage(CInt(Data.TargBits.Scan0), Data.TargBits.Stride, CInt(Data.DestBits.Scan0), Data.DestBits.Stride, CInt(Data.MaskBits.Scan0), Data.MaskBits.Stride, Data.MaskBits.Height, Data.MaskBits.Width, Data.threshold)
+            hlpr.MaskImage(Data.TargBits.Scan0, Data.TargBits.Stride, Data.DestBits.Scan0, Data.DestBits.Stride, Data.MaskBits.Scan0, Data.MaskBits.Stride, Data.MaskBits.Height, Data.MaskBits.Width, Data.threshold)
         End If
         Data.TempImage.UnlockBits(Data.DestBits)
         Data.TargetImage.UnlockBits(Data.TargBits)

@@ -4,13 +4,13 @@ Namespace Global.ImageHelpers
 
     ''' <summary>
     ''' The masking step of MaskedTransition's Unmanaged mode, working on locked bitmap bits passed
-    ''' as addresses: every target pixel whose 16-bit mask value is below the threshold is copied
-    ''' into the destination. The bitmaps are 32 bits a pixel; the mask is 16 bits a pixel.
+    ''' as pointers: every target pixel whose 16-bit mask value is below the threshold is copied
+    ''' into the destination. The bitmaps are 32 bits a pixel; the mask holds a 16-bit value a pixel.
     ''' </summary>
     Public Class ImageHelper
 
-        Public Sub MaskImage(targ As Integer, targStride As Integer, dest As Integer, destStride As Integer, mask As Integer, maskStride As Integer, height As Integer, width As Integer, threshold As Integer)
-            Dim targRow As New IntPtr(targ), destRow As New IntPtr(dest), maskRow As New IntPtr(mask)
+        Public Sub MaskImage(targ As IntPtr, targStride As Integer, dest As IntPtr, destStride As Integer, mask As IntPtr, maskStride As Integer, height As Integer, width As Integer, threshold As Integer)
+            Dim targRow As IntPtr = targ, destRow As IntPtr = dest, maskRow As IntPtr = mask
             For y As Integer = 0 To height - 1
                 For x As Integer = 0 To width - 1
                     If Marshal.ReadInt16(maskRow, x * 2) < threshold Then

@@ -724,15 +724,15 @@ Public Class frmReports
                     Dim item As Renderable = lstSlides.SelectedItems(0).Tag
                     RenderPage(item, mCurPage, False)
                 Else
-                    ' When the aux display is hidden, it is painted once before being shown so it
-                    ' does not appear blank. Later changes reach it through mCanvases.
+                    ' When the aux display is hidden, it is shown (its Load sizes it and clears its
+                    ' picture) and then painted once so it does not appear blank. Later changes reach it through mCanvases.
+                    sAuxDisplay.Visible = True
                     Dim item As Renderable = lstSlides.SelectedItems(0).Tag
                     Dim paintCanvas As New Canvas(sAuxDisplay.PictureBox1, mCurPage, True)
                     mbResizing = True
                     paintCanvas.Paint(item)
                     mbResizing = False
                     paintCanvas.Dispose()
-                    sAuxDisplay.Visible = True
                 End If
             End If
         End If
