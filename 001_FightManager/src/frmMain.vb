@@ -238,8 +238,8 @@ Public Class frmMain
     Private Sub frmMain_MdiChildActivate(sender As Object, e As System.EventArgs) Handles Me.MdiChildActivate
         ToolStrip1.SuspendLayout()
 
-        ' Remove any toolstrip items from the child form
-        ToolStripManager.RevertMerge(ToolStrip1)
+        ' Remove any toolstrip items from the child form. Mono throws here when nothing is merged yet.
+        Try : ToolStripManager.RevertMerge(ToolStrip1) : Catch ex As ArgumentNullException : End Try
 
         If (ActiveMdiChild IsNot Nothing) Then
             ' Check if the newly activated child form has a MainToolStrip property.

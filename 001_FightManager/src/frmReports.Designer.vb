@@ -123,7 +123,8 @@ Partial Class frmReports
         resources.ApplyResources(Me.lstSlides, "lstSlides")
         Me.lstSlides.CheckBoxes = True
         Me.lstSlides.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader1})
-        Me.lstSlides.Groups.AddRange(New System.Windows.Forms.ListViewGroup() {CType(resources.GetObject("lstSlides.Groups"), System.Windows.Forms.ListViewGroup), CType(resources.GetObject("lstSlides.Groups1"), System.Windows.Forms.ListViewGroup), CType(resources.GetObject("lstSlides.Groups2"), System.Windows.Forms.ListViewGroup), CType(resources.GetObject("lstSlides.Groups3"), System.Windows.Forms.ListViewGroup)})
+        ' The groups are made here, not read from the .resx: Mono cannot add a ListViewGroup deserialized without items. frmReports_Load sets their headers.
+        Me.lstSlides.Groups.AddRange(New System.Windows.Forms.ListViewGroup() {New System.Windows.Forms.ListViewGroup("grpStatusScreens", ""), New System.Windows.Forms.ListViewGroup("grpBrackets", ""), New System.Windows.Forms.ListViewGroup("grpResults", ""), New System.Windows.Forms.ListViewGroup("grpRankings", "")})
         Me.lstSlides.HeaderStyle = System.Windows.Forms.ColumnHeaderStyle.None
         Me.lstSlides.HideSelection = False
         Me.lstSlides.LargeImageList = Me.ImageList1

@@ -267,7 +267,8 @@ Public Class frmReports
             ' DeleteReport removes this handler again, so a deleted report stops triggering
             ' repaints.
             AddHandler item.PaintNeededEvent, AddressOf OnItemNeedsRepaint
-            ThreadPool.QueueUserWorkItem(AddressOf RenderThumbnailBackground, item)
+            ' Thumbnails are drawn on the UI thread in turn: libgdiplus (Mono) crashes when text is drawn on several threads at once.
+            BeginInvoke(New WaitCallback(AddressOf RenderThumbnailBackground), item)
         End With
     End Sub
 
@@ -386,7 +387,7 @@ Public Class frmReports
         End If
 
         ' always queue thumbnail renders
-        ThreadPool.QueueUserWorkItem(AddressOf RenderThumbnailBackground, item)
+        BeginInvoke(New WaitCallback(AddressOf RenderThumbnailBackground), item)
     End Sub
 
     Private Sub Timer2_Tick(sender As Object, e As EventArgs) Handles Timer2.Tick
@@ -394,7 +395,7 @@ Public Class frmReports
         Timer2.Stop()
         For Each listViewItem As ListViewItem In lstSlides.Items
             Dim item As Renderable = listViewItem.Tag
-            ThreadPool.QueueUserWorkItem(AddressOf RenderThumbnailBackground, item)
+            BeginInvoke(New WaitCallback(AddressOf RenderThumbnailBackground), item)
         Next
     End Sub
 
