@@ -1,0 +1,163 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Threading
+Imports FightManager
+Imports JudoTimer.Messaging
+Imports Xunit
+
+Public Class ReportTests
+
+    ''' <summary>Adds to the open tournament one round-robin division of three club members.</summary>
+    Private Shared Function AddDivision() As Division
+        Dim div As New Division()
+        ' As frmEditDivision's UpdateDivision fills a new division.
+        div.Description = "Men's Open"
+        div.Gender = JudoTimer.Messaging.Common.eGender.Male
+        div.AgeGroup = "Adults"
+        div.MinAge = 0
+        div.MaxAge = 999
+        div.MinWeight = 0
+        div.MaxWeight = 999
+        div.WeightClass = "Open"
+        div.BracketType = JudoTimer.Messaging.Common.eBracketType.RoundRobin
+        sManager.AddDivision(div)
+        For Each name In {"Ann Abe Kano", "Ben Bo Kano", "Cy Cole Budo"}
+            Dim c = sManager.NewCompetitor()
+            c.FirstName = name.Split(" "c)(0)
+            c.LastName = name.Split(" "c)(1)
+            c.Club = name.Split(" "c)(2)
+            c.Age = 25
+            c.Weight = 80
+            c.Gender = JudoTimer.Messaging.Common.eGender.Male
+            c.Status = Enums.CompetitorStatus.CheckedIn
+            sManager.AddPlayer(c)
+            div.AddPlayerID(div.PlayerIDs.Count, c.ID)
+        Next
+        Return div
+    End Function
+
+    ''' <summary>Fights every match of the division, the competitor on the first side winning by ippon.</summary>
+    Private Shared Sub FightAll(div As Division)
+        For Each f In div.Fights.ToList
+            f.Player1Score.Ippon = 1
+            sManager.EndFight(f, False)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Runs the job (a Shared function of this class taking the main window) in FightManager started as its users
+    ''' start it: through its Main, in an application domain of its own, so that FightManager is the entry assembly
+    ''' whose PropertiesAndEnums the property grids read. The program is left running in the background, as closing
+    ''' it stops its web server by aborting a thread.
+    ''' </summary>
+    Private Shared Function InProgram(job As String) As String
+        Dim exe = GetType(frmMain).Assembly.Location
+        Dim program = AppDomain.CreateDomain(job, Nothing, New AppDomainSetup With {.ApplicationBase = Path.GetDirectoryName(exe)})
+        Dim run As New Thread(Sub() program.ExecuteAssembly(exe)) With {.IsBackground = True}
+        run.SetApartmentState(ApartmentState.STA)
+        run.Start()
+        program.SetData("job", job)
+        program.DoCallBack(AddressOf RunJob)
+        Return CStr(program.GetData("result"))
+    End Function
+
+    Private Shared Sub RunJob()
+        Dim main As frmMain = Nothing
+        For i = 1 To 300
+            main = Application.OpenForms.OfType(Of frmMain).FirstOrDefault
+            If main IsNot Nothing AndAlso main.IsHandleCreated AndAlso main.ActiveMdiChild IsNot Nothing Then Exit For
+            Thread.Sleep(100)
+        Next
+        Dim job = GetType(ReportTests).GetMethod(CStr(AppDomain.CurrentDomain.GetData("job")), BindingFlags.NonPublic Or BindingFlags.Static)
+        AppDomain.CurrentDomain.SetData("result", main.Invoke(Function()
+                                                                   Try
+                                                                       Return job.Invoke(Nothing, {main})
+                                                                   Catch ex As Exception
+                                                                       Return ex.ToString
+                                                                   End Try
+                                                               End Function))
+    End Sub
+
+    ''' <summary>Pumps the program's messages until done is true or five seconds have passed.</summary>
+    Private Shared Sub WaitFor(done As Func(Of Boolean))
+        Dim until = Date.Now.AddSeconds(5)
+        While Date.Now < until AndAlso Not done()
+            Application.DoEvents()
+            Thread.Sleep(20)
+        End While
+    End Sub
+
+    Private Shared Function SlideShow(main As frmMain) As String
+        FightAll(AddDivision())
+        main.btnReports.PerformClick()
+        Dim frm = DirectCast(main.ActiveMdiChild, frmReports)
+        Dim said As New List(Of String)
+        Dim selected = Function() frm.lstSlides.SelectedItems(0).Group.Name & ":" & frm.lstSlides.SelectedItems(0).Text
+        said.Add(String.Join(",", frm.lstSlides.Groups.Cast(Of ListViewGroup).Select(Function(g) g.Header & "=" & g.Items.Count)))
+        frm.btnFirst.PerformClick()
+        said.Add(selected())
+        frm.btnNext.PerformClick()
+        said.Add(selected())
+        frm.btnPrev.PerformClick()
+        said.Add(selected())
+        frm.btnLast.PerformClick()
+        said.Add(selected())
+        ' Mirror to aux: the hidden aux window is painted with the slide and shown.
+        frm.btnAuxDisplay.PerformClick()
+        WaitFor(Function() sAuxDisplay.PictureBox1.Image IsNot Nothing)
+        said.Add("aux " & sAuxDisplay.Visible & " " & (sAuxDisplay.PictureBox1.Image IsNot Nothing))
+        ' Auto-play goes on to the next checked slide, after the frame time.
+        frm.tmrFrameTimer.Interval = 200
+        frm.lstSlides.Items(0).Checked = True
+        frm.btnPlay.PerformClick()
+        WaitFor(Function() frm.lstSlides.Items(0).Selected)
+        said.Add("play " & selected())
+        frm.btnPause.PerformClick()
+        said.Add("paused " & Not frm.tmrFrameTimer.Enabled)
+        Return String.Join("|", said)
+    End Function
+
+    <Fact> Public Sub SlideShowListsEveryReportStepsThroughThemAndMirrorsToTheAuxWindow()
+        Assert.Equal("Status Screens=1,Brackets=1,Results=1,Rank=5|" &
+                     "grpBrackets:Men's Open|grpRankings:Club Rankings (By Age and Gender)|grpBrackets:Men's Open|grpBrackets:Men's Open|" &
+                     "aux True True|play grpBrackets:Men's Open|paused True", InProgram(NameOf(SlideShow)))
+    End Sub
+
+    Private Shared Function Differs(a As Bitmap, b As Bitmap) As Boolean
+        For y = 0 To a.Height - 1 Step 2
+            For x = 0 To a.Width - 1 Step 2
+                If a.GetPixel(x, y).ToArgb <> b.GetPixel(x, y).ToArgb Then Return True
+            Next
+        Next
+        Return False
+    End Function
+
+    Private Shared Function Transitions(main As frmMain) As String
+        Dim bracket = AddDivision().Bracket
+        Dim said As New List(Of String)
+        ' The transitions frmReports offers, in its order.
+        For Each tran As Transition In {New TransitionFade, New TransitionWipeLeftToRight, New TransitionWipeRightToLeft, New TransitionWipeTopToBottom,
+                                        New TransitionWipeBottomToTop, New TransitionWipeCenterIn, New TransitionWipeCenterOut, New TransitionDissolve}
+            Dim box As New PictureBox With {.Size = New Size(160, 120), .Image = New Bitmap(160, 120)}
+            Using g = Graphics.FromImage(box.Image)
+                g.Clear(Color.Red)
+            End Using
+            Dim oldPage = New Bitmap(box.Image), frame As New Bitmap(160, 120), newPage As New Bitmap(160, 120)
+            tran.Duration = 2000
+            Dim running = tran.Start(New List(Of PictureBox) From {box}, bracket, 1)
+            Thread.Sleep(700)
+            box.DrawToBitmap(frame, New Rectangle(0, 0, 160, 120))
+            running.StopTransition(False)
+            box.DrawToBitmap(newPage, New Rectangle(0, 0, 160, 120))
+            ' The frame lies between the pages: it differs from both, and the new page differs from the old.
+            said.Add(tran.Name & " " & Differs(newPage, oldPage) & Differs(frame, oldPage) & Differs(frame, newPage))
+        Next
+        Return String.Join("|", said)
+    End Function
+
+    <Fact> Public Sub EachTransitionDrawsFramesBetweenTheOldAndTheNewPage()
+        Assert.Equal("Fade TrueTrueTrue|Wipe left to right TrueTrueTrue|Wipe right to left TrueTrueTrue|Wipe top to bottom TrueTrueTrue|" &
+                     "Wipe bottom to top TrueTrueTrue|Wipe center in TrueTrueTrue|Wipe center out TrueTrueTrue|Dissolve TrueTrueTrue", InProgram(NameOf(Transitions)))
+    End Sub
+
+End Class
