@@ -172,6 +172,8 @@ Public Class frmCompetitors
             sManager.AddDefaultRankCategories()
         End If
 
+        ' Mono sorts each added node while a sorter is set; the sorter is set again below.
+        treDivisions.TreeViewNodeSorter = Nothing
         For Each div As Division In sManager.Divisions.Values
             ' Add division to the tree view
             Dim node As New TreeNode
@@ -600,7 +602,8 @@ Public Class frmCompetitors
     Private Sub AddTeamNodesToDivNode(div As Division, Node As TreeNode)
         ' Only teams that exist in the bracket are added. Each node's Tag is the team's competitor
         ' record, matching other code that casts level-1 tags to CompetitorRow.
-        If div.BracketType = eBracketType.TeamVsTeam Then
+        ' A division without its two teams yet has no bracket.
+        If div.BracketType = eBracketType.TeamVsTeam AndAlso div.Bracket IsNot Nothing Then
             Dim b = CType(div.Bracket, BracketTeamVsTeam)
             If Not b.TeamA Is Nothing Then
                 ' Add the first Team to the division 
@@ -827,8 +830,9 @@ Public Class frmCompetitors
             ' to indicate which divisions this player is part of 
             Dim player = CType(lvwPlayers.SelectedItems(0).Tag, CompetitorRow)
             ' A tree selection on some other node is cleared so the tree does not show an
-            ' unrelated selection.
-            If (Not treDivisions.SelectedNode Is Nothing) AndAlso (Not treDivisions.SelectedNode.Tag Is player) Then
+            ' unrelated selection, when the selection is made in the list: a division selected in
+            ' the tree selects its players here, and must stay selected for its menu and buttons.
+            If lvwPlayers.Focused AndAlso (Not treDivisions.SelectedNode Is Nothing) AndAlso (Not treDivisions.SelectedNode.Tag Is player) Then
                 treDivisions.SelectedNode = Nothing
             End If
             ' loop all divisions in the treeview 
@@ -1035,7 +1039,10 @@ Public Class frmCompetitors
             End If
         End If
 
-        ' Add the player to the division. 
+        ' Add the player to the division. Mono also sorts on Insert while a sorter is set, so the sorter is
+        ' put aside until the node is in place.
+        Dim sorter = DivNode.TreeView.TreeViewNodeSorter
+        DivNode.TreeView.TreeViewNodeSorter = Nothing
         DivNode.TreeView.Sorted = False
 
         ' A drop on the division node itself puts the player at the top. A drop on a competitor
@@ -1056,6 +1063,7 @@ Public Class frmCompetitors
         ' Sorted was switched off just before the Insert calls because a sorted TreeView ignores
         ' the index passed to Insert and places the node by its sorter. It is switched back on
         ' once the node sits at the chosen position.
+        DivNode.TreeView.TreeViewNodeSorter = sorter
         DivNode.TreeView.Sorted = True
 
         ' Ensure that the newly created node is visible to
