@@ -446,8 +446,8 @@ Public Class Division
             mRow.RequestedBracketType = CInt(value)
             mRow.BracketType = CInt(value)
             Dim current As BracketBase = mBracket
-            ' Clearing the bracket forces a full rebuild. With a bracket still present, a pool
-            ' bracket would only have its fights renumbered.
+            ' Clearing the bracket forces a full rebuild. With a bracket still present, a team
+            ' match would only have its fights renumbered.
             mBracket = Nothing
             If Not String.IsNullOrEmpty(Me.ID) Then
                 GenerateBracket()
@@ -521,8 +521,8 @@ Public Class Division
                 ' Create now in case a serious error prevents it from being created during form loading.
                 If mBracket Is Nothing Then GenerateBracket()
 
-                ' Nothing when generation failed or built no bracket, for example a non-pool
-                ' division with fewer than two players.
+                ' Nothing when generation failed or built no bracket, for example a division
+                ' other than a team match with fewer than two players.
                 If mBracket Is Nothing Then
                     Return Nothing
                 Else
@@ -789,8 +789,8 @@ Public Class Division
     End Sub
 
     Public Sub RecomputeBracket()
-        ' Pool brackets are never rebuilt here, even when the players change.
-        If BracketType = eBracketType.DoublePool Then Return
+        ' Team matches (their fights come from the Team vs Team setup) are never rebuilt here, even when the players change.
+        If BracketType = eBracketType.TeamVsTeam Then Return
         If MatchesStarted() Then Throw New Exception(My.Resources.Error_CannotChangeBracketOnceMatchesStarted)
         ' Generation errors are logged and swallowed. mBracket may then stay Nothing, and no
         ' change event is raised.
@@ -932,7 +932,7 @@ Public Class Division
     End Function
 
     Public Sub GenerateBracket()
-        If MatchesStarted() AndAlso Row.BracketType <> eBracketType.DoublePool Then
+        If MatchesStarted() AndAlso Row.BracketType <> eBracketType.TeamVsTeam Then
             Throw New Exception(My.Resources.Error_CannotChangeBracketOnceMatchesStarted)
         End If
         ' Each run starts again from the requested type, so the automatic changes below are
@@ -943,13 +943,13 @@ Public Class Division
         Dim iFights = mRow.GetChildRows("Division_Fight")
         ' In case we already have a schedule for this bracket, copy it over.
         Dim orderNums As New List(Of Integer)
-        ' An existing pool bracket keeps its fights. Only their order numbers are collected here
+        ' An existing team match keeps its fights. Only their order numbers are collected here
         ' and reapplied below.
-        If Me.BracketType = eBracketType.DoublePool AndAlso mBracket IsNot Nothing Then
+        If Me.BracketType = eBracketType.TeamVsTeam AndAlso mBracket IsNot Nothing Then
             For Each f As TournamentDB.FightRow In iFights
                 If Not f.IsOrderWithinTournamentNull Then orderNums.Add(f.OrderWithinTournament)
             Next
-        ElseIf mPlayerIDs.Count > 1 Or mRow.BracketType = eBracketType.DoublePool Then
+        ElseIf mPlayerIDs.Count > 1 Or mRow.BracketType = eBracketType.TeamVsTeam Then
             ' With exactly two players, type 3 becomes single elimination. With more than two,
             ' single elimination becomes round robin. The requested type is left as it was.
             If mPlayerIDs.Count = 2 And Me.BracketType = CType(3, eBracketType) Then mRow.BracketType = eBracketType.Best2OutOf3
@@ -965,7 +965,7 @@ Public Class Division
             ' GenerateBracket will re-create the fights
             mBracket.GenerateBracket(mPlayerIDs)
         Else
-            ' Fewer than two players and not a pool means nothing is built. mBracket keeps its
+            ' Fewer than two players and not a team match means nothing is built. mBracket keeps its
             ' current value, which is Nothing when called from RecomputeBracket or the BracketType
             ' setter.
             Return

@@ -7,7 +7,7 @@ Imports BT = JudoTimer.Messaging.Common.eBracketType
 ''' <summary>Brackets and the match queue, driven through frmMatches, frmEditMatch and the bracket engine as frmMain joins them.</summary>
 Public Class BracketTests
 
-    ''' <summary>A new tournament holding one division of n competitors (L1..Ln), given its bracket type afterwards as frmEditDivision does.</summary>
+    ''' <summary>A new tournament holding one division of the given type, as frmEditDivision makes it, and n competitors (L1..Ln) put into it.</summary>
     Private Shared Function NewDivision(type As BT, n As Integer) As Division
         sRules = RulesBase.GetInstance(FightManager.My.MySettings.Default.Rules)
         sManager = New Manager(True)
@@ -18,6 +18,7 @@ Public Class BracketTests
         div.MaxAge = 999
         div.MinWeight = 0
         div.MaxWeight = 999
+        div.BracketType = type
         sManager.AddDivision(div)
         For i = 1 To n
             Dim c = sManager.NewCompetitor()
@@ -30,7 +31,6 @@ Public Class BracketTests
             sManager.AddPlayer(c)
             div.AddPlayerID(div.PlayerIDs.Count, c.ID)
         Next
-        div.BracketType = type
         Return div
     End Function
 
