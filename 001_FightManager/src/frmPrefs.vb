@@ -81,6 +81,8 @@ Public Class frmPrefs
         ' With no rules loaded, the editor starts from the IJF men's rules.
         If sRules Is Nothing Then sRules = New RulesJudoIJFMens
         Me.PnlRulesEditor1.SelectedRules = sRules
+        ' The box on the hidden All Settings tab starts with the rules' value: Mono validates every child when the form closes, and an empty box kept OK from closing.
+        Me.txtMinTimeBetweenMatches.Text = sRules.MinTimeBetweenMatches.ToString
 
         AddHandler My.Settings.PropertyChanged, AddressOf OnPrefsChanged
 

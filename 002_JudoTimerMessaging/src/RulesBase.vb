@@ -188,7 +188,8 @@ Public Class RulesBase
          Return sInstances(name)
       End If
 
-      Return New Messaging.RulesUSAJudo2010
+      ' The registered instance, so that the rules lists (which hold the registered ones) can select it.
+      Return sInstances(GetType(Messaging.RulesUSAJudo2010).AssemblyQualifiedName)
    End Function
 
 

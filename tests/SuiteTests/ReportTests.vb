@@ -160,4 +160,81 @@ Public Class ReportTests
                      "Wipe bottom to top TrueTrueTrue|Wipe center in TrueTrueTrue|Wipe center out TrueTrueTrue|Dissolve TrueTrueTrue", InProgram(NameOf(Transitions)))
     End Sub
 
+    ''' <summary>Runs action; each modal dialog it opens meanwhile is handed to answer, which closes it.</summary>
+    Private Shared Sub WithDialog(action As Action, answer As Action(Of Form))
+        Using t As New Windows.Forms.Timer With {.Interval = 300}
+            AddHandler t.Tick, Sub()
+                                   Dim dlg = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal)
+                                   If dlg IsNot Nothing Then t.Stop() : answer(dlg)
+                               End Sub
+            t.Start()
+            action()
+        End Using
+    End Sub
+
+    Private Shared Function TournamentProperties(main As frmMain) As String
+        Dim said As New List(Of String)
+        WithDialog(AddressOf main.mnuTouramentProperties.PerformClick,
+                   Sub(dlg)
+                       Dim frm = DirectCast(dlg, frmTournamentInfo)
+                       said.Add(String.Format("ranks {0} rank categories {1} age categories {2}", frm.grdRanks.RowCount - 1, frm.dgvRankCategories.RowCount - 1, frm.dgvAgeCategories.RowCount - 1))
+                       frm.txtTitle.Text = "Spring Open"
+                       frm.txtNumMats.Value = 2
+                       ' Rows as the grids add them (Mono's DataGridView cannot add a row to a bound list itself).
+                       sManager.DB.Referees.AddRefereesRow("Ref One", "False")
+                       sManager.DB.CupPoints.AddCupPointsRow(1, 10, False)
+                       frm.cboRules.SelectedItem = frm.cboRules.Items.Cast(Of RulesBase).First(Function(r) r.Name <> sRules.Name)
+                       frm.btnOK.PerformClick()
+                   End Sub)
+        said.Add(String.Format("{0} mats {1} rules {2} referees {3} cup points for 1st {4}", sManager.TournamentInfo.Title, sManager.NumberOfMats,
+                               sManager.TournamentInfo.Rules = sRules.Name AndAlso FightManager.My.Settings.Rules = sRules.Name, sManager.DB.Referees.Count, sManager.DB.CupPoints.FindByPlace(1).Points))
+        ' Cancel drops what was typed.
+        WithDialog(AddressOf main.mnuTouramentProperties.PerformClick,
+                   Sub(dlg)
+                       Dim frm = DirectCast(dlg, frmTournamentInfo)
+                       frm.txtTitle.Text = "Autumn Open"
+                       sManager.DB.Referees.AddRefereesRow("Ref Two", "False")
+                       frm.btnCancel.PerformClick()
+                   End Sub)
+        said.Add(sManager.TournamentInfo.Title & " referees " & sManager.DB.Referees.Count)
+        Return String.Join("|", said)
+    End Function
+
+    <Fact> Public Sub TournamentPropertiesKeepTitleMatsRulesRefereesAndCupPoints()
+        Assert.Equal("ranks 20 rank categories 3 age categories 3|Spring Open mats 2 rules True referees 1 cup points for 1st 10|Spring Open referees 1",
+                     InProgram(NameOf(TournamentProperties)))
+    End Sub
+
+    Private Shared Function Preferences(main As frmMain) As String
+        Dim said As New List(Of String)
+        Dim settings = FightManager.My.Settings
+        Dim old = {settings.NameFormatFirstLast, settings.NumberOfMats, settings.ServerPort}
+        WithDialog(AddressOf main.mnuPreferences.PerformClick,
+                   Sub(dlg)
+                       Dim frm = DirectCast(dlg, frmPrefs)
+                       said.Add("rules " & (frm.PnlRulesEditor1.SelectedRules Is sRules))
+                       frm.btnRules.PerformClick()
+                       Application.DoEvents()
+                       said.Add("rules tab " & (frm.tabPages.SelectedTab Is frm.tabRules) & " " & (frm.PnlRulesEditor1.SelectedRules Is sRules))
+                       frm.btnDisplay.PerformClick()
+                       frm.btnLastFirst.Checked = True
+                       frm.txtNumMats.Value = 3
+                       frm.btnNetwork.PerformClick()
+                       frm.btnLastFirst.Checked = True
+                       frm.txtNumMats.Value = 3
+                       frm.txtServerPort.Text = "8091"
+                       frm.btnOK.PerformClick()
+                   End Sub)
+        said.Add(String.Format("first last {0} mats {1} {2} port {3}", settings.NameFormatFirstLast, settings.NumberOfMats, sManager.NumberOfMats, settings.ServerPort))
+        settings.NameFormatFirstLast = CBool(old(0))
+        settings.NumberOfMats = CInt(old(1))
+        settings.ServerPort = CInt(old(2))
+        settings.Save()
+        Return String.Join("|", said)
+    End Function
+
+    <Fact> Public Sub PreferencesShowTheRulesAndAreSavedAndApplied()
+        Assert.Equal("rules True|rules tab True True|first last False mats 3 3 port 8091", InProgram(NameOf(Preferences)))
+    End Sub
+
 End Class
