@@ -307,7 +307,11 @@ Public Class CompetitorTests
     <Fact> Public Sub CompetitorsImportedFromACsvFileThroughTheColumnMapping()
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "fma-import.csv")
         IO.File.WriteAllText(file, "First Name,Last Name,Age,Weight,Gender,Belt,Team,Phone" & vbLf & "Ann,Abe,12,40kg,F,Yellow,Kodokan,555-1" & vbLf & "Ben,Bo,13,95 lbs,M,Orange,Budokwai,555-2")
+        ' frmMain starts no web server here: WebServerTests has its own on the same port.
+        Dim appSettings = FightManager.My.MySettings.Default, webPort = appSettings.WebPort
+        appSettings.WebPort = 0
         Dim main As New frmMain
+        appSettings.WebPort = webPort
         Dim mapping As String = Nothing
         WithDialogs(Sub() main.GetType.GetMethod("ImportCompetitorsStep1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main, {file}),
                     Sub(dlg)
