@@ -47,18 +47,22 @@ Public Class ReportTests
     ''' <summary>
     ''' Runs the job (a Shared function of this class taking the main window) in FightManager started as its users
     ''' start it: through its Main, in an application domain of its own, so that FightManager is the entry assembly
-    ''' whose PropertiesAndEnums the property grids read. The program is left running in the background, as closing
-    ''' it stops its web server by aborting a thread.
+    ''' whose PropertiesAndEnums the property grids read. Then closes the program without saving.
     ''' </summary>
     Private Shared Function InProgram(job As String) As String
         Dim exe = GetType(frmMain).Assembly.Location
         Dim program = AppDomain.CreateDomain(job, Nothing, New AppDomainSetup With {.ApplicationBase = Path.GetDirectoryName(exe)})
-        Dim run As New Thread(Sub() program.ExecuteAssembly(exe)) With {.IsBackground = True}
-        run.SetApartmentState(ApartmentState.STA)
-        run.Start()
-        program.SetData("job", job)
-        program.DoCallBack(AddressOf RunJob)
-        Return CStr(program.GetData("result"))
+        Try
+            Dim run As New Thread(Sub() program.ExecuteAssembly(exe))
+            run.SetApartmentState(ApartmentState.STA)
+            run.Start()
+            program.SetData("job", job)
+            program.DoCallBack(AddressOf RunJob)
+            Assert.True(run.Join(30000), "the program did not end after its main window closed")
+            Return CStr(program.GetData("result"))
+        Finally
+            AppDomain.Unload(program)
+        End Try
     End Function
 
     Private Shared Sub RunJob()
@@ -76,6 +80,8 @@ Public Class ReportTests
                                                                        Return ex.ToString
                                                                    End Try
                                                                End Function))
+        ' Closing asks whether to save: No.
+        main.Invoke(Sub() WithDialog(AddressOf main.Close, Sub(dlg) dlg.DialogResult = DialogResult.No))
     End Sub
 
     ''' <summary>Pumps the program's messages until done is true or five seconds have passed.</summary>
