@@ -95,6 +95,8 @@ Public Class frmEditCompetitor
         End If
 
         Me.MenuStrip1.Visible = Common.sIsSatelliteCheckInStation
+        ' Mono lays out a tool strip panel whose only strip is hidden over and over, and the dialog never gets painted.
+        Me.ToolStripContainer1.TopToolStripPanelVisible = Common.sIsSatelliteCheckInStation
 
         If Common.sIsSatelliteCheckInStation Then
             Me.btnEnterMultiple.Checked = True
