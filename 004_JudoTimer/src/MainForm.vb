@@ -1089,6 +1089,7 @@ Public Class MainForm
     ''' tick blinks the clock meanwhile.
     ''' </summary>
     Private Sub mMainTimer_TimerExpired(ByVal timer As MyTimer) Handles mMainTimer.TimerExpired
+        If Me.InvokeRequired Then Me.BeginInvoke(New Action(Of MyTimer)(AddressOf mMainTimer_TimerExpired), timer) : Return
         mbMainTimeExpired = True
         mMainTimer.StopTimer()
         If Not mOsaekomiTimer.IsRunning Then
@@ -1099,6 +1100,7 @@ Public Class MainForm
         End If
     End Sub
     Private Sub mMainTimer_TimerTick(ByVal timer As MyTimer) Handles mMainTimer.UpdateTimer
+        If Me.InvokeRequired Then Me.BeginInvoke(New Action(Of MyTimer)(AddressOf mMainTimer_TimerTick), timer) : Return
         For Each disp As IDisplayForm In mDisplays
             disp.Helper.MatchTime = timer.ToString
         Next
