@@ -1126,6 +1126,7 @@ Public Class MainForm
     ''' ippon time, where the hold stops, so a full hold gives 4 points.
     ''' </summary>
     Private Sub mOsaekomiTimer_TimerTick(ByVal timer As MyTimer) Handles mOsaekomiTimer.UpdateTimer
+        If Me.InvokeRequired Then Me.BeginInvoke(New Action(Of MyTimer)(AddressOf mOsaekomiTimer_TimerTick), timer) : Return
         Threading.Thread.CurrentThread.CurrentUICulture = Common.sCurrentCulture
         For Each disp As IDisplayForm In mDisplays
             disp.Helper.OsaekomiTime = timer.ToString
