@@ -75,9 +75,11 @@ Public Class FightManagerTests
     Private Shared Sub UseMainWindow()
         Dim use = CType(AppDomain.CurrentDomain.GetData("use"), Func(Of frmMain, String))
         Dim main As frmMain = Nothing
+        ' InvokeRequired turns true only once the main window's handle is made, its Load included (Mono sets the creating
+        ' thread last); before that, Invoke would run the job on this thread, beside the program's own.
         For i = 1 To 300
             main = Application.OpenForms.OfType(Of frmMain).FirstOrDefault
-            If main IsNot Nothing AndAlso main.IsHandleCreated AndAlso main.ActiveMdiChild IsNot Nothing Then Exit For
+            If main IsNot Nothing AndAlso main.InvokeRequired AndAlso main.ActiveMdiChild IsNot Nothing Then Exit For
             Threading.Thread.Sleep(100)
         Next
         ' A dialog that no test answers (an error message) is closed and reported instead of hanging the test.

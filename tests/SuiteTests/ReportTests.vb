@@ -67,9 +67,11 @@ Public Class ReportTests
 
     Private Shared Sub RunJob()
         Dim main As frmMain = Nothing
+        ' InvokeRequired turns true only once the main window's handle is made, its Load included (Mono sets the creating
+        ' thread last); before that, Invoke would run the job on this thread, beside the program's own.
         For i = 1 To 300
             main = Application.OpenForms.OfType(Of frmMain).FirstOrDefault
-            If main IsNot Nothing AndAlso main.IsHandleCreated AndAlso main.ActiveMdiChild IsNot Nothing Then Exit For
+            If main IsNot Nothing AndAlso main.InvokeRequired AndAlso main.ActiveMdiChild IsNot Nothing Then Exit For
             Thread.Sleep(100)
         Next
         Dim job = GetType(ReportTests).GetMethod(CStr(AppDomain.CurrentDomain.GetData("job")), BindingFlags.NonPublic Or BindingFlags.Static)
