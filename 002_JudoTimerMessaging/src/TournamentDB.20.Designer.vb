@@ -211,7 +211,7 @@ Public Class DataSetSynchronizer
 
 End Class
 Public Class TournamentManagerClient
-    Inherits System.ServiceModel.ClientBase(Of ITournamentManager)
+    Inherits System.ServiceModel.DuplexClientBase(Of ITournamentManager)
     Implements IDataSetSync
 
 #Region "Callbacks"
