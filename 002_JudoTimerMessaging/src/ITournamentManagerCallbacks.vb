@@ -8,8 +8,9 @@ Public Interface ITournamentManagerCallbacks
     <OperationContract(IsOneWay:=True)>
     Sub OnMessage(ByVal msg As String, ByVal TextColor As Drawing.Color)
     ''' <summary>
-    ''' Not one-way, unlike the notifications, so the server waits for the reply.
+    ''' One-way like the notifications: under Mono the service takes a callback's reply for a new
+    ''' request and the waiting call swallows the client's next one. A lost client still fails the send.
     ''' </summary>
-    <OperationContract>
-    Function GetID() As String
+    <OperationContract(IsOneWay:=True)>
+    Sub GetID()
 End Interface

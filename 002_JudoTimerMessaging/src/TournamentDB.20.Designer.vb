@@ -237,9 +237,8 @@ Public Class TournamentManagerClient
             RaiseEvent Message(msg, TextColor)
         End Sub
 
-        Public Function GetID() As String Implements ITournamentManagerCallbacks.GetID
-            Return mID
-        End Function
+        Public Sub GetID() Implements ITournamentManagerCallbacks.GetID
+        End Sub
 
     End Class
     Private WithEvents mCallbacks As Callbacks
