@@ -312,6 +312,13 @@ Public Class TournamentManagerClient
     Public Sub TerminateClient()
         Me.Channel.TerminateClient(mID)
     End Sub
+    ''' <summary>
+    ''' Under Mono a duplex session's Close waits out its whole timeout for a reply that never comes,
+    ''' so the connection is dropped instead.
+    ''' </summary>
+    Public Shadows Sub Close()
+        Abort()
+    End Sub
 
     Public Function GetTable(tablename As String) As String
         Return Channel.GetTable(tablename)
