@@ -146,8 +146,25 @@ Public Class frmPrefs
         My.Settings.MatNumber = CInt(txtMatNbr.Value)
     End Sub
 
+    ''' <summary>
+    ''' Mono's bindings do not follow the settings' PropertyChanged, so the colour swatches bound
+    ''' to a changed colour (all in GroupBox1) read it again.
+    ''' </summary>
+    Private Sub Settings_PropertyChanged(sender As Object, e As PropertyChangedEventArgs)
+        For Each ctl As Control In GroupBox1.Controls
+            For Each b As Binding In ctl.DataBindings
+                If b.BindingMemberInfo.BindingField = e.PropertyName Then b.ReadValue()
+            Next
+        Next
+    End Sub
+
+    Private Sub frmPrefs_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        RemoveHandler My.Settings.PropertyChanged, AddressOf Settings_PropertyChanged
+    End Sub
+
     Private Sub frmPrefs_Load(sender As Object, e As EventArgs) Handles Me.Load
         mRm = New System.ComponentModel.ComponentResourceManager(GetType(frmPrefs))
+        AddHandler My.Settings.PropertyChanged, AddressOf Settings_PropertyChanged
         grdAllSettings.SelectedObject = New SettingsMetaData
         grdKeyBindings.SelectedObject = New KeyboardSettingsWrapper
         ' Moves the tab control up to 46 and grows it by the same amount, so its bottom edge stays
@@ -330,7 +347,7 @@ Public Class frmPrefs
         If lvwSounds.SelectedItems.Count = 0 Then Return
         Dim ofd As New OpenFileDialog
 
-        ofd.Filter = My.Resources.Sound_Files & " (*.wav)|*.WAV"
+        ofd.Filter = My.Resources.Sound_Files & " (*.wav)|*.wav;*.WAV"
         ofd.FileName = txtBuzzerFileName.Text
         If ofd.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
             txtBuzzerFileName.Text = ofd.FileName
@@ -508,6 +525,8 @@ Public Class frmPrefs
         ' row refreshes its shown value.
         grdKeyBindings.SelectedGridItem.PropertyDescriptor.SetValue(grdKeyBindings.SelectedObject, mPreviewKey)
         grdKeyBindings.SelectedGridItem.Select()
+        ' Mono's grid shows the new value only once it is refreshed.
+        grdKeyBindings.Refresh()
     End Sub
 
     Private Sub grdKeyBindings_SelectedGridItemChanged(sender As Object, e As SelectedGridItemChangedEventArgs) Handles grdKeyBindings.SelectedGridItemChanged
