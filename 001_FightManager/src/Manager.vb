@@ -150,6 +150,8 @@ Partial Public Class Manager
 
             JudoTimer.Messaging.Common.WriteLog("Creating client instance : " & serviceAddress.Uri.ToString)
             mClient = TournamentManagerClient.CreateInstance(TournamentManagerClient.DefaultBinding, serviceAddress)
+            ' The divisions loaded below read the tournament through sManager, which is this station's manager.
+            sManager = Me
             mDSSync = New DataSetSynchronizer(mDB, Me, isMasterServer)
             Try
                 mDSSync.LoadTable(mClient.GetTable(mDB.Competitor.TableName))
