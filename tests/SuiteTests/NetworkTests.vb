@@ -16,7 +16,11 @@ Public Class NetworkTests
         FightManager.My.MySettings.Default.ServerPort = CType(l.LocalEndpoint, Net.IPEndPoint).Port
         l.Stop()
         FightManager.My.MySettings.Default.ServerHost = "localhost"
+        ' No web server: it has tests of its own, and these leave its port free for them.
+        Dim webPort = FightManager.My.MySettings.Default.WebPort
+        FightManager.My.MySettings.Default.WebPort = 0
         sMainForm = New frmMain()
+        FightManager.My.MySettings.Default.WebPort = webPort
         Dim div As New Division()
         div.Description = "Men's Open"
         div.BracketType = JudoTimer.Messaging.Common.eBracketType.DoubleElimination
