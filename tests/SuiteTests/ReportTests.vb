@@ -243,4 +243,26 @@ Public Class ReportTests
         Assert.Equal("rules True|rules tab True True|first last False mats 3 3 port 8091", InProgram(NameOf(Preferences)))
     End Sub
 
+    Private Shared Function Messages(main As frmMain) As String
+        Dim said As New List(Of String)
+        main.mnuMessages.PerformClick()
+        Dim frm = Application.OpenForms.OfType(Of frmMessages).First
+        Dim div = AddDivision()
+        FightAll(div)
+        Dim root = frm.TreeView1.Nodes(0)
+        said.Add(root.Text & ": " & String.Join(",", root.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text & " " & CType(n.ImageIndex, MessageEventArgs.MessageIcon).ToString)))
+        ' Double-click opens the division's bracket.
+        GetType(frmMessages).GetMethod("TreeView1_NodeMouseDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {frm.TreeView1, New TreeNodeMouseClickEventArgs(root.Nodes(0), MouseButtons.Left, 2, 0, 0)})
+        said.Add("bracket " & (TypeOf main.ActiveMdiChild Is frmBracket AndAlso main.ActiveMdiChild Is div.Form))
+        ' Delete removes the whole message, also from one of its lines.
+        frm.TreeView1.SelectedNode = root.Nodes(1)
+        frm.btnDelete.PerformClick()
+        said.Add("left " & frm.TreeView1.Nodes.Count)
+        Return String.Join("|", said)
+    End Function
+
+    <Fact> Public Sub MessagesListDivisionResultsOpenTheBracketAndAreDeleted()
+        Assert.Equal("Men's Open: Cy Cole MedalGold,Ann Abe MedalSilver,Ben Bo MedalBronze|bracket True|left 0", InProgram(NameOf(Messages)))
+    End Sub
+
 End Class
