@@ -265,4 +265,62 @@ Public Class ReportTests
         Assert.Equal("Men's Open: Cy Cole MedalGold,Ann Abe MedalSilver,Ben Bo MedalBronze|bracket True|left 0", InProgram(NameOf(Messages)))
     End Sub
 
+    Private Shared Function Rules(main As frmMain) As String
+        Dim said As New List(Of String)
+        Dim exported = Path.Combine(Path.GetTempPath, "fmc-test.rules")
+        WithDialog(AddressOf main.mnuRules.PerformClick,
+                   Sub(dlg)
+                       Dim editor = DirectCast(dlg.Controls.Find("pnlRules", True)(0), pnlRulesEditor)
+                       Dim tools = DirectCast(editor.Controls.Find("ToolStrip1", True)(0), ToolStrip)
+                       editor.SelectedRules = sRules
+                       ' Add copies the chosen rules and selects the copy.
+                       tools.Items.Find("btnAdd", True)(0).PerformClick()
+                       Dim copy = editor.SelectedRules
+                       said.Add(copy.Description & " " & RulesBase.GetAllRules.Contains(copy))
+                       ' Export all writes every set (as mnuExportAll does with the file chosen), Save writes them where they are loaded from.
+                       editor.SaveRules(exported)
+                       DirectCast(tools.Items.Find("btnSave", True)(0), ToolStripSplitButton).PerformButtonClick()
+                       said.Add(String.Format("exported {0} saved {1}", File.ReadAllText(exported).Contains(copy.Description), File.ReadAllText(RulesBase.GetRulesFileName).Contains(copy.Name)))
+                       dlg.Close()
+                   End Sub)
+        File.Delete(exported)
+        Return String.Join("|", said)
+    End Function
+
+    <Fact> Public Sub RulesAreCopiedExportedAndSaved()
+        ' The rules file is kept in a folder of the test's own.
+        Dim config = Environment.GetEnvironmentVariable("XDG_CONFIG_HOME")
+        Dim folder = Path.Combine(Path.GetTempPath, "fmc-test-config")
+        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", folder)
+        Try
+            Assert.Equal("Copy of " & RulesBase.GetInstance(FightManager.My.Settings.Rules).Description & " True|exported True saved True", InProgram(NameOf(Rules)))
+        Finally
+            Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", config)
+            Directory.Delete(folder, True)
+        End Try
+    End Sub
+
+    Private Shared Function AuxWindowSizeAndPosition(main As frmMain) As String
+        Dim settings = FightManager.My.Settings
+        Dim old = {settings.AuxWidth, settings.AuxHeight, settings.AuxLeft, settings.AuxTop}
+        main.mnuOpenAuxWindow.PerformClick()
+        main.mnuAuxWindowPos.PerformClick()
+        Dim frm = Application.OpenForms.OfType(Of frmWindowSizePos).First
+        Application.DoEvents()
+        frm.numWidth.Value = 640
+        frm.numHeight.Value = 480
+        frm.numLeft.Value = 10
+        frm.numTop.Value = 20
+        Dim said = String.Format("aux {0} {1} {2}", sAuxDisplay.Visible, sAuxDisplay.Size, sAuxDisplay.Location)
+        frm.btnCancel.PerformClick()
+        said &= String.Format("|saved {0} {1} {2} {3}", settings.AuxWidth, settings.AuxHeight, settings.AuxLeft, settings.AuxTop)
+        settings.AuxWidth = old(0) : settings.AuxHeight = old(1) : settings.AuxLeft = old(2) : settings.AuxTop = old(3)
+        settings.Save()
+        Return said
+    End Function
+
+    <Fact> Public Sub AuxWindowIsSizedAndPlacedAndTheSettingsKept()
+        Assert.Equal("aux True {Width=640, Height=480} {X=10,Y=20}|saved 640 480 10 20", InProgram(NameOf(AuxWindowSizeAndPosition)))
+    End Sub
+
 End Class
