@@ -602,7 +602,8 @@ Public Class frmCompetitors
     Private Sub AddTeamNodesToDivNode(div As Division, Node As TreeNode)
         ' Only teams that exist in the bracket are added. Each node's Tag is the team's competitor
         ' record, matching other code that casts level-1 tags to CompetitorRow.
-        If div.BracketType = eBracketType.TeamVsTeam Then
+        ' A division without its two teams yet has no bracket.
+        If div.BracketType = eBracketType.TeamVsTeam AndAlso div.Bracket IsNot Nothing Then
             Dim b = CType(div.Bracket, BracketTeamVsTeam)
             If Not b.TeamA Is Nothing Then
                 ' Add the first Team to the division 
@@ -829,8 +830,9 @@ Public Class frmCompetitors
             ' to indicate which divisions this player is part of 
             Dim player = CType(lvwPlayers.SelectedItems(0).Tag, CompetitorRow)
             ' A tree selection on some other node is cleared so the tree does not show an
-            ' unrelated selection.
-            If (Not treDivisions.SelectedNode Is Nothing) AndAlso (Not treDivisions.SelectedNode.Tag Is player) Then
+            ' unrelated selection, when the selection is made in the list: a division selected in
+            ' the tree selects its players here, and must stay selected for its menu and buttons.
+            If lvwPlayers.Focused AndAlso (Not treDivisions.SelectedNode Is Nothing) AndAlso (Not treDivisions.SelectedNode.Tag Is player) Then
                 treDivisions.SelectedNode = Nothing
             End If
             ' loop all divisions in the treeview 

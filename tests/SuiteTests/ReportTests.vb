@@ -1,0 +1,326 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Threading
+Imports FightManager
+Imports JudoTimer.Messaging
+Imports Xunit
+
+Public Class ReportTests
+
+    ''' <summary>Adds to the open tournament one round-robin division of three club members.</summary>
+    Private Shared Function AddDivision() As Division
+        Dim div As New Division()
+        ' As frmEditDivision's UpdateDivision fills a new division.
+        div.Description = "Men's Open"
+        div.Gender = JudoTimer.Messaging.Common.eGender.Male
+        div.AgeGroup = "Adults"
+        div.MinAge = 0
+        div.MaxAge = 999
+        div.MinWeight = 0
+        div.MaxWeight = 999
+        div.WeightClass = "Open"
+        div.BracketType = JudoTimer.Messaging.Common.eBracketType.RoundRobin
+        sManager.AddDivision(div)
+        For Each name In {"Ann Abe Kano", "Ben Bo Kano", "Cy Cole Budo"}
+            Dim c = sManager.NewCompetitor()
+            c.FirstName = name.Split(" "c)(0)
+            c.LastName = name.Split(" "c)(1)
+            c.Club = name.Split(" "c)(2)
+            c.Age = 25
+            c.Weight = 80
+            c.Gender = JudoTimer.Messaging.Common.eGender.Male
+            c.Status = Enums.CompetitorStatus.CheckedIn
+            sManager.AddPlayer(c)
+            div.AddPlayerID(div.PlayerIDs.Count, c.ID)
+        Next
+        Return div
+    End Function
+
+    ''' <summary>Fights every match of the division, the competitor on the first side winning by ippon.</summary>
+    Private Shared Sub FightAll(div As Division)
+        For Each f In div.Fights.ToList
+            f.Player1Score.Ippon = 1
+            sManager.EndFight(f, False)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Runs the job (a Shared function of this class taking the main window) in FightManager started as its users
+    ''' start it: through its Main, in an application domain of its own, so that FightManager is the entry assembly
+    ''' whose PropertiesAndEnums the property grids read. Then closes the program without saving.
+    ''' </summary>
+    Private Shared Function InProgram(job As String) As String
+        Dim exe = GetType(frmMain).Assembly.Location
+        Dim program = AppDomain.CreateDomain(job, Nothing, New AppDomainSetup With {.ApplicationBase = Path.GetDirectoryName(exe)})
+        Try
+            Dim run As New Thread(Sub() program.ExecuteAssembly(exe))
+            run.SetApartmentState(ApartmentState.STA)
+            run.Start()
+            program.SetData("job", job)
+            program.DoCallBack(AddressOf RunJob)
+            Assert.True(run.Join(30000), "the program did not end after its main window closed")
+            Return CStr(program.GetData("result"))
+        Finally
+            AppDomain.Unload(program)
+        End Try
+    End Function
+
+    Private Shared Sub RunJob()
+        Dim main As frmMain = Nothing
+        For i = 1 To 300
+            main = Application.OpenForms.OfType(Of frmMain).FirstOrDefault
+            If main IsNot Nothing AndAlso main.IsHandleCreated AndAlso main.ActiveMdiChild IsNot Nothing Then Exit For
+            Thread.Sleep(100)
+        Next
+        Dim job = GetType(ReportTests).GetMethod(CStr(AppDomain.CurrentDomain.GetData("job")), BindingFlags.NonPublic Or BindingFlags.Static)
+        AppDomain.CurrentDomain.SetData("result", main.Invoke(Function()
+                                                                   Try
+                                                                       Return job.Invoke(Nothing, {main})
+                                                                   Catch ex As Exception
+                                                                       Return ex.ToString
+                                                                   End Try
+                                                               End Function))
+        ' Closing asks whether to save: No.
+        main.Invoke(Sub() WithDialog(AddressOf main.Close, Sub(dlg) dlg.DialogResult = DialogResult.No))
+    End Sub
+
+    ''' <summary>Pumps the program's messages until done is true or five seconds have passed.</summary>
+    Private Shared Sub WaitFor(done As Func(Of Boolean))
+        Dim until = Date.Now.AddSeconds(5)
+        While Date.Now < until AndAlso Not done()
+            Application.DoEvents()
+            Thread.Sleep(20)
+        End While
+    End Sub
+
+    Private Shared Function SlideShow(main As frmMain) As String
+        FightAll(AddDivision())
+        main.btnReports.PerformClick()
+        Dim frm = DirectCast(main.ActiveMdiChild, frmReports)
+        Dim said As New List(Of String)
+        Dim selected = Function() frm.lstSlides.SelectedItems(0).Group.Name & ":" & frm.lstSlides.SelectedItems(0).Text
+        said.Add(String.Join(",", frm.lstSlides.Groups.Cast(Of ListViewGroup).Select(Function(g) g.Header & "=" & g.Items.Count)))
+        frm.btnFirst.PerformClick()
+        said.Add(selected())
+        frm.btnNext.PerformClick()
+        said.Add(selected())
+        frm.btnPrev.PerformClick()
+        said.Add(selected())
+        frm.btnLast.PerformClick()
+        said.Add(selected())
+        ' Mirror to aux: the hidden aux window is painted with the slide and shown.
+        frm.btnAuxDisplay.PerformClick()
+        WaitFor(Function() sAuxDisplay.PictureBox1.Image IsNot Nothing)
+        said.Add("aux " & sAuxDisplay.Visible & " " & (sAuxDisplay.PictureBox1.Image IsNot Nothing))
+        ' Auto-play goes on to the next checked slide, after the frame time.
+        frm.tmrFrameTimer.Interval = 200
+        frm.lstSlides.Items(0).Checked = True
+        frm.btnPlay.PerformClick()
+        WaitFor(Function() frm.lstSlides.Items(0).Selected)
+        said.Add("play " & selected())
+        frm.btnPause.PerformClick()
+        said.Add("paused " & Not frm.tmrFrameTimer.Enabled)
+        Return String.Join("|", said)
+    End Function
+
+    <Fact> Public Sub SlideShowListsEveryReportStepsThroughThemAndMirrorsToTheAuxWindow()
+        Assert.Equal("Status Screens=1,Brackets=1,Results=1,Rank=5|" &
+                     "grpBrackets:Men's Open|grpRankings:Club Rankings (By Age and Gender)|grpBrackets:Men's Open|grpBrackets:Men's Open|" &
+                     "aux True True|play grpBrackets:Men's Open|paused True", InProgram(NameOf(SlideShow)))
+    End Sub
+
+    Private Shared Function Differs(a As Bitmap, b As Bitmap) As Boolean
+        For y = 0 To a.Height - 1 Step 2
+            For x = 0 To a.Width - 1 Step 2
+                If a.GetPixel(x, y).ToArgb <> b.GetPixel(x, y).ToArgb Then Return True
+            Next
+        Next
+        Return False
+    End Function
+
+    Private Shared Function Transitions(main As frmMain) As String
+        Dim bracket = AddDivision().Bracket
+        Dim said As New List(Of String)
+        ' The transitions frmReports offers, in its order.
+        For Each tran As Transition In {New TransitionFade, New TransitionWipeLeftToRight, New TransitionWipeRightToLeft, New TransitionWipeTopToBottom,
+                                        New TransitionWipeBottomToTop, New TransitionWipeCenterIn, New TransitionWipeCenterOut, New TransitionDissolve}
+            Dim box As New PictureBox With {.Size = New Size(160, 120), .Image = New Bitmap(160, 120)}
+            Using g = Graphics.FromImage(box.Image)
+                g.Clear(Color.Red)
+            End Using
+            Dim oldPage = New Bitmap(box.Image), frame As New Bitmap(160, 120), newPage As New Bitmap(160, 120)
+            tran.Duration = 2000
+            Dim running = tran.Start(New List(Of PictureBox) From {box}, bracket, 1)
+            Thread.Sleep(700)
+            box.DrawToBitmap(frame, New Rectangle(0, 0, 160, 120))
+            running.StopTransition(False)
+            box.DrawToBitmap(newPage, New Rectangle(0, 0, 160, 120))
+            ' The frame lies between the pages: it differs from both, and the new page differs from the old.
+            said.Add(tran.Name & " " & Differs(newPage, oldPage) & Differs(frame, oldPage) & Differs(frame, newPage))
+        Next
+        Return String.Join("|", said)
+    End Function
+
+    <Fact> Public Sub EachTransitionDrawsFramesBetweenTheOldAndTheNewPage()
+        Assert.Equal("Fade TrueTrueTrue|Wipe left to right TrueTrueTrue|Wipe right to left TrueTrueTrue|Wipe top to bottom TrueTrueTrue|" &
+                     "Wipe bottom to top TrueTrueTrue|Wipe center in TrueTrueTrue|Wipe center out TrueTrueTrue|Dissolve TrueTrueTrue", InProgram(NameOf(Transitions)))
+    End Sub
+
+    ''' <summary>Runs action; each modal dialog it opens meanwhile is handed to answer, which closes it.</summary>
+    Private Shared Sub WithDialog(action As Action, answer As Action(Of Form))
+        Using t As New Windows.Forms.Timer With {.Interval = 300}
+            AddHandler t.Tick, Sub()
+                                   Dim dlg = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal)
+                                   If dlg IsNot Nothing Then t.Stop() : answer(dlg)
+                               End Sub
+            t.Start()
+            action()
+        End Using
+    End Sub
+
+    Private Shared Function TournamentProperties(main As frmMain) As String
+        Dim said As New List(Of String)
+        WithDialog(AddressOf main.mnuTouramentProperties.PerformClick,
+                   Sub(dlg)
+                       Dim frm = DirectCast(dlg, frmTournamentInfo)
+                       said.Add(String.Format("ranks {0} rank categories {1} age categories {2}", frm.grdRanks.RowCount - 1, frm.dgvRankCategories.RowCount - 1, frm.dgvAgeCategories.RowCount - 1))
+                       frm.txtTitle.Text = "Spring Open"
+                       frm.txtNumMats.Value = 2
+                       ' Rows as the grids add them (Mono's DataGridView cannot add a row to a bound list itself).
+                       sManager.DB.Referees.AddRefereesRow("Ref One", "False")
+                       sManager.DB.CupPoints.AddCupPointsRow(1, 10, False)
+                       frm.cboRules.SelectedItem = frm.cboRules.Items.Cast(Of RulesBase).First(Function(r) r.Name <> sRules.Name)
+                       frm.btnOK.PerformClick()
+                   End Sub)
+        said.Add(String.Format("{0} mats {1} rules {2} referees {3} cup points for 1st {4}", sManager.TournamentInfo.Title, sManager.NumberOfMats,
+                               sManager.TournamentInfo.Rules = sRules.Name AndAlso FightManager.My.Settings.Rules = sRules.Name, sManager.DB.Referees.Count, sManager.DB.CupPoints.FindByPlace(1).Points))
+        ' Cancel drops what was typed.
+        WithDialog(AddressOf main.mnuTouramentProperties.PerformClick,
+                   Sub(dlg)
+                       Dim frm = DirectCast(dlg, frmTournamentInfo)
+                       frm.txtTitle.Text = "Autumn Open"
+                       sManager.DB.Referees.AddRefereesRow("Ref Two", "False")
+                       frm.btnCancel.PerformClick()
+                   End Sub)
+        said.Add(sManager.TournamentInfo.Title & " referees " & sManager.DB.Referees.Count)
+        Return String.Join("|", said)
+    End Function
+
+    <Fact> Public Sub TournamentPropertiesKeepTitleMatsRulesRefereesAndCupPoints()
+        Assert.Equal("ranks 20 rank categories 3 age categories 3|Spring Open mats 2 rules True referees 1 cup points for 1st 10|Spring Open referees 1",
+                     InProgram(NameOf(TournamentProperties)))
+    End Sub
+
+    Private Shared Function Preferences(main As frmMain) As String
+        Dim said As New List(Of String)
+        Dim settings = FightManager.My.Settings
+        Dim old = {settings.NameFormatFirstLast, settings.NumberOfMats, settings.ServerPort}
+        WithDialog(AddressOf main.mnuPreferences.PerformClick,
+                   Sub(dlg)
+                       Dim frm = DirectCast(dlg, frmPrefs)
+                       said.Add("rules " & (frm.PnlRulesEditor1.SelectedRules Is sRules))
+                       frm.btnRules.PerformClick()
+                       Application.DoEvents()
+                       said.Add("rules tab " & (frm.tabPages.SelectedTab Is frm.tabRules) & " " & (frm.PnlRulesEditor1.SelectedRules Is sRules))
+                       frm.btnDisplay.PerformClick()
+                       frm.btnLastFirst.Checked = True
+                       frm.txtNumMats.Value = 3
+                       frm.btnNetwork.PerformClick()
+                       frm.btnLastFirst.Checked = True
+                       frm.txtNumMats.Value = 3
+                       frm.txtServerPort.Text = "8091"
+                       frm.btnOK.PerformClick()
+                   End Sub)
+        said.Add(String.Format("first last {0} mats {1} {2} port {3}", settings.NameFormatFirstLast, settings.NumberOfMats, sManager.NumberOfMats, settings.ServerPort))
+        settings.NameFormatFirstLast = CBool(old(0))
+        settings.NumberOfMats = CInt(old(1))
+        settings.ServerPort = CInt(old(2))
+        settings.Save()
+        Return String.Join("|", said)
+    End Function
+
+    <Fact> Public Sub PreferencesShowTheRulesAndAreSavedAndApplied()
+        Assert.Equal("rules True|rules tab True True|first last False mats 3 3 port 8091", InProgram(NameOf(Preferences)))
+    End Sub
+
+    Private Shared Function Messages(main As frmMain) As String
+        Dim said As New List(Of String)
+        main.mnuMessages.PerformClick()
+        Dim frm = Application.OpenForms.OfType(Of frmMessages).First
+        Dim div = AddDivision()
+        FightAll(div)
+        Dim root = frm.TreeView1.Nodes(0)
+        said.Add(root.Text & ": " & String.Join(",", root.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text & " " & CType(n.ImageIndex, MessageEventArgs.MessageIcon).ToString)))
+        ' Double-click opens the division's bracket.
+        GetType(frmMessages).GetMethod("TreeView1_NodeMouseDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {frm.TreeView1, New TreeNodeMouseClickEventArgs(root.Nodes(0), MouseButtons.Left, 2, 0, 0)})
+        said.Add("bracket " & (TypeOf main.ActiveMdiChild Is frmBracket AndAlso main.ActiveMdiChild Is div.Form))
+        ' Delete removes the whole message, also from one of its lines.
+        frm.TreeView1.SelectedNode = root.Nodes(1)
+        frm.btnDelete.PerformClick()
+        said.Add("left " & frm.TreeView1.Nodes.Count)
+        Return String.Join("|", said)
+    End Function
+
+    <Fact> Public Sub MessagesListDivisionResultsOpenTheBracketAndAreDeleted()
+        Assert.Equal("Men's Open: Cy Cole MedalGold,Ann Abe MedalSilver,Ben Bo MedalBronze|bracket True|left 0", InProgram(NameOf(Messages)))
+    End Sub
+
+    Private Shared Function Rules(main As frmMain) As String
+        Dim said As New List(Of String)
+        Dim exported = Path.Combine(Path.GetTempPath, "fmc-test.rules")
+        WithDialog(AddressOf main.mnuRules.PerformClick,
+                   Sub(dlg)
+                       Dim editor = DirectCast(dlg.Controls.Find("pnlRules", True)(0), pnlRulesEditor)
+                       Dim tools = DirectCast(editor.Controls.Find("ToolStrip1", True)(0), ToolStrip)
+                       editor.SelectedRules = sRules
+                       ' Add copies the chosen rules and selects the copy.
+                       tools.Items.Find("btnAdd", True)(0).PerformClick()
+                       Dim copy = editor.SelectedRules
+                       said.Add(copy.Description & " " & RulesBase.GetAllRules.Contains(copy))
+                       ' Export all writes every set (as mnuExportAll does with the file chosen), Save writes them where they are loaded from.
+                       editor.SaveRules(exported)
+                       DirectCast(tools.Items.Find("btnSave", True)(0), ToolStripSplitButton).PerformButtonClick()
+                       said.Add(String.Format("exported {0} saved {1}", File.ReadAllText(exported).Contains(copy.Description), File.ReadAllText(RulesBase.GetRulesFileName).Contains(copy.Name)))
+                       dlg.Close()
+                   End Sub)
+        File.Delete(exported)
+        Return String.Join("|", said)
+    End Function
+
+    <Fact> Public Sub RulesAreCopiedExportedAndSaved()
+        ' The rules file is kept in a folder of the test's own.
+        Dim config = Environment.GetEnvironmentVariable("XDG_CONFIG_HOME")
+        Dim folder = Path.Combine(Path.GetTempPath, "fmc-test-config")
+        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", folder)
+        Try
+            Assert.Equal("Copy of " & RulesBase.GetInstance(FightManager.My.Settings.Rules).Description & " True|exported True saved True", InProgram(NameOf(Rules)))
+        Finally
+            Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", config)
+            Directory.Delete(folder, True)
+        End Try
+    End Sub
+
+    Private Shared Function AuxWindowSizeAndPosition(main As frmMain) As String
+        Dim settings = FightManager.My.Settings
+        Dim old = {settings.AuxWidth, settings.AuxHeight, settings.AuxLeft, settings.AuxTop}
+        main.mnuOpenAuxWindow.PerformClick()
+        main.mnuAuxWindowPos.PerformClick()
+        Dim frm = Application.OpenForms.OfType(Of frmWindowSizePos).First
+        Application.DoEvents()
+        frm.numWidth.Value = 640
+        frm.numHeight.Value = 480
+        frm.numLeft.Value = 10
+        frm.numTop.Value = 20
+        Dim said = String.Format("aux {0} {1} {2}", sAuxDisplay.Visible, sAuxDisplay.Size, sAuxDisplay.Location)
+        frm.btnCancel.PerformClick()
+        said &= String.Format("|saved {0} {1} {2} {3}", settings.AuxWidth, settings.AuxHeight, settings.AuxLeft, settings.AuxTop)
+        settings.AuxWidth = old(0) : settings.AuxHeight = old(1) : settings.AuxLeft = old(2) : settings.AuxTop = old(3)
+        settings.Save()
+        Return said
+    End Function
+
+    <Fact> Public Sub AuxWindowIsSizedAndPlacedAndTheSettingsKept()
+        Assert.Equal("aux True {Width=640, Height=480} {X=10,Y=20}|saved 640 480 10 20", InProgram(NameOf(AuxWindowSizeAndPosition)))
+    End Sub
+
+End Class
