@@ -950,8 +950,8 @@ Public Class Division
                 If Not f.IsOrderWithinTournamentNull Then orderNums.Add(f.OrderWithinTournament)
             Next
         ElseIf mPlayerIDs.Count > 1 Or mRow.BracketType = eBracketType.TeamVsTeam Then
-            ' With exactly two players, type 3 becomes single elimination. With more than two,
-            ' single elimination becomes round robin. The requested type is left as it was.
+            ' With exactly two players, type 3 (round robin) becomes best 2 of 3. With more than two,
+            ' best 2 of 3 becomes round robin. The requested type is left as it was.
             If mPlayerIDs.Count = 2 And Me.BracketType = CType(3, eBracketType) Then mRow.BracketType = eBracketType.Best2OutOf3
             If mPlayerIDs.Count > 2 And Me.BracketType = eBracketType.Best2OutOf3 Then mRow.BracketType = eBracketType.RoundRobin
             mBracket = BracketBase.AllocBracket(Me.BracketType, Me)
