@@ -211,7 +211,7 @@ Public Class DataSetSynchronizer
 
 End Class
 Public Class TournamentManagerClient
-    Inherits System.ServiceModel.ClientBase(Of ITournamentManager)
+    Inherits System.ServiceModel.DuplexClientBase(Of ITournamentManager)
     Implements IDataSetSync
 
 #Region "Callbacks"
@@ -237,9 +237,8 @@ Public Class TournamentManagerClient
             RaiseEvent Message(msg, TextColor)
         End Sub
 
-        Public Function GetID() As String Implements ITournamentManagerCallbacks.GetID
-            Return mID
-        End Function
+        Public Sub GetID() Implements ITournamentManagerCallbacks.GetID
+        End Sub
 
     End Class
     Private WithEvents mCallbacks As Callbacks
@@ -312,6 +311,13 @@ Public Class TournamentManagerClient
     End Sub
     Public Sub TerminateClient()
         Me.Channel.TerminateClient(mID)
+    End Sub
+    ''' <summary>
+    ''' Under Mono a duplex session's Close waits out its whole timeout for a reply that never comes,
+    ''' so the connection is dropped instead.
+    ''' </summary>
+    Public Shadows Sub Close()
+        Abort()
     End Sub
 
     Public Function GetTable(tablename As String) As String
