@@ -56,7 +56,8 @@ Public Class WebServer
             _listener.Stop()
             _listener = Nothing
         End If
-        If _thread IsNot Nothing Then
+        ' Listen ends by itself once the listener is dropped; Abort (which can crash Mono) is left for a thread that does not.
+        If _thread IsNot Nothing AndAlso Not _thread.Join(2000) Then
             _thread.Abort()
         End If
     End Sub
