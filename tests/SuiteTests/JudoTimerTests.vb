@@ -577,6 +577,8 @@ Public Class JudoTimerTests
     ''' Answers the file dialog (Mono's own window) with a file name.
     ''' </summary>
     Private Shared Sub AnswerFileDialog(file As String)
+        ' Mono's dialog opens on the desktop folder and, where a new machine has none, stops at a message box saying so.
+        IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory))
         WhenShown("DialogForm", Sub(dlg)
                                     Dim all As New List(Of Control)
                                     Dim walk As Action(Of Control) = Sub(c)
