@@ -90,9 +90,6 @@ Public Class FightManagerTests
                                                                End Sub, 3000))
         AppDomain.CurrentDomain.SetData("result", result & unexpected)
         main.Invoke(Sub() WithDialogs(AddressOf main.Close, Sub(dlg) dlg.DialogResult = DialogResult.No))
-        ' The program leaves its timers' service open until its process ends; here its domain is unloaded instead, and
-        ' the service's listening thread crashed Mono when it ran on in the unloaded domain: the service is closed first.
-        CType(GetType(Manager).GetField("mServiceHost", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(sManager), ServiceModel.ServiceHost)?.Abort()
     End Sub
 
     Private Shared Function Snapshot() As String

@@ -84,9 +84,6 @@ Public Class ReportTests
                                                                End Function))
         ' Closing asks whether to save: No.
         main.Invoke(Sub() WithDialog(AddressOf main.Close, Sub(dlg) dlg.DialogResult = DialogResult.No))
-        ' The program leaves its timers' service open until its process ends; here its domain is unloaded instead, and
-        ' the service's listening thread crashed Mono when it ran on in the unloaded domain: the service is closed first.
-        CType(GetType(Manager).GetField("mServiceHost", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(sManager), ServiceModel.ServiceHost)?.Abort()
     End Sub
 
     ''' <summary>Pumps the program's messages until done is true or five seconds have passed.</summary>
