@@ -58,18 +58,16 @@ Public Class FightManagerTests
     ''' </summary>
     Private Shared Function WithMainWindow(use As Func(Of frmMain, String)) As String
         Dim exe = GetType(frmMain).Assembly.Location
+        ' The domain is not unloaded: the program leaves its timers' service open until its process ends, and that
+        ' service's listening thread crashed Mono when it ran on in an unloaded domain.
         Dim domain = AppDomain.CreateDomain("FightManager", Nothing, New AppDomainSetup With {.ApplicationBase = Path.GetDirectoryName(exe)})
-        Try
-            Dim program As New Threading.Thread(Sub() domain.ExecuteAssembly(exe))
-            program.SetApartmentState(Threading.ApartmentState.STA)
-            program.Start()
-            domain.SetData("use", use)
-            domain.DoCallBack(AddressOf UseMainWindow)
-            Assert.True(program.Join(30000), "the program did not end after its main window closed")
-            Return CStr(domain.GetData("result"))
-        Finally
-            AppDomain.Unload(domain)
-        End Try
+        Dim program As New Threading.Thread(Sub() domain.ExecuteAssembly(exe))
+        program.SetApartmentState(Threading.ApartmentState.STA)
+        program.Start()
+        domain.SetData("use", use)
+        domain.DoCallBack(AddressOf UseMainWindow)
+        Assert.True(program.Join(30000), "the program did not end after its main window closed")
+        Return CStr(domain.GetData("result"))
     End Function
 
     Private Shared Sub UseMainWindow()

@@ -51,18 +51,16 @@ Public Class ReportTests
     ''' </summary>
     Private Shared Function InProgram(job As String) As String
         Dim exe = GetType(frmMain).Assembly.Location
+        ' The domain is not unloaded: the program leaves its timers' service open until its process ends, and that
+        ' service's listening thread crashed Mono when it ran on in an unloaded domain.
         Dim program = AppDomain.CreateDomain(job, Nothing, New AppDomainSetup With {.ApplicationBase = Path.GetDirectoryName(exe)})
-        Try
-            Dim run As New Thread(Sub() program.ExecuteAssembly(exe))
-            run.SetApartmentState(ApartmentState.STA)
-            run.Start()
-            program.SetData("job", job)
-            program.DoCallBack(AddressOf RunJob)
-            Assert.True(run.Join(30000), "the program did not end after its main window closed")
-            Return CStr(program.GetData("result"))
-        Finally
-            AppDomain.Unload(program)
-        End Try
+        Dim run As New Thread(Sub() program.ExecuteAssembly(exe))
+        run.SetApartmentState(ApartmentState.STA)
+        run.Start()
+        program.SetData("job", job)
+        program.DoCallBack(AddressOf RunJob)
+        Assert.True(run.Join(30000), "the program did not end after its main window closed")
+        Return CStr(program.GetData("result"))
     End Function
 
     Private Shared Sub RunJob()
