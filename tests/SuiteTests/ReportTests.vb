@@ -8,32 +8,8 @@ Imports Xunit
 Public Class ReportTests
 
     ''' <summary>Adds to the open tournament one round-robin division of three club members.</summary>
-    Private Shared Function AddDivision() As Division
-        Dim div As New Division()
-        ' As frmEditDivision's UpdateDivision fills a new division.
-        div.Description = "Men's Open"
-        div.Gender = JudoTimer.Messaging.Common.eGender.Male
-        div.AgeGroup = "Adults"
-        div.MinAge = 0
-        div.MaxAge = 999
-        div.MinWeight = 0
-        div.MaxWeight = 999
-        div.WeightClass = "Open"
-        div.BracketType = JudoTimer.Messaging.Common.eBracketType.RoundRobin
-        sManager.AddDivision(div)
-        For Each name In {"Ann Abe Kano", "Ben Bo Kano", "Cy Cole Budo"}
-            Dim c = sManager.NewCompetitor()
-            c.FirstName = name.Split(" "c)(0)
-            c.LastName = name.Split(" "c)(1)
-            c.Club = name.Split(" "c)(2)
-            c.Age = 25
-            c.Weight = 80
-            c.Gender = JudoTimer.Messaging.Common.eGender.Male
-            c.Status = Enums.CompetitorStatus.CheckedIn
-            sManager.AddPlayer(c)
-            div.AddPlayerID(div.PlayerIDs.Count, c.ID)
-        Next
-        Return div
+    Private Shared Function ClubDivision() As Division
+        Return AddDivision("Men's Open", {"Ann Abe Kano", "Ben Bo Kano", "Cy Cole Budo"})
     End Function
 
     ''' <summary>Fights every match of the division, the competitor on the first side winning by ippon.</summary>
@@ -42,46 +18,6 @@ Public Class ReportTests
             f.Player1Score.Ippon = 1
             sManager.EndFight(f, False)
         Next
-    End Sub
-
-    ''' <summary>
-    ''' Runs the job (a Shared function of this class taking the main window) in FightManager started as its users
-    ''' start it: through its Main, in an application domain of its own, so that FightManager is the entry assembly
-    ''' whose PropertiesAndEnums the property grids read. Then closes the program without saving.
-    ''' </summary>
-    Private Shared Function InProgram(job As String) As String
-        Dim exe = GetType(frmMain).Assembly.Location
-        ' The domain is not unloaded: the program leaves its timers' service open until its process ends, and that
-        ' service's listening thread crashed Mono when it ran on in an unloaded domain.
-        Dim program = AppDomain.CreateDomain(job, Nothing, New AppDomainSetup With {.ApplicationBase = Path.GetDirectoryName(exe)})
-        Dim run As New Thread(Sub() program.ExecuteAssembly(exe))
-        run.SetApartmentState(ApartmentState.STA)
-        run.Start()
-        program.SetData("job", job)
-        program.DoCallBack(AddressOf RunJob)
-        Assert.True(run.Join(30000), "the program did not end after its main window closed")
-        Return CStr(program.GetData("result"))
-    End Function
-
-    Private Shared Sub RunJob()
-        Dim main As frmMain = Nothing
-        ' InvokeRequired turns true only once the main window's handle is made, its Load included (Mono sets the creating
-        ' thread last); before that, Invoke would run the job on this thread, beside the program's own.
-        For i = 1 To 300
-            main = Application.OpenForms.OfType(Of frmMain).FirstOrDefault
-            If main IsNot Nothing AndAlso main.InvokeRequired AndAlso main.ActiveMdiChild IsNot Nothing Then Exit For
-            Thread.Sleep(100)
-        Next
-        Dim job = GetType(ReportTests).GetMethod(CStr(AppDomain.CurrentDomain.GetData("job")), BindingFlags.NonPublic Or BindingFlags.Static)
-        AppDomain.CurrentDomain.SetData("result", main.Invoke(Function()
-                                                                   Try
-                                                                       Return job.Invoke(Nothing, {main})
-                                                                   Catch ex As Exception
-                                                                       Return ex.ToString
-                                                                   End Try
-                                                               End Function))
-        ' Closing asks whether to save: No.
-        main.Invoke(Sub() WithDialog(AddressOf main.Close, Sub(dlg) dlg.DialogResult = DialogResult.No))
     End Sub
 
     ''' <summary>Pumps the program's messages until done is true or five seconds have passed.</summary>
@@ -94,7 +30,7 @@ Public Class ReportTests
     End Sub
 
     Private Shared Function SlideShow(main As frmMain) As String
-        FightAll(AddDivision())
+        FightAll(ClubDivision())
         main.btnReports.PerformClick()
         Dim frm = DirectCast(main.ActiveMdiChild, frmReports)
         Dim said As New List(Of String)
@@ -126,7 +62,7 @@ Public Class ReportTests
     <Fact> Public Sub SlideShowListsEveryReportStepsThroughThemAndMirrorsToTheAuxWindow()
         Assert.Equal("Status Screens=1,Brackets=1,Results=1,Rank=5|" &
                      "grpBrackets:Men's Open|grpRankings:Club Rankings (By Age and Gender)|grpBrackets:Men's Open|grpBrackets:Men's Open|" &
-                     "aux True True|play grpBrackets:Men's Open|paused True", InProgram(NameOf(SlideShow)))
+                     "aux True True|play grpBrackets:Men's Open|paused True", InProgram(AddressOf SlideShow))
     End Sub
 
     Private Shared Function Differs(a As Bitmap, b As Bitmap) As Boolean
@@ -139,7 +75,7 @@ Public Class ReportTests
     End Function
 
     Private Shared Function Transitions(main As frmMain) As String
-        Dim bracket = AddDivision().Bracket
+        Dim bracket = ClubDivision().Bracket
         Dim said As New List(Of String)
         ' The transitions frmReports offers, in its order.
         For Each tran As Transition In {New TransitionFade, New TransitionWipeLeftToRight, New TransitionWipeRightToLeft, New TransitionWipeTopToBottom,
@@ -163,7 +99,7 @@ Public Class ReportTests
 
     <Fact> Public Sub EachTransitionDrawsFramesBetweenTheOldAndTheNewPage()
         Assert.Equal("Fade TrueTrueTrue|Wipe left to right TrueTrueTrue|Wipe right to left TrueTrueTrue|Wipe top to bottom TrueTrueTrue|" &
-                     "Wipe bottom to top TrueTrueTrue|Wipe center in TrueTrueTrue|Wipe center out TrueTrueTrue|Dissolve TrueTrueTrue", InProgram(NameOf(Transitions)))
+                     "Wipe bottom to top TrueTrueTrue|Wipe center in TrueTrueTrue|Wipe center out TrueTrueTrue|Dissolve TrueTrueTrue", InProgram(AddressOf Transitions))
     End Sub
 
     ''' <summary>Runs action; each modal dialog it opens meanwhile is handed to answer, which closes it.</summary>
@@ -208,7 +144,7 @@ Public Class ReportTests
 
     <Fact> Public Sub TournamentPropertiesKeepTitleMatsRulesRefereesAndCupPoints()
         Assert.Equal("ranks 20 rank categories 3 age categories 3|Spring Open mats 2 rules True referees 1 cup points for 1st 10|Spring Open referees 1",
-                     InProgram(NameOf(TournamentProperties)))
+                     InProgram(AddressOf TournamentProperties))
     End Sub
 
     Private Shared Function Preferences(main As frmMain) As String
@@ -240,14 +176,14 @@ Public Class ReportTests
     End Function
 
     <Fact> Public Sub PreferencesShowTheRulesAndAreSavedAndApplied()
-        Assert.Equal("rules True|rules tab True True|first last False mats 3 3 port 8091", InProgram(NameOf(Preferences)))
+        Assert.Equal("rules True|rules tab True True|first last False mats 3 3 port 8091", InProgram(AddressOf Preferences))
     End Sub
 
     Private Shared Function Messages(main As frmMain) As String
         Dim said As New List(Of String)
         main.mnuMessages.PerformClick()
         Dim frm = Application.OpenForms.OfType(Of frmMessages).First
-        Dim div = AddDivision()
+        Dim div = ClubDivision()
         FightAll(div)
         Dim root = frm.TreeView1.Nodes(0)
         said.Add(root.Text & ": " & String.Join(",", root.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text & " " & CType(n.ImageIndex, MessageEventArgs.MessageIcon).ToString)))
@@ -262,7 +198,7 @@ Public Class ReportTests
     End Function
 
     <Fact> Public Sub MessagesListDivisionResultsOpenTheBracketAndAreDeleted()
-        Assert.Equal("Men's Open: Cy Cole MedalGold,Ann Abe MedalSilver,Ben Bo MedalBronze|bracket True|left 0", InProgram(NameOf(Messages)))
+        Assert.Equal("Men's Open: Cy Cole MedalGold,Ann Abe MedalSilver,Ben Bo MedalBronze|bracket True|left 0", InProgram(AddressOf Messages))
     End Sub
 
     Private Shared Function Rules(main As frmMain) As String
@@ -293,7 +229,7 @@ Public Class ReportTests
         Dim folder = Path.Combine(Path.GetTempPath, "fmc-test-config")
         Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", folder)
         Try
-            Assert.Equal("Copy of " & RulesBase.GetInstance(FightManager.My.Settings.Rules).Description & " True|exported True saved True", InProgram(NameOf(Rules)))
+            Assert.Equal("Copy of " & RulesBase.GetInstance(FightManager.My.Settings.Rules).Description & " True|exported True saved True", InProgram(AddressOf Rules))
         Finally
             Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", config)
             Directory.Delete(folder, True)
@@ -320,7 +256,7 @@ Public Class ReportTests
     End Function
 
     <Fact> Public Sub AuxWindowIsSizedAndPlacedAndTheSettingsKept()
-        Assert.Equal("aux True {Width=640, Height=480} {X=10,Y=20}|saved 640 480 10 20", InProgram(NameOf(AuxWindowSizeAndPosition)))
+        Assert.Equal("aux True {Width=640, Height=480} {X=10,Y=20}|saved 640 480 10 20", InProgram(AddressOf AuxWindowSizeAndPosition))
     End Sub
 
 End Class
