@@ -231,8 +231,11 @@ Public MustInherit Class Page
             ' The round-trip "O" pattern keeps fractional seconds and the kind information.
             value = CDate(value).ToString("O")
             sb.Append(String.Format("""{0}""", value))
-        Else
+        ElseIf IsNumeric(value) Then
             sb.Append(value.ToString())
+        Else
+            ' Anything else, such as a division's Rules (a RulesBase), is written as its quoted text.
+            sb.Append(String.Format("""{0}""", JSONSanatize(value.ToString())))
         End If
     End Sub
 

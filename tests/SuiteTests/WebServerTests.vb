@@ -10,6 +10,7 @@ Public Class WebServerTests
     ' domain under Mono, so the server ends with the process. It reads the current sManager.
     Private Shared mServer As WebServer
     Private mCookies As New CookieContainer
+    Private mJson As New Web.Script.Serialization.JavaScriptSerializer
 
     Public Sub New()
         sRules = RulesBase.GetInstance(FightManager.My.MySettings.Default.Rules)
@@ -76,7 +77,9 @@ Public Class WebServerTests
         Assert.Contains("""name"":""Men's Open""", divisions)
         Assert.Contains("""ageRange"":"" <= 99""", divisions)
         Dim divID = sManager.Divisions.Keys.First
-        Assert.Contains("""Description"":""Men's Open""", Ask("DivisionDetails", "ID=" & divID))
+        Dim division = mJson.DeserializeObject(Ask("DivisionDetails", "ID=" & divID))
+        Assert.Equal("Men's Open", division("Description"))
+        Assert.Equal(99, division("MaxAge"))
         Assert.StartsWith("[{", Ask("GetClubList"))
         Assert.Contains("""City"":""Springfield""", Ask("GetClubList", "ID=Kodokan+Club"))
         Assert.Equal("{}", Ask("GetClubList", "ID=Nowhere"))
@@ -89,7 +92,9 @@ Public Class WebServerTests
         Dim jordan = sManager.DB.Competitor.First(Function(c) c.FirstName = "Jordan")
         Assert.Contains("""LastName"":""Abe""", Ask("CompetitorDetails", "ID=" & jordan.ID))
         Dim fight = sManager.Divisions.Values.First.Fights.First
-        Assert.Contains("""ID"":""" & fight.ID & """", Ask("FightDetails", "{""ID"":""" & fight.ID & """}"))
+        Dim details = mJson.DeserializeObject(Ask("FightDetails", "{""ID"":""" & fight.ID & """}"))
+        Assert.Equal(fight.ID, details("ID"))
+        Assert.Equal("Men's Open", details("DivisionRow")("Description"))
     End Sub
 
     <Fact> Public Sub MenuKeepsTheScreenSizeInTheSession()
