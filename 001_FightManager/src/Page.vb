@@ -48,6 +48,7 @@ Public MustInherit Class Page
             output.Close()
         Catch ex As Exception
             response.StatusCode = 500
+            response.Close()
         End Try
     End Sub
 

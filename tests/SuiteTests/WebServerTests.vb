@@ -57,7 +57,9 @@ Public Class WebServerTests
 
     Private Function StatusOf(page As String) As HttpStatusCode
         Try
-            Using response = CType(WebRequest.Create("http://127.0.0.1/TournamentManager/" & page).GetResponse, HttpWebResponse)
+            Dim request = WebRequest.Create("http://127.0.0.1/TournamentManager/" & page)
+            request.Timeout = 10000
+            Using response = CType(request.GetResponse, HttpWebResponse)
                 Return response.StatusCode
             End Using
         Catch ex As WebException When ex.Response IsNot Nothing
@@ -65,10 +67,12 @@ Public Class WebServerTests
         End Try
     End Function
 
-    <Fact> Public Sub ServesTheStartPageAndAnswers404ForAMissingFile()
+    <Fact> Public Sub ServesTheStartPageAndAnswersFailedRequests()
         Assert.Contains("/TournamentManager/", Ask(""))
         Assert.Equal(HttpStatusCode.NotFound, StatusOf("missing.html"))
         Assert.Contains("called 1 times", Ask("DefaultPage"))
+        ' The handler reads its ID from the body only, so a GET throws.
+        Assert.Equal(HttpStatusCode.InternalServerError, StatusOf("CompetitorDetails?ID=1"))
     End Sub
 
     <Fact> Public Sub AnswersTournamentDivisionsAndClubs()
