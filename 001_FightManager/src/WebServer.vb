@@ -130,6 +130,8 @@ Public Class WebServer
             End If
 
             ostream.Close()
+        Catch ex As ObjectDisposedException
+            ' Mono's listener has already answered and closed the response (411 for a POST without a body).
         Catch ex As Exception
             context.Response.StatusCode = 500
             context.Response.OutputStream.Close()

@@ -73,6 +73,19 @@ Public Class WebServerTests
         Assert.Contains("called 1 times", Ask("DefaultPage"))
         ' The handler reads its ID from the body only, so a GET throws.
         Assert.Equal(HttpStatusCode.InternalServerError, StatusOf("CompetitorDetails?ID=1"))
+        ' Mono's listener answers a POST without a body 411 itself and still hands the request on. The server's
+        ' processRequest is run with it here, not on a pool thread: an exception there ends FightManager, but not
+        ' the test host.
+        Using probe As New HttpListener
+            probe.Prefixes.Add("http://127.0.0.1:8081/TournamentManager/")
+            probe.Start()
+            Using client As New Sockets.TcpClient("127.0.0.1", 8081), stream = client.GetStream
+                Dim post = Text.Encoding.ASCII.GetBytes("POST /TournamentManager/GetDivisions HTTP/1.1" & vbCrLf & "Host: 127.0.0.1" & vbCrLf & vbCrLf)
+                stream.Write(post, 0, post.Length)
+                Assert.Contains("411", New IO.StreamReader(stream).ReadLine)
+                GetType(WebServer).GetMethod("processRequest", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(mServer, {probe.GetContext})
+            End Using
+        End Using
     End Sub
 
     <Fact> Public Sub AnswersTournamentDivisionsAndClubs()
