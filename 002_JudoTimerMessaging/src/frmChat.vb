@@ -32,7 +32,8 @@ Public Class frmChat
     End Sub
 
     Private Sub txtEntry_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txtEntry.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        ' Without a tournament manager connection there is no one to send to, and the text stays.
+        If e.KeyCode = Keys.Enter AndAlso mClient IsNot Nothing Then
             mClient.SendMessage(txtEntry.Text, mColor)
             txtEntry.Text = ""
         End If

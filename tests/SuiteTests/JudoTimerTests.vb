@@ -482,6 +482,18 @@ Public Class JudoTimerTests
     End Sub
 
     ''' <summary>
+    ''' File > Messenger with no tournament manager connected: a line typed and Enter sends nothing and
+    ''' stays in the box.
+    ''' </summary>
+    <Fact> Public Sub MessengerWithoutAManagerSendsNothing()
+        Menu("mnuMessenger")
+        Dim chat As frmChat = CType(OpenForm("frmChat"), frmChat)
+        chat.txtEntry.Text = "Mat 1 needs a referee"
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(chat.txtEntry, {New KeyEventArgs(Keys.Enter)})
+        Assert.Equal("Mat 1 needs a referee", chat.txtEntry.Text)
+    End Sub
+
+    ''' <summary>
     ''' A name typed on the board is the player's name, on the second display too; while typing,
     ''' the shortcut keys do not score.
     ''' </summary>
