@@ -19,7 +19,10 @@ Public Class frmSetTime
 
     Public Property Value As TimeSpan
         Get
-            Return New TimeSpan(0, CInt(numMinutes.Value), CInt(numSeconds.Value))
+            ' Mono's NumericUpDown drops the first change typed after its text was set to what it already showed
+            ' (its Value keeps the old number), so the typed text is read, held to the box's limits as Value is.
+            Dim typed = Function(box As NumericUpDown) Math.Max(box.Minimum, Math.Min(box.Maximum, CDec(Val(box.Text))))
+            Return New TimeSpan(0, CInt(typed(numMinutes)), CInt(typed(numSeconds)))
         End Get
         Set(value As TimeSpan)
             ' A clock that has run past its end reads below zero.

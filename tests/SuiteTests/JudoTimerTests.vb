@@ -166,16 +166,23 @@ Public Class JudoTimerTests
     End Sub
 
     ''' <summary>
-    ''' The clock's menu sets it through the time dialog and resets it to the rules' time.
+    ''' The clock's menu sets it through the time dialog, with minutes and seconds typed over the numbers it
+    ''' shows and confirmed by Enter, then by OK, and resets it to the rules' time.
     ''' </summary>
     <Fact> Public Sub MatchClockIsSetByTheDialogAndReset()
         UseRules(Of RulesJudoIJFMens)()
-        WhenShown("frmSetTime", Sub(dlg)
-                                    CType(dlg, frmSetTime).Value = New TimeSpan(0, 1, 30)
-                                    dlg.DialogResult = DialogResult.OK
-                                End Sub)
-        Menu("mnuSetMainTime")
-        Assert.Equal("1:30", Board.Helper.MatchTime)
+        Dim setTime = Sub(minutes As String, seconds As String, confirm As Action(Of Form))
+                          WhenShown("frmSetTime", Sub(dlg)
+                                                      dlg.Controls.Find("numMinutes", True)(0).Controls.OfType(Of TextBox).First.Text = minutes
+                                                      dlg.Controls.Find("numSeconds", True)(0).Controls.OfType(Of TextBox).First.Text = seconds
+                                                      confirm(dlg)
+                                                  End Sub)
+                          Menu("mnuSetMainTime")
+                      End Sub
+        setTime("0", "5", Sub(dlg) GetType(Form).GetMethod("ProcessDialogKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dlg, {Keys.Enter}))
+        Assert.Equal("0:05", Board.Helper.MatchTime)
+        setTime("2", "7", Sub(dlg) CType(dlg.Controls.Find("btnOK", True)(0), Button).PerformClick())
+        Assert.Equal("2:07", Board.Helper.MatchTime)
         Menu("mnuMainTimeReset")
         Assert.Equal("5:00", Board.Helper.MatchTime)
     End Sub
