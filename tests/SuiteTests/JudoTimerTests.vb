@@ -482,7 +482,10 @@ Public Class JudoTimerTests
             Assert.IsType(board, shown)
             Assert.True(shown.Visible)
             Key(Keys.D7)
-            Assert.Equal("Player 2", shown.Controls.Find("txtRightPlayerName", True)(0).Text)
+            Dim name As Control = shown.Controls.Find("txtRightPlayerName", True)(0)
+            Assert.Equal("Player 2", name.Text)
+            ' Player 2's name box lies wholly inside its row of the board, where it is seen.
+            Assert.True(name.Bottom <= name.Parent.ClientSize.Height, name.Bounds.ToString)
         Finally
             rules.Layout = old
         End Try
