@@ -515,24 +515,24 @@ Partial Public Class Manager
         If f Is Nothing Then Return
         f.Status = FightRow.eStatus.Normal
         If f.Winner <> "" Then
+            Dim winner = f.Winner, loser = f.Loser
+            f.Winner = ""
             Dim f2 = FindFight(f.WinnerToFight)
 
             If f2 IsNot Nothing Then
-                If f2.Player1ID = f.Winner Then f2.Player1ID = "W-" & f.ID
-                If f2.Player2ID = f.Winner Then f2.Player2ID = "W-" & f.ID
+                If f2.Player1ID = winner Then f2.Player1ID = "W-" & f.ID
+                If f2.Player2ID = winner Then f2.Player2ID = "W-" & f.ID
                 CheckPlayerSides(f2)
                 RaiseEvent FightChanged(f2)
             End If
 
             f2 = FindFight(f.LoserToFight)
             If f2 IsNot Nothing Then
-                If f2.Player1ID = f.Loser Then f2.Player1ID = "L-" & f.ID
-                If f2.Player2ID = f.Loser Then f2.Player2ID = "L-" & f.ID
+                If f2.Player1ID = loser Then f2.Player1ID = "L-" & f.ID
+                If f2.Player2ID = loser Then f2.Player2ID = "L-" & f.ID
                 CheckPlayerSides(f2)
                 RaiseEvent FightChanged(f2)
             End If
-
-            f.Winner = ""
         End If
 
         RaiseEvent FightChanged(f)

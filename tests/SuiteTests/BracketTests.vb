@@ -206,6 +206,11 @@ Public Class BracketTests
         frm.mnuResetMatch.PerformClick()
         Assert.Equal("", f.Winner)
         Assert.Contains("W-" & f.ID, {nextFight.Player1ID, nextFight.Player2ID})
+        ' The queue shows the next matches waiting for match 1's winner and loser again.
+        Dim names = Function(g As FightRow) Item(frm, g).SubItems(frm.colPlayer1.Index).Text & "/" & Item(frm, g).SubItems(frm.colPlayer2.Index).Text
+        Dim ref = FightManager.My.Resources.Match & " " & f.MatchNum
+        Assert.Contains(String.Format(FightManager.My.Resources.WinnerOfX, ref), names(nextFight))
+        Assert.Contains(String.Format(FightManager.My.Resources.LoserOfX, ref), names(div.Bracket(f.LoserToFight)))
         frm.Close()
     End Sub
 
