@@ -19,7 +19,8 @@ Public Class frmMessages
         End If
     End Sub
 
-    Private Sub frmMessages_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Public Sub New()
+        InitializeComponent()
         AddHandler sManager.Message, AddressOf Me_Message
     End Sub
 

@@ -181,10 +181,11 @@ Public Class ReportTests
 
     Private Shared Function Messages(main As frmMain) As String
         Dim said As New List(Of String)
-        main.mnuMessages.PerformClick()
-        Dim frm = Application.OpenForms.OfType(Of frmMessages).First
         Dim div = ClubDivision()
         FightAll(div)
+        ' Opened for the first time after the division is completed.
+        main.mnuMessages.PerformClick()
+        Dim frm = Application.OpenForms.OfType(Of frmMessages).First
         Dim root = frm.TreeView1.Nodes(0)
         said.Add(root.Text & ": " & String.Join(",", root.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text & " " & CType(n.ImageIndex, MessageEventArgs.MessageIcon).ToString)))
         ' Double-click opens the division's bracket.
