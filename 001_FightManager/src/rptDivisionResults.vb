@@ -87,7 +87,7 @@ Public Class rptDivisionResults
             Me.mNumWinners = Me.mWinners.Count
         End If
 
-        priv.NameHeight = sz.Height \ (Me.mNumWinners * 2)
+        priv.NameHeight = Math.Max(1, sz.Height \ (Me.mNumWinners * 2))
         ' Shrinks the font by 5% each pass until the medal square plus the widest name fit the
         ' width. EndX centres that block: width 800, NameHeight 100 and widest name 500 give EndX
         ' 100.

@@ -56,13 +56,20 @@ Public Class ReportTests
         said.Add("play " & selected())
         frm.btnPause.PerformClick()
         said.Add("paused " & Not frm.tmrFrameTimer.Enabled)
+        ' The views can be switched from every slide.
+        For Each slide As ListViewItem In frm.lstSlides.Items
+            slide.Selected = True
+            main.btnCompetitors.PerformClick()
+            main.btnReports.PerformClick()
+        Next
+        said.Add(main.ActiveMdiChild.Name)
         Return String.Join("|", said)
     End Function
 
     <Fact> Public Sub SlideShowListsEveryReportStepsThroughThemAndMirrorsToTheAuxWindow()
         Assert.Equal("Status Screens=1,Brackets=1,Results=1,Rank=5|" &
                      "grpBrackets:Men's Open|grpRankings:Club Rankings (By Age and Gender)|grpBrackets:Men's Open|grpBrackets:Men's Open|" &
-                     "aux True True|play grpBrackets:Men's Open|paused True", InProgram(AddressOf SlideShow))
+                     "aux True True|play grpBrackets:Men's Open|paused True|frmReports", InProgram(AddressOf SlideShow, closeUnansweredDialogs:=True))
     End Sub
 
     Private Shared Function Differs(a As Bitmap, b As Bitmap) As Boolean
