@@ -774,6 +774,8 @@ Public Class frmReports
         btnPlay.Visible = False
         btnPause.Visible = True
         ToolStrip1.ResumeLayout()
+        ' Mono lays out only the buttons' owner, this ToolStrip1, and not frmMain's tool strip that shows them once merged.
+        btnPause.GetCurrentParent.PerformLayout()
     End Sub
 
     Private Sub btnPause_Click(sender As Object, e As EventArgs) Handles btnPause.Click
@@ -782,6 +784,7 @@ Public Class frmReports
         btnPause.Visible = False
         btnPlay.Visible = True
         ToolStrip1.ResumeLayout()
+        btnPlay.GetCurrentParent.PerformLayout()
     End Sub
 
     Private Sub tmrFrameTimer_Tick(sender As Object, e As EventArgs) Handles tmrFrameTimer.Tick

@@ -51,11 +51,13 @@ Public Class ReportTests
         ' Auto-play goes on to the next checked slide, after the frame time.
         frm.tmrFrameTimer.Interval = 200
         frm.lstSlides.Items(0).Checked = True
+        ' The main window's tool strip, where frmMain merged the child's, shows Pause while playing and Play after.
+        Dim shown = Function() String.Join(" ", {frm.btnPlay, frm.btnPause}.Where(Function(b) main.ToolStrip1.GetItemAt(b.Bounds.X + b.Width \ 2, b.Bounds.Y + b.Height \ 2) Is b).Select(Function(b) b.Name))
         frm.btnPlay.PerformClick()
         WaitFor(Function() frm.lstSlides.Items(0).Selected)
-        said.Add("play " & selected())
+        said.Add("play " & selected() & " " & shown())
         frm.btnPause.PerformClick()
-        said.Add("paused " & Not frm.tmrFrameTimer.Enabled)
+        said.Add("paused " & (Not frm.tmrFrameTimer.Enabled) & " " & shown())
         ' The views can be switched from every slide.
         For Each slide As ListViewItem In frm.lstSlides.Items
             slide.Selected = True
@@ -69,7 +71,7 @@ Public Class ReportTests
     <Fact> Public Sub SlideShowListsEveryReportStepsThroughThemAndMirrorsToTheAuxWindow()
         Assert.Equal("Status Screens=1,Brackets=1,Results=1,Rank=5|" &
                      "grpBrackets:Men's Open|grpRankings:Club Rankings (By Age and Gender)|grpBrackets:Men's Open|grpBrackets:Men's Open|" &
-                     "aux True True|play grpBrackets:Men's Open|paused True|frmReports", InProgram(AddressOf SlideShow, closeUnansweredDialogs:=True))
+                     "aux True True|play grpBrackets:Men's Open btnPause|paused True btnPlay|frmReports", InProgram(AddressOf SlideShow, closeUnansweredDialogs:=True))
     End Sub
 
     Private Shared Function Differs(a As Bitmap, b As Bitmap) As Boolean
