@@ -405,6 +405,7 @@ Public Class frmEditCompetitor
             Me.mnuCtxEditDivision.Enabled = False
 
             Me.cboClub.SelectedItem = Nothing
+            Me.cboClub.Text = "" ' Mono's combo keeps typed text when its selection is cleared.
 
             Me.cboType.Enabled = True
             Me.btnOK.Text = My.Resources.Add

@@ -38,25 +38,33 @@ Public Class CompetitorTests
 
     <Fact> Public Sub CompetitorAddedWithANewClubIsListed()
         Dim frm = NewCompetitorsForm()
+        Dim clubDialogs = 0
         WithDialogs(AddressOf frm.btnAddPlayer.PerformClick,
                     Sub(dlg)
                         If TypeOf dlg Is frmClubData Then
+                            clubDialogs += 1
                             DirectCast(dlg, frmClubData).txtCity.Text = "Tokyo"
-                            DirectCast(dlg, frmClubData).btnOK.PerformClick()
+                            If clubDialogs = 1 Then DirectCast(dlg, frmClubData).btnOK.PerformClick() Else dlg.Close()
                         ElseIf TypeOf dlg Is frmEditCompetitor Then
                             Dim ed = DirectCast(dlg, frmEditCompetitor)
-                            ed.txtLastName.Text = "Tanaka"
-                            ed.txtFirstName.Text = "Yuki"
-                            ed.txtAge.Text = "24"
-                            ed.txtWeight.Text = "70"
-                            ed.cboGender.SelectedIndex = 0
-                            ed.cboClub.Text = "Kodokan"
-                            ed.btnOK.PerformClick()
+                            ' Enter multiple: the new club is asked for with the first competitor only.
+                            ed.btnEnterMultiple.Checked = True
+                            For Each first In {"Yuki", "Aiko"}
+                                ed.txtLastName.Text = "Tanaka"
+                                ed.txtFirstName.Text = first
+                                ed.txtAge.Text = "24"
+                                ed.txtWeight.Text = "70"
+                                ed.cboGender.SelectedIndex = 0
+                                If first = "Yuki" Then ed.cboClub.Text = "Kodokan"
+                                ed.btnOK.PerformClick()
+                            Next
+                            ed.btnCancel.PerformClick()
                         End If
                     End Sub)
-        Assert.Equal("Tanaka Yuki", Listed(frm))
-        Dim c = sManager.DB.Competitor.Single
+        Assert.Equal("Tanaka Yuki;Tanaka Aiko", Listed(frm))
+        Dim c = sManager.DB.Competitor.First
         Assert.Equal("Kodokan Tokyo 24 70", String.Join(" ", c.ClubDataRow.Club, c.ClubDataRow.City, c.Age, c.Weight))
+        Assert.Equal(1, clubDialogs)
         frm.Close()
     End Sub
 
