@@ -149,6 +149,8 @@ Public Class frmEditDivision
         mDivision.Description = txtDesc.Text
 
         If txtDesc.Text.Length = 0 Then
+            ' Placed here: Mono scales the icon placed in InitializeComponent a second time with the form.
+            ErrorProvider1.SetIconAlignment(txtDesc, ErrorIconAlignment.MiddleLeft)
             ErrorProvider1.SetError(txtDesc, My.Resources.Error_DescriptionCannotBeBlank)
             Return
         End If

@@ -172,6 +172,9 @@ Public Class frmSetupTeamVsTeam
     End Sub
     Private Function ValidateSelectTeamsTab() As Boolean
         Dim isValid As Boolean = True
+        ' Placed here: Mono scales the icons placed in InitializeComponent a second time with the form.
+        ErrorProvider1.SetIconAlignment(cboTeamA, ErrorIconAlignment.MiddleLeft)
+        ErrorProvider1.SetIconAlignment(cboTeamB, ErrorIconAlignment.MiddleLeft)
         If cboTeamA.SelectedItem Is Nothing Then
             '   must select a team a
             '

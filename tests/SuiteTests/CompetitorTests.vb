@@ -215,15 +215,27 @@ Public Class CompetitorTests
         Assert.Equal("Kodokan Tokyo", String.Join(";", sManager.DB.ClubData.Select(Function(c) c.Club & " " & c.City)))
     End Sub
 
+    ''' <summary>The error ep shows for c, if its icon (under Mono a small window in c's parent) can be seen beside c; else "".</summary>
+    Private Shared Function ErrorShown(ep As ErrorProvider, c As Control) As String
+        Dim beside = Rectangle.Intersect(Rectangle.Inflate(c.Bounds, 20, 0), c.Parent.ClientRectangle)
+        Return If(c.Parent.Controls.Cast(Of Control).Any(Function(w) w.GetType.Name = "ErrorWindow" AndAlso w.Visible AndAlso beside.Contains(w.Bounds)), ep.GetError(c), "")
+    End Function
+
     <Fact> Public Sub DivisionsAreAddedEditedAndDeleted()
         Dim frm = NewCompetitorsForm()
         Dim div = AddDivision(frm, "Boys")
         frm.treDivisions.SelectedNode = DivisionNode(frm, div)
+        Dim blankRefused = ""
         WithDialogs(AddressOf frm.btnEditDivision.PerformClick,
                     Sub(dlg)
-                        DirectCast(dlg, frmEditDivision).txtDesc.Text = "Boys Open"
-                        DirectCast(dlg, frmEditDivision).btnOK.PerformClick()
+                        Dim ed = DirectCast(dlg, frmEditDivision)
+                        ed.txtDesc.Text = ""
+                        ed.btnOK.PerformClick()
+                        blankRefused = ErrorShown(ed.ErrorProvider1, ed.txtDesc)
+                        ed.txtDesc.Text = "Boys Open"
+                        ed.btnOK.PerformClick()
                     End Sub)
+        Assert.Equal(FightManager.My.Resources.Error_DescriptionCannotBeBlank, blankRefused)
         Assert.Equal("Boys Open", DivisionNode(frm, div).Text)
         WithDialogs(AddressOf frm.btnDeleteDivision.PerformClick, Sub(dlg) dlg.DialogResult = DialogResult.OK)
         Assert.Empty(sManager.Divisions)
@@ -294,6 +306,11 @@ Public Class CompetitorTests
         Dim ann = AddCompetitor("Ann", "A"), ben = AddCompetitor("Ben", "B")
         Using tvt As New frmSetupTeamVsTeam(div)
             tvt.Show()
+            Dim reds = tvt.cboTeamA.SelectedItem
+            tvt.cboTeamA.SelectedItem = Nothing
+            tvt.btnNext.PerformClick()
+            Assert.Equal(FightManager.My.Resources.Error_MustSelectTeam, ErrorShown(tvt.ErrorProvider1, tvt.cboTeamA))
+            tvt.cboTeamA.SelectedItem = reds
             tvt.btnNext.PerformClick()
             tvt.lstAvailableCompetitors.Items.Cast(Of ListViewItem).Single(Function(i) i.Tag Is ann).Selected = True
             tvt.btnAddToTeamA.PerformClick()
