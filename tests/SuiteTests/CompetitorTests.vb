@@ -38,25 +38,33 @@ Public Class CompetitorTests
 
     <Fact> Public Sub CompetitorAddedWithANewClubIsListed()
         Dim frm = NewCompetitorsForm()
+        Dim clubDialogs = 0
         WithDialogs(AddressOf frm.btnAddPlayer.PerformClick,
                     Sub(dlg)
                         If TypeOf dlg Is frmClubData Then
+                            clubDialogs += 1
                             DirectCast(dlg, frmClubData).txtCity.Text = "Tokyo"
-                            DirectCast(dlg, frmClubData).btnOK.PerformClick()
+                            If clubDialogs = 1 Then DirectCast(dlg, frmClubData).btnOK.PerformClick() Else dlg.Close()
                         ElseIf TypeOf dlg Is frmEditCompetitor Then
                             Dim ed = DirectCast(dlg, frmEditCompetitor)
-                            ed.txtLastName.Text = "Tanaka"
-                            ed.txtFirstName.Text = "Yuki"
-                            ed.txtAge.Text = "24"
-                            ed.txtWeight.Text = "70"
-                            ed.cboGender.SelectedIndex = 0
-                            ed.cboClub.Text = "Kodokan"
-                            ed.btnOK.PerformClick()
+                            ' Enter multiple: the new club is asked for with the first competitor only.
+                            ed.btnEnterMultiple.Checked = True
+                            For Each first In {"Yuki", "Aiko"}
+                                ed.txtLastName.Text = "Tanaka"
+                                ed.txtFirstName.Text = first
+                                ed.txtAge.Text = "24"
+                                ed.txtWeight.Text = "70"
+                                ed.cboGender.SelectedIndex = 0
+                                If first = "Yuki" Then ed.cboClub.Text = "Kodokan"
+                                ed.btnOK.PerformClick()
+                            Next
+                            ed.btnCancel.PerformClick()
                         End If
                     End Sub)
-        Assert.Equal("Tanaka Yuki", Listed(frm))
-        Dim c = sManager.DB.Competitor.Single
+        Assert.Equal("Tanaka Yuki;Tanaka Aiko", Listed(frm))
+        Dim c = sManager.DB.Competitor.First
         Assert.Equal("Kodokan Tokyo 24 70", String.Join(" ", c.ClubDataRow.Club, c.ClubDataRow.City, c.Age, c.Weight))
+        Assert.Equal(1, clubDialogs)
         frm.Close()
     End Sub
 
@@ -207,15 +215,27 @@ Public Class CompetitorTests
         Assert.Equal("Kodokan Tokyo", String.Join(";", sManager.DB.ClubData.Select(Function(c) c.Club & " " & c.City)))
     End Sub
 
+    ''' <summary>The error ep shows for c, if its icon (under Mono a small window in c's parent) can be seen beside c; else "".</summary>
+    Private Shared Function ErrorShown(ep As ErrorProvider, c As Control) As String
+        Dim beside = Rectangle.Intersect(Rectangle.Inflate(c.Bounds, 20, 0), c.Parent.ClientRectangle)
+        Return If(c.Parent.Controls.Cast(Of Control).Any(Function(w) w.GetType.Name = "ErrorWindow" AndAlso w.Visible AndAlso beside.Contains(w.Bounds)), ep.GetError(c), "")
+    End Function
+
     <Fact> Public Sub DivisionsAreAddedEditedAndDeleted()
         Dim frm = NewCompetitorsForm()
         Dim div = AddDivision(frm, "Boys")
         frm.treDivisions.SelectedNode = DivisionNode(frm, div)
+        Dim blankRefused = ""
         WithDialogs(AddressOf frm.btnEditDivision.PerformClick,
                     Sub(dlg)
-                        DirectCast(dlg, frmEditDivision).txtDesc.Text = "Boys Open"
-                        DirectCast(dlg, frmEditDivision).btnOK.PerformClick()
+                        Dim ed = DirectCast(dlg, frmEditDivision)
+                        ed.txtDesc.Text = ""
+                        ed.btnOK.PerformClick()
+                        blankRefused = ErrorShown(ed.ErrorProvider1, ed.txtDesc)
+                        ed.txtDesc.Text = "Boys Open"
+                        ed.btnOK.PerformClick()
                     End Sub)
+        Assert.Equal(FightManager.My.Resources.Error_DescriptionCannotBeBlank, blankRefused)
         Assert.Equal("Boys Open", DivisionNode(frm, div).Text)
         WithDialogs(AddressOf frm.btnDeleteDivision.PerformClick, Sub(dlg) dlg.DialogResult = DialogResult.OK)
         Assert.Empty(sManager.Divisions)
@@ -286,6 +306,11 @@ Public Class CompetitorTests
         Dim ann = AddCompetitor("Ann", "A"), ben = AddCompetitor("Ben", "B")
         Using tvt As New frmSetupTeamVsTeam(div)
             tvt.Show()
+            Dim reds = tvt.cboTeamA.SelectedItem
+            tvt.cboTeamA.SelectedItem = Nothing
+            tvt.btnNext.PerformClick()
+            Assert.Equal(FightManager.My.Resources.Error_MustSelectTeam, ErrorShown(tvt.ErrorProvider1, tvt.cboTeamA))
+            tvt.cboTeamA.SelectedItem = reds
             tvt.btnNext.PerformClick()
             tvt.lstAvailableCompetitors.Items.Cast(Of ListViewItem).Single(Function(i) i.Tag Is ann).Selected = True
             tvt.btnAddToTeamA.PerformClick()
