@@ -157,6 +157,7 @@ Partial Public Class Manager
                 mDSSync.LoadTable(mClient.GetTable(mDB.Competitor.TableName))
                 mDSSync.LoadTable(mClient.GetTable(mDB.Division.TableName))
                 mDSSync.LoadTable(mClient.GetTable(mDB.ClubData.TableName))
+                mDSSync.LoadTable(mClient.GetTable(mDB.RankCategories.TableName))
                 mDSSync.LoadTable(mClient.GetTable(mDB.Ranks.TableName))
                 mDSSync.LoadTable(mClient.GetTable(mDB.AgeCategory.TableName))
                 mDSSync.LoadTable(mClient.GetTable(mDB.CompetitorDivisionLink.TableName))

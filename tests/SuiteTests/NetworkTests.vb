@@ -132,6 +132,7 @@ Public Class NetworkTests
         Public Function Open(port As Integer) As String
             FightManager.My.MySettings.Default.ServerPort = port
             sRules = RulesBase.GetInstance(FightManager.My.MySettings.Default.Rules)
+            sIsSatelliteCheckInStation = True
             sManager = New Manager(False)
             Return Summary()
         End Function
@@ -140,28 +141,41 @@ Public Class NetworkTests
             Return String.Join(",", sManager.DB.Competitor.Select(Function(c) c.LastName).OrderBy(Function(n) n)) & "|" & sManager.Divisions.Count & "|" & sManager.DB.CompetitorDivisionLink.Count
         End Function
 
+        ''' <summary>Adds a competitor in the station's competitor dialog, as frmMain shows it there.</summary>
         Public Function AddCompetitor(first As String, last As String) As String
-            Dim c = sManager.NewCompetitor()
-            c.FirstName = first
-            c.LastName = last
-            sManager.AddPlayer(c)
-            Return c.ID
+            Using ed As New frmEditCompetitor(Nothing)
+                ed.Show()
+                ed.txtFirstName.Text = first
+                ed.txtLastName.Text = last
+                ed.txtAge.Text = "30"
+                ed.txtWeight.Text = "70"
+                ed.cboGender.SelectedIndex = 0
+                ed.btnOK.PerformClick()
+            End Using
+            Return sManager.Players.Values.Single(Function(c) c.LastName = last).ID
         End Function
     End Class
 
     <Fact> Public Sub CheckInStationLoadsTheMastersTablesAndSharesNewCompetitors()
         Master()
+        ' A tournament with ranks, whose competitors window lists its competitors.
+        sManager.SetDefaultRanksJudo()
+        Dim list As New frmCompetitors
+        list.Show()
+        list.OnFileLoaded()
+        Dim listed = Function(last As String) list.lvwPlayers.Items.Cast(Of ListViewItem).FirstOrDefault(Function(i) i.Text = last)?.SubItems(3).Text
         Dim port = FightManager.My.MySettings.Default.ServerPort
         Dim domain = AppDomain.CreateDomain("station", Nothing, AppDomain.CurrentDomain.SetupInformation)
         Try
             Dim station = CType(domain.CreateInstanceAndUnwrap(GetType(Station).Assembly.FullName, GetType(Station).FullName), Station)
             Assert.Equal("Abe,Bo,Cole,Dorn|1|4", OffTheUIThread(Function() station.Open(port)))
             Dim id = station.AddCompetitor("Eve", "Eng")
-            WaitFor(Function() sManager.Players.ContainsKey(id))
+            WaitFor(Function() sManager.Players.ContainsKey(id) AndAlso listed("Eng") = "70")
             sManager.Players.Values.First(Function(c) c.FirstName = "Ann").LastName = "Abel"
             WaitFor(Function() station.Summary().StartsWith("Abel,"))
         Finally
             AppDomain.Unload(domain)
+            list.Close()
         End Try
     End Sub
 
