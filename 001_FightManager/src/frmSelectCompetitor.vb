@@ -7,8 +7,10 @@ Public Class frmSelectCompetitor
         ' columns show.
         colFirstName1.DataPropertyName = sManager.DB.Competitor.FirstNameColumn.ColumnName
         colLastName1.DataPropertyName = sManager.DB.Competitor.LastNameColumn.ColumnName
-        ' Bound after the columns have their properties: Mono leaves the cells blank otherwise.
         BindingSource1.DataSource = sManager.DB.Competitor
+        ' Mono's grid maps its columns to the list's properties only when it binds (before Load, to the empty BindingSource), so it binds again.
+        grdCompetitors.DataSource = Nothing
+        grdCompetitors.DataSource = BindingSource1
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click

@@ -149,10 +149,12 @@ Public Class CompetitorTests
         Dim frm = NewCompetitorsForm()
         AddCompetitor("Ann", "Abe")
         Dim ben = AddCompetitor("Ben", "Bo")
+        Dim shown As String = Nothing
         WithDialogs(AddressOf frm.btnAddPlayer.PerformClick,
                     Sub(dlg)
                         If TypeOf dlg Is frmSelectCompetitor Then
                             Dim sel = DirectCast(dlg, frmSelectCompetitor)
+                            shown = sel.grdCompetitors.Rows(1).Cells(0).FormattedValue & " " & sel.grdCompetitors.Rows(1).Cells(1).FormattedValue
                             sel.grdCompetitors.Rows(1).Selected = True
                             sel.btnOK.PerformClick()
                         ElseIf TypeOf dlg Is frmEditCompetitor Then
@@ -162,6 +164,7 @@ Public Class CompetitorTests
                             ed.btnOK.PerformClick()
                         End If
                     End Sub)
+        Assert.Equal("Ben Bo", shown)
         Assert.Equal(2, sManager.Players.Count)
         Assert.Equal(88D, ben.Weight)
         frm.Close()
