@@ -75,6 +75,7 @@ Public Class frmCompetitors
         AddHandler sManager.DivisionAdded, AddressOf OnAddDivision
         AddHandler sManager.DivisionChanged, AddressOf OnDivisionChanged
         AddHandler sManager.DB.CompetitorDivisionLink.CompetitorDivisionLinkRowChanged, AddressOf OnAddCompetitorDivLink
+        AddHandler sManager.DB.Competitor.CompetitorRowChanged, AddressOf OnCompetitorChanged
 
         mnuDivCtxAdjustWeightClasses.Visible = False
 
@@ -484,6 +485,19 @@ Public Class frmCompetitors
         lvwPlayers.Items.Add(CreatePlayerListViewItem(player))
         UpdateCompetitorRows()
         gChangesMade = True
+    End Sub
+
+    ''' <summary>A competitor changed at a check-in station gets its list item rewritten, as EditPlayer does for a change made here.</summary>
+    Private Sub OnCompetitorChanged(sender As Object, e As CompetitorRowChangeEvent)
+        If e.Action <> DataRowAction.Change Then Exit Sub
+        For Each lvi As ListViewItem In lvwPlayers.Items
+            If lvi.Tag Is e.Row Then
+                Dim changed = CreatePlayerListViewItem(e.Row)
+                For i = 0 To changed.SubItems.Count - 1
+                    lvi.SubItems(i).Text = changed.SubItems(i).Text
+                Next
+            End If
+        Next
     End Sub
 
     Private Sub OnAddCompetitorDivLink(sender As Object, e As CompetitorDivisionLinkRowChangeEvent)

@@ -208,6 +208,8 @@ Public Class frmEditCompetitor
             Next
         End If
 
+        ' A competitor picked again, or after another, lists only its own divisions.
+        Me.lstDivisions.Items.Clear()
         For Each divisionLink In competitor.GetCompetitorDivisionLinkRows
             If divisionLink.DivisionRow IsNot Nothing Then
                 Me.lstDivisions.Items.Add(Common.sManager.Divisions.Item(divisionLink.DivisionRow.ID))

@@ -148,8 +148,8 @@ Public Class CompetitorTests
     <Fact> Public Sub ExistingCompetitorSelectedInTheDialogIsTheOneSaved()
         Dim frm = NewCompetitorsForm()
         AddCompetitor("Ann", "Abe")
-        Dim ben = AddCompetitor("Ben", "Bo")
-        Dim shown As String = Nothing
+        Dim ben = sManager.Players(AddDivision(frm, "Open", "Ben").PlayerIDs(0))
+        Dim shown As String = Nothing, divisions = 0
         WithDialogs(AddressOf frm.btnAddPlayer.PerformClick,
                     Sub(dlg)
                         If TypeOf dlg Is frmSelectCompetitor Then
@@ -159,12 +159,16 @@ Public Class CompetitorTests
                             sel.btnOK.PerformClick()
                         ElseIf TypeOf dlg Is frmEditCompetitor Then
                             Dim ed = DirectCast(dlg, frmEditCompetitor)
+                            ' Picked again, as to see a change made at the master.
                             ed.mnuSelectExisting.PerformClick()
+                            ed.mnuSelectExisting.PerformClick()
+                            divisions = ed.lstDivisions.Items.Count
                             ed.txtWeight.Text = "88"
                             ed.btnOK.PerformClick()
                         End If
                     End Sub)
-        Assert.Equal("Ben Bo", shown)
+        Assert.Equal("Ben X", shown)
+        Assert.Equal(1, divisions)
         Assert.Equal(2, sManager.Players.Count)
         Assert.Equal(88D, ben.Weight)
         frm.Close()

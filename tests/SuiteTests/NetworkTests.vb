@@ -154,6 +154,10 @@ Public Class NetworkTests
             End Using
             Return sManager.Players.Values.Single(Function(c) c.LastName = last).ID
         End Function
+
+        Public Sub SetWeight(last As String, weight As Decimal)
+            sManager.Players.Values.First(Function(c) c.LastName = last).Weight = weight
+        End Sub
     End Class
 
     <Fact> Public Sub CheckInStationLoadsTheMastersTablesAndSharesNewCompetitors()
@@ -171,6 +175,8 @@ Public Class NetworkTests
             Assert.Equal("Abe,Bo,Cole,Dorn|1|4", OffTheUIThread(Function() station.Open(port)))
             Dim id = station.AddCompetitor("Eve", "Eng")
             WaitFor(Function() sManager.Players.ContainsKey(id) AndAlso listed("Eng") = "70")
+            station.SetWeight("Abe", 81)
+            WaitFor(Function() listed("Abe") = "81")
             sManager.Players.Values.First(Function(c) c.FirstName = "Ann").LastName = "Abel"
             WaitFor(Function() station.Summary().StartsWith("Abel,"))
         Finally
