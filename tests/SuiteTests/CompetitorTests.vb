@@ -156,20 +156,27 @@ Public Class CompetitorTests
     <Fact> Public Sub ExistingCompetitorSelectedInTheDialogIsTheOneSaved()
         Dim frm = NewCompetitorsForm()
         AddCompetitor("Ann", "Abe")
-        Dim ben = AddCompetitor("Ben", "Bo")
+        Dim ben = sManager.Players(AddDivision(frm, "Open", "Ben").PlayerIDs(0))
+        Dim shown As String = Nothing, divisions = 0
         WithDialogs(AddressOf frm.btnAddPlayer.PerformClick,
                     Sub(dlg)
                         If TypeOf dlg Is frmSelectCompetitor Then
                             Dim sel = DirectCast(dlg, frmSelectCompetitor)
+                            shown = sel.grdCompetitors.Rows(1).Cells(0).FormattedValue & " " & sel.grdCompetitors.Rows(1).Cells(1).FormattedValue
                             sel.grdCompetitors.Rows(1).Selected = True
                             sel.btnOK.PerformClick()
                         ElseIf TypeOf dlg Is frmEditCompetitor Then
                             Dim ed = DirectCast(dlg, frmEditCompetitor)
+                            ' Picked again, as to see a change made at the master.
                             ed.mnuSelectExisting.PerformClick()
+                            ed.mnuSelectExisting.PerformClick()
+                            divisions = ed.lstDivisions.Items.Count
                             ed.txtWeight.Text = "88"
                             ed.btnOK.PerformClick()
                         End If
                     End Sub)
+        Assert.Equal("Ben X", shown)
+        Assert.Equal(1, divisions)
         Assert.Equal(2, sManager.Players.Count)
         Assert.Equal(88D, ben.Weight)
         frm.Close()
