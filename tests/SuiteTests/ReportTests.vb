@@ -151,6 +151,7 @@ Public Class ReportTests
         Dim said As New List(Of String)
         Dim settings = FightManager.My.Settings
         Dim old = {settings.NameFormatFirstLast, settings.NumberOfMats, settings.ServerPort}
+        said.Add("service " & settings.ServerHost & ":" & settings.ServerPort)
         WithDialog(AddressOf main.mnuPreferences.PerformClick,
                    Sub(dlg)
                        Dim frm = DirectCast(dlg, frmPrefs)
@@ -176,7 +177,18 @@ Public Class ReportTests
     End Function
 
     <Fact> Public Sub PreferencesShowTheRulesAndAreSavedAndApplied()
-        Assert.Equal("rules True|rules tab True True|first last False mats 3 3 port 8091", InProgram(AddressOf Preferences))
+        ' Started twice, with settings kept in a folder of the test's own: the second start reads what the first saved.
+        Dim data = Environment.GetEnvironmentVariable("XDG_DATA_HOME")
+        Dim folder = Path.Combine(Path.GetTempPath, "fmp-test-data")
+        Environment.SetEnvironmentVariable("XDG_DATA_HOME", folder)
+        Try
+            For Each start In {1, 2}
+                Assert.Equal("service localhost:8080|rules True|rules tab True True|first last False mats 3 3 port 8091", InProgram(AddressOf Preferences))
+            Next
+        Finally
+            Environment.SetEnvironmentVariable("XDG_DATA_HOME", data)
+            Directory.Delete(folder, True)
+        End Try
     End Sub
 
     Private Shared Function Messages(main As frmMain) As String
