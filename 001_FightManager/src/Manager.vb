@@ -310,16 +310,12 @@ Partial Public Class Manager
         SyncLock mSyncLock
             Dim f = FindFight(id)
             If f Is Nothing Then Return
-            Dim s1 = f.ConvertScore(Player1Score)
-            Dim s2 = f.ConvertScore(Player2Score)
-            If s1 IsNot Nothing And s2 IsNot Nothing Then
-                If f.Player1ID = Player2Score.PlayerID And f.Player2ID = Player1Score.PlayerID Then
-                    f.Player1Score.Copy(Player2Score)
-                    f.Player2Score.Copy(Player1Score)
-                Else
-                    f.Player1Score.Copy(Player1Score)
-                    f.Player2Score.Copy(Player2Score)
-                End If
+            If f.Player1ID = Player2Score.PlayerID And f.Player2ID = Player1Score.PlayerID Then
+                f.Player1Score.Copy(Player2Score)
+                f.Player2Score.Copy(Player1Score)
+            Else
+                f.Player1Score.Copy(Player1Score)
+                f.Player2Score.Copy(Player2Score)
             End If
             EndFight(f, True)
         End SyncLock

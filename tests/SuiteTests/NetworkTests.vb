@@ -97,6 +97,9 @@ Public Class NetworkTests
         Master()
         Dim f = sManager.FindFight(sManager(1))
         Dim client = Timer()
+        ' The fight's scores were read before it ended (as a round robin's bracket counts points from them) in a new
+        ' tournament, whose constraints are on.
+        Assert.True(f.Player1Score.HasNoScore AndAlso sManager.DB.EnforceConstraints)
         Dim s1 As New Score() With {.PlayerID = f.Player1ID, .Ippon = 1}
         Dim s2 As New Score() With {.PlayerID = f.Player2ID}
         client.EndFight(f.ID, s1.GetXML, s2.GetXML)
