@@ -1506,9 +1506,9 @@ Public Class MainForm
             Me.BeginInvoke(New DelegateVoidNoParms(AddressOf OnNetworkDisconnected))
             Return
         End If
-        lblNetwork.ImageIndex = StatusIcon.TrafficDisconnected
-        mnuNetworkConnect.Visible = True
-        mnuNetworkDisconnect.Visible = False
+        ' The client is dropped so that the retry builds a new one: under Mono a client whose connection was dropped is
+        ' not Faulted, and every call on it fails.
+        NetworkDisconnect()
         tmrNetwork.Start()
     End Sub
     ''' <summary>

@@ -654,4 +654,26 @@ Public Class JudoTimerTests
         Assert.Equal(Board.Helper(1).BackgroundColor, Ctl("lblLeftTsukiAri").BackColor)
     End Sub
 
+    ''' <summary>
+    ''' With the network turned on, the timer gets the fight on its mat from FightManager. When FightManager closes and
+    ''' starts again on its port, the timer's next call fails on the dropped connection, and it connects again by itself
+    ''' and gets the new fight.
+    ''' </summary>
+    <Fact> Public Sub TimerReconnectsAfterTheManagerRestarts()
+        NetworkTests.Master()
+        Dim port = FightManager.My.MySettings.Default.ServerPort
+        Dim onTheMat = Function() CType(Field("mCurrentFight"), Fight)?.ID = FightManager.sManager(1)
+        Settings("ManagerHost") = "localhost"
+        Settings("ManagerPort") = port
+        Settings("NetworkEnabled") = True
+        WaitFor(onTheMat, 30000)
+        Assert.True(onTheMat())
+        ' FightManager closes (its service drops the connection) and starts again; the timer then asks for the match.
+        CType(GetType(FightManager.Manager).GetField("mServiceHost", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(FightManager.sManager), ServiceModel.ServiceHost).Abort()
+        NetworkTests.Master(port)
+        CType(Field("mnuNetworkGetCurrentMatch"), ToolStripMenuItem).PerformClick()
+        WaitFor(onTheMat, 30000)
+        Assert.True(onTheMat())
+    End Sub
+
 End Class

@@ -9,9 +9,9 @@ Imports Xunit
 ''' </summary>
 Public Class NetworkTests
 
-    ''' <summary>A master as frmMain starts it, holding a 4-person double elimination division with its first fight on mat 1.</summary>
-    Private Shared Function Master() As Division
-        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+    ''' <summary>A master as frmMain starts it (on a free port, or the port given), holding a 4-person double elimination division with its first fight on mat 1.</summary>
+    Friend Shared Function Master(Optional port As Integer = 0) As Division
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, port)
         l.Start()
         FightManager.My.MySettings.Default.ServerPort = CType(l.LocalEndpoint, Net.IPEndPoint).Port
         l.Stop()
