@@ -9,9 +9,9 @@ Imports Xunit
 ''' </summary>
 Public Class NetworkTests
 
-    ''' <summary>A master as frmMain starts it, holding a 4-person double elimination division with its first fight on mat 1.</summary>
-    Private Shared Function Master() As Division
-        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+    ''' <summary>A master as frmMain starts it (on a free port, or the port given), holding a 4-person double elimination division with its first fight on mat 1.</summary>
+    Friend Shared Function Master(Optional port As Integer = 0) As Division
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, port)
         l.Start()
         FightManager.My.MySettings.Default.ServerPort = CType(l.LocalEndpoint, Net.IPEndPoint).Port
         l.Stop()
@@ -97,6 +97,9 @@ Public Class NetworkTests
         Master()
         Dim f = sManager.FindFight(sManager(1))
         Dim client = Timer()
+        ' The fight's scores were read before it ended (as a round robin's bracket counts points from them) in a new
+        ' tournament, whose constraints are on.
+        Assert.True(f.Player1Score.HasNoScore AndAlso sManager.DB.EnforceConstraints)
         Dim s1 As New Score() With {.PlayerID = f.Player1ID, .Ippon = 1}
         Dim s2 As New Score() With {.PlayerID = f.Player2ID}
         client.EndFight(f.ID, s1.GetXML, s2.GetXML)
