@@ -42,6 +42,69 @@ Public Module Common
         Return myConverter.ConvertToString(value)
     End Function
 
+    ''' <summary>
+    ''' Lets grid, bound to table directly or through a BindingSource, take a row typed into its new row. Mono's
+    ''' DataGridView removes its new row as the current cell enters it and then asks the binding for a new item, but
+    ''' that removal moves the current cell and cancels the new-row edit, so the item it adds is taken for another entry
+    ''' into the new row and a second AddNew commits the first, still empty, item (NoNullAllowedException, an empty and
+    ''' a partial row, or recursion until the stack overflows); Mono never raises DefaultValuesNeeded either. So as the
+    ''' current cell enters the new row, the grid's new row is turned off (the grid adds nothing), the table's own row is
+    ''' added with empty text in its non-null text columns and the caller's defaults, made current, and the new row
+    ''' turned on again. When the current cell leaves that row, the grid loses focus or its form closes, the row is
+    ''' deleted again if it is as it was added (or only emptied) or a non-null text column is empty. The grid of a
+    ''' closed form takes no more rows.
+    ''' </summary>
+    Public Sub AddRowsAsTyped(grid As DataGridView, table As DataTable, Optional defaults As Action(Of DataRow) = Nothing)
+        Dim added As DataRow = Nothing
+        Dim addedValues As Object() = Nothing
+        Dim blank = Function(c As DataColumn) "".Equals(added(c))
+        Dim untyped = Function() added.RowState <> DataRowState.Detached AndAlso
+                          (table.Columns.Cast(Of DataColumn).All(Function(c) Equals(added(c), addedValues(c.Ordinal)) OrElse blank(c)) OrElse
+                           table.Columns.Cast(Of DataColumn).Any(Function(c) Not c.AllowDBNull AndAlso blank(c)))
+        AddHandler grid.CellEnter,
+            Sub(sender, e)
+                Dim entering = e.RowIndex = grid.NewRowIndex
+                If added IsNot Nothing AndAlso (entering OrElse TryCast(grid.Rows(e.RowIndex).DataBoundItem, DataRowView)?.Row IsNot added) Then
+                    If untyped() Then added.Delete()
+                    added = Nothing
+                End If
+                If Not entering Then Return
+                grid.AllowUserToAddRows = False
+                ' The grid also moves onto its new row while its rows are out of step with the table (its current row
+                ' is being removed, or a row is coming): then no row is added, and the new row comes back afterwards.
+                If grid.RowCount <> table.DefaultView.Count Then
+                    grid.FindForm().BeginInvoke(Sub()
+                                                    grid.AllowUserToAddRows = True
+                                                    grid.CurrentCell = Nothing
+                                                End Sub)
+                    Return
+                End If
+                added = table.NewRow()
+                For Each c As DataColumn In table.Columns
+                    If Not c.AllowDBNull AndAlso c.DataType Is GetType(String) Then added(c) = ""
+                Next
+                If defaults IsNot Nothing Then defaults(added)
+                table.Rows.Add(added)
+                addedValues = added.ItemArray
+                grid.CurrentCell = grid(e.ColumnIndex, grid.RowCount - 1)
+                grid.AllowUserToAddRows = True
+            End Sub
+        Dim leave = Sub()
+                        If added Is Nothing OrElse Not untyped() Then Return
+                        ' The current cell leaves the row first: deleting the current row would move it into the new row.
+                        grid.CurrentCell = Nothing
+                        added.Delete()
+                        added = Nothing
+                    End Sub
+        AddHandler grid.Leave, Sub() leave()
+        ' A closed dialog's grid stays bound to the table: without its new row, it adds nothing as other grids add rows.
+        AddHandler grid.FindForm().FormClosing,
+            Sub()
+                leave()
+                grid.AllowUserToAddRows = False
+            End Sub
+    End Sub
+
     Public Class OrderByValue
         Public Field As OrderByField
         Public Direction As OrderByDirection

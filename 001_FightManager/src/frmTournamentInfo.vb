@@ -44,20 +44,23 @@ Public Class frmTournamentInfo
         dgvAgeCategories.Columns(2).Width = 30
         dgvAgeCategories.Columns(2).HeaderText = "Max"
         dgvAgeCategories.Columns(2).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        dgvAgeCategories.Sort(dgvAgeCategories.Columns(1), System.ComponentModel.ListSortDirection.Ascending)
         dgvAgeCategories.RowHeadersWidth = 25
         dgvAgeCategories.Columns(0).AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
 
         dgvRankCategories.DataSource = sManager.DB.RankCategories
-        ' Columns 0 and 3 are hidden, but dgvRankCategories_DefaultValuesNeeded still fills them
-        ' by position.
+        ' Columns 0 and 3 are hidden; NewRankCategory fills them.
         dgvRankCategories.Columns(0).Visible = False
         dgvRankCategories.Columns(3).Visible = False
         dgvRankCategories.Columns(1).Width = 20
         dgvRankCategories.Columns(1).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         dgvRankCategories.Columns(2).AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
         dgvRankCategories.RowHeadersWidth = 25
-        dgvRankCategories.Sort(dgvRankCategories.Columns(1), System.ComponentModel.ListSortDirection.Ascending)
+        ' The grids show the tables in their own order: Mono's grid fails when an edit moves a row of a sorted view.
+        AddRowsAsTyped(dgvReferees, sManager.DB.Referees)
+        AddRowsAsTyped(grdRanks, sManager.DB.Ranks, AddressOf NewRank)
+        AddRowsAsTyped(DataGridView1, sManager.DB.CupPoints, AddressOf NewCupPoints)
+        AddRowsAsTyped(dgvAgeCategories, sManager.DB.AgeCategory)
+        AddRowsAsTyped(dgvRankCategories, sManager.DB.RankCategories, AddressOf NewRankCategory)
 
     End Sub
 
@@ -150,9 +153,15 @@ Public Class frmTournamentInfo
     Private Sub grdRanks_CellValuePushed(sender As Object, e As DataGridViewCellValueEventArgs) Handles grdRanks.CellValuePushed
     End Sub
 
-    Private Sub grdRanks_DefaultValuesNeeded(sender As Object, e As DataGridViewRowEventArgs) Handles grdRanks.DefaultValuesNeeded
-        SetCellImage(e.Row.Cells(colMainColor.Index), Color.White)
-        SetCellImage(e.Row.Cells(colStripeColor.Index), Color.White)
+    ''' <summary>A new rank is white with a white stripe; grdRanks_RowPrePaint draws the swatches from these.</summary>
+    Private Sub NewRank(newRow As RanksRow)
+        newRow.MainColor = ColorTranslator.ToHtml(Color.White)
+        newRow.StripeColor = ColorTranslator.ToHtml(Color.White)
+    End Sub
+
+    ''' <summary>New cup points are for the place after the last one.</summary>
+    Private Sub NewCupPoints(newRow As CupPointsRow)
+        newRow.Place = sManager.DB.CupPoints.Where(Function(p) p.RowState <> DataRowState.Deleted).Select(Function(p) p.Place).DefaultIfEmpty().Max() + 1
     End Sub
 
     Private Sub grdRanks_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles grdRanks.RowPostPaint
@@ -193,17 +202,17 @@ Public Class frmTournamentInfo
     ''' below 4. For example, a maximum SortOrder of 2 and a maximum IDNum of 5 give order 3,
     ''' "Rank6" and ID 6.
     ''' </summary>
-    Private Sub dgvRankCategories_DefaultValuesNeeded(sender As Object, e As DataGridViewRowEventArgs) Handles dgvRankCategories.DefaultValuesNeeded
+    Private Sub NewRankCategory(newRow As RankCategoriesRow)
         Dim order As Integer = 0
         Dim id As Integer = 3
         For Each row As RankCategoriesRow In sManager.DB.RankCategories
             If Not row.IsSortOrderNull Then order = Math.Max(order, row.SortOrder)
             id = Math.Max(id, CInt(row.IDNum))
         Next
-        e.Row.Cells(1).Value = order + 1
+        newRow.SortOrder = order + 1
         ' + binds tighter than &, so id 5 gives "Rank6", not "Rank51".
-        e.Row.Cells(0).Value = "Rank" & id + 1
-        e.Row.Cells(3).Value = id + 1
+        newRow.ID = "Rank" & id + 1
+        newRow.IDNum = CShort(id + 1)
 
     End Sub
 

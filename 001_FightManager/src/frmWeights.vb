@@ -30,6 +30,7 @@ Public Class frmWeights
         Me.grdWeights.AutoGenerateColumns = False
         ' Automatic columns are off before binding, so only the three designer columns appear.
         Me.grdWeights.DataSource = mTable
+        AddRowsAsTyped(grdWeights, mTable, AddressOf NewWeight)
 
     End Sub
 
@@ -40,7 +41,7 @@ Public Class frmWeights
         e.ThrowException = False
     End Sub
 
-    Private Sub grdWeights_DefaultValuesNeeded(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowEventArgs) Handles grdWeights.DefaultValuesNeeded
+    Private Sub NewWeight(ByVal newRow As DataRow)
         Dim maxWeight As Integer = 0
 
         For Each dr As DataRow In mTable.Rows
@@ -51,9 +52,9 @@ Public Class frmWeights
         Next
 
         ' Proposes the next Min one above the highest Max, e.g. 60 gives 61; with no Max above
-        ' zero the cell stays empty.
+        ' zero Min stays empty.
         If maxWeight > 0 Then
-            e.Row.Cells(0).Value = maxWeight + 1
+            newRow("Min") = maxWeight + 1
 
         End If
 

@@ -228,8 +228,9 @@ Public Class CompetitorTests
         WithDialogs(AddressOf frm.btnAddDivision.PerformClick,
                     Sub(dlg)
                         If TypeOf dlg Is frmWeights Then
-                            DirectCast(dlg, frmWeights).Table.Rows.Add(0, 60, "Light")
-                            DirectCast(dlg, frmWeights).Table.Rows.Add(61, 80, "Heavy")
+                            Dim grid = DirectCast(dlg, frmWeights).grdWeights
+                            TypeRow(grid, 0, "140", 1, "158", 2, "Light")
+                            TypeRow(grid, 0, "158", 1, "180", 2, "Heavy")
                             DirectCast(dlg, frmWeights).btnCancel.PerformClick()
                         ElseIf TypeOf dlg Is frmEditDivision Then
                             Dim ed = DirectCast(dlg, frmEditDivision)
@@ -241,7 +242,7 @@ Public Class CompetitorTests
                             ed.btnCancel.PerformClick()
                         End If
                     End Sub)
-        Assert.Equal("0-60 Light;61-80 Heavy", String.Join(";", sManager.Divisions.Values.Select(Function(d) d.MinWeight & "-" & d.MaxWeight & " " & d.WeightClass).OrderBy(Function(t) t)))
+        Assert.Equal("140-158 Light;158-180 Heavy", String.Join(";", sManager.Divisions.Values.Select(Function(d) d.MinWeight & "-" & d.MaxWeight & " " & d.WeightClass).OrderBy(Function(t) t)))
         frm.Close()
     End Sub
 

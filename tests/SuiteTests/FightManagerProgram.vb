@@ -40,6 +40,20 @@ Friend Module FightManagerProgram
         Return div
     End Function
 
+    ''' <summary>Types a row into grid's new row as a user does: each text into the cell of its column index, in turn.</summary>
+    Sub TypeRow(grid As DataGridView, ParamArray columnsAndTexts As Object())
+        Dim row = grid.NewRowIndex
+        For i = 0 To columnsAndTexts.Length - 1 Step 2
+            grid.CurrentCell = grid(CInt(columnsAndTexts(i)), row)
+            row = grid.CurrentCell.RowIndex
+            grid.BeginEdit(True)
+            ' A drop-down cell takes the item picked by its text.
+            Dim combo = TryCast(grid.EditingControl, ComboBox)
+            If combo Is Nothing Then grid.EditingControl.Text = CStr(columnsAndTexts(i + 1)) Else combo.SelectedIndex = combo.FindStringExact(CStr(columnsAndTexts(i + 1)))
+            grid.EndEdit()
+        Next
+    End Sub
+
     ''' <summary>Runs action; every modal dialog it opens meanwhile is handed to answer, which closes it.</summary>
     Sub WithDialogs(action As Action, answer As Action(Of Form), Optional interval As Integer = 200)
         Using t As New Windows.Forms.Timer With {.Interval = interval}

@@ -122,20 +122,25 @@ Public Class ReportTests
                        said.Add(String.Format("ranks {0} rank categories {1} age categories {2}", frm.grdRanks.RowCount - 1, frm.dgvRankCategories.RowCount - 1, frm.dgvAgeCategories.RowCount - 1))
                        frm.txtTitle.Text = "Spring Open"
                        frm.txtNumMats.Value = 2
-                       ' Rows as the grids add them (Mono's DataGridView cannot add a row to a bound list itself).
-                       sManager.DB.Referees.AddRefereesRow("Ref One", "False")
-                       sManager.DB.CupPoints.AddCupPointsRow(1, 10, False)
+                       frm.tabPages.SelectedTab = frm.tabReferees
+                       TypeRow(frm.dgvReferees, frm.colRefName.Index, "Ref One")
+                       frm.tabPages.SelectedTab = frm.TabPage2
+                       TypeRow(frm.DataGridView1, frm.colPlace.Index, "1", frm.colPoints.Index, "10")
+                       frm.tabPages.SelectedTab = frm.TabPage1
+                       TypeRow(frm.dgvAgeCategories, 0, "Masters", 1, "30", 2, "40")
                        frm.cboRules.SelectedItem = frm.cboRules.Items.Cast(Of RulesBase).First(Function(r) r.Name <> sRules.Name)
                        frm.btnOK.PerformClick()
                    End Sub)
-        said.Add(String.Format("{0} mats {1} rules {2} referees {3} cup points for 1st {4}", sManager.TournamentInfo.Title, sManager.NumberOfMats,
-                               sManager.TournamentInfo.Rules = sRules.Name AndAlso FightManager.My.Settings.Rules = sRules.Name, sManager.DB.Referees.Count, sManager.DB.CupPoints.FindByPlace(1).Points))
+        Dim masters = sManager.DB.AgeCategory.FindByName("Masters")
+        said.Add(String.Format("{0} mats {1} rules {2} referees {3} cup points for 1st {4} masters {5}-{6}", sManager.TournamentInfo.Title, sManager.NumberOfMats,
+                               sManager.TournamentInfo.Rules = sRules.Name AndAlso FightManager.My.Settings.Rules = sRules.Name, String.Join(",", sManager.DB.Referees.Select(Function(r) r.Name)), sManager.DB.CupPoints.FindByPlace(1).Points, masters.MinAge, masters.MaxAge))
         ' Cancel drops what was typed.
         WithDialog(AddressOf main.mnuTouramentProperties.PerformClick,
                    Sub(dlg)
                        Dim frm = DirectCast(dlg, frmTournamentInfo)
                        frm.txtTitle.Text = "Autumn Open"
-                       sManager.DB.Referees.AddRefereesRow("Ref Two", "False")
+                       frm.tabPages.SelectedTab = frm.tabReferees
+                       TypeRow(frm.dgvReferees, frm.colRefName.Index, "Ref Two")
                        frm.btnCancel.PerformClick()
                    End Sub)
         said.Add(sManager.TournamentInfo.Title & " referees " & sManager.DB.Referees.Count)
@@ -143,7 +148,7 @@ Public Class ReportTests
     End Function
 
     <Fact> Public Sub TournamentPropertiesKeepTitleMatsRulesRefereesAndCupPoints()
-        Assert.Equal("ranks 20 rank categories 3 age categories 3|Spring Open mats 2 rules True referees 1 cup points for 1st 10|Spring Open referees 1",
+        Assert.Equal("ranks 20 rank categories 3 age categories 3|Spring Open mats 2 rules True referees Ref One cup points for 1st 10 masters 30-40|Spring Open referees 1",
                      InProgram(AddressOf TournamentProperties))
     End Sub
 
