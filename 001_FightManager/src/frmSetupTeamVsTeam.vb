@@ -15,6 +15,11 @@ Public Class frmSetupTeamVsTeam
         InitializeComponent()
 
         mFights = New TournamentDB.FightViewDataTable()
+        ' Bound here, before the grid binds: Mono's grid maps its columns to the data only as it binds, so a
+        ' source given later leaves them unbound. Unsorted: Mono's grid fails when setting the players moves a
+        ' row of a view sorted by weight.
+        BindingSource1.DataSource = mFights
+        AddRowsAsTyped(dgvMatches, mFights)
 
         ' Add any initialization after the InitializeComponent() call.
     End Sub
@@ -392,10 +397,6 @@ Public Class frmSetupTeamVsTeam
         Next
         colWeight.SortMode = DataGridViewColumnSortMode.Automatic
 
-
-        BindingSource1.DataSource = mFights
-        BindingSource1.Sort = "Weight"
-
         ' Runs after binding so that the totals line up with the columns as they are now laid out.
         MoveTotalTextBoxes()
 
@@ -475,6 +476,11 @@ Public Class frmSetupTeamVsTeam
             ' The drop-down shows at most five items at 40 px each. For example, 3 players give
             ' 120 px and 8 players give 200 px.
             ctrl.DropDownHeight = Math.Min(5, ctrl.Items.Count) * 40
+            ' Mono's combo cell ignores the column's DisplayMember and ValueMember: the cell keeps the editor's
+            ' text, so that text is the player's ID (the list draws the names), and the editor starts on the
+            ' cell's player.
+            ctrl.DisplayMember = "ID"
+            ctrl.SelectedItem = ctrl.Items.Cast(Of TournamentDB.CompetitorRow).FirstOrDefault(Function(p) p.ID.Equals(dgvMatches.CurrentCell.Value))
             ' The grid reuses its editing control, so the handlers are removed before they are
             ' added. Without this, each edit would attach another copy of each handler.
             RemoveHandler ctrl.MeasureItem, AddressOf EditCtrl_MeasureItem
@@ -521,6 +527,13 @@ Public Class frmSetupTeamVsTeam
                 End Using
             End Using
         End Using
+    End Sub
+    Private Sub dgvMatches_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles dgvMatches.CellFormatting
+        ' Mono's combo cell shows the player's ID that it holds; the grid shows the player's name.
+        If (e.ColumnIndex = colPlayerA.Index Or e.ColumnIndex = colPlayerB.Index) AndAlso TypeOf e.Value Is String AndAlso Common.sManager.Players.ContainsKey(CStr(e.Value)) Then
+            e.Value = Common.sManager.Players(CStr(e.Value)).FullName
+            e.FormattingApplied = True
+        End If
     End Sub
     Private Sub dgvMatches_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles dgvMatches.CellValidating
     End Sub

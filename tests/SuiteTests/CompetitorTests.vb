@@ -293,11 +293,7 @@ Public Class CompetitorTests
             tvt.lstAvailableCompetitors.Items.Cast(Of ListViewItem).Single(Function(i) i.Tag Is ben).Selected = True
             tvt.btnAddToTeamB.PerformClick()
             tvt.btnNext.PerformClick()
-            Dim fights = CType(tvt.BindingSource1.DataSource, TournamentDB.FightViewDataTable)
-            Dim row = fights.NewFightViewRow()
-            row.PlayerA = ann.ID
-            row.PlayerB = ben.ID
-            fights.AddFightViewRow(row)
+            TypeRow(tvt.dgvMatches, tvt.colPlayerA.Index, ann.ID, tvt.colPlayerB.Index, ben.ID)
             tvt.btnFinish.PerformClick()
         End Using
         Assert.Equal("Reds/Blues", CType(div.Bracket, BracketTeamVsTeam).TeamA.TeamCompetitorRecord.LastName & "/" & CType(div.Bracket, BracketTeamVsTeam).TeamB.TeamCompetitorRecord.LastName)
