@@ -255,8 +255,9 @@ Public Class CompetitorTests
         WithDialogs(AddressOf frm.btnAddDivision.PerformClick,
                     Sub(dlg)
                         If TypeOf dlg Is frmWeights Then
-                            DirectCast(dlg, frmWeights).Table.Rows.Add(0, 60, "Light")
-                            DirectCast(dlg, frmWeights).Table.Rows.Add(61, 80, "Heavy")
+                            Dim grid = DirectCast(dlg, frmWeights).grdWeights
+                            TypeRow(grid, 0, "140", 1, "158", 2, "Light")
+                            TypeRow(grid, 0, "158", 1, "180", 2, "Heavy")
                             DirectCast(dlg, frmWeights).btnCancel.PerformClick()
                         ElseIf TypeOf dlg Is frmEditDivision Then
                             Dim ed = DirectCast(dlg, frmEditDivision)
@@ -268,7 +269,7 @@ Public Class CompetitorTests
                             ed.btnCancel.PerformClick()
                         End If
                     End Sub)
-        Assert.Equal("0-60 Light;61-80 Heavy", String.Join(";", sManager.Divisions.Values.Select(Function(d) d.MinWeight & "-" & d.MaxWeight & " " & d.WeightClass).OrderBy(Function(t) t)))
+        Assert.Equal("140-158 Light;158-180 Heavy", String.Join(";", sManager.Divisions.Values.Select(Function(d) d.MinWeight & "-" & d.MaxWeight & " " & d.WeightClass).OrderBy(Function(t) t)))
         frm.Close()
     End Sub
 
@@ -324,11 +325,7 @@ Public Class CompetitorTests
             tvt.lstAvailableCompetitors.Items.Cast(Of ListViewItem).Single(Function(i) i.Tag Is ben).Selected = True
             tvt.btnAddToTeamB.PerformClick()
             tvt.btnNext.PerformClick()
-            Dim fights = CType(tvt.BindingSource1.DataSource, TournamentDB.FightViewDataTable)
-            Dim row = fights.NewFightViewRow()
-            row.PlayerA = ann.ID
-            row.PlayerB = ben.ID
-            fights.AddFightViewRow(row)
+            TypeRow(tvt.dgvMatches, tvt.colPlayerA.Index, ann.ID, tvt.colPlayerB.Index, ben.ID)
             tvt.btnFinish.PerformClick()
         End Using
         Assert.Equal("Reds/Blues", CType(div.Bracket, BracketTeamVsTeam).TeamA.TeamCompetitorRecord.LastName & "/" & CType(div.Bracket, BracketTeamVsTeam).TeamB.TeamCompetitorRecord.LastName)
