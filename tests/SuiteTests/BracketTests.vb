@@ -11,27 +11,7 @@ Public Class BracketTests
     Private Shared Function NewDivision(type As BT, n As Integer) As Division
         sRules = RulesBase.GetInstance(FightManager.My.MySettings.Default.Rules)
         sManager = New Manager(True)
-        Dim div As New Division()
-        div.Description = "Open"
-        div.Gender = JudoTimer.Messaging.Common.eGender.Male
-        div.MinAge = 0
-        div.MaxAge = 999
-        div.MinWeight = 0
-        div.MaxWeight = 999
-        div.BracketType = type
-        sManager.AddDivision(div)
-        For i = 1 To n
-            Dim c = sManager.NewCompetitor()
-            c.FirstName = "P"
-            c.LastName = "L" & i
-            c.Age = 25
-            c.Weight = 80 + i
-            c.Gender = JudoTimer.Messaging.Common.eGender.Male
-            c.Status = Enums.CompetitorStatus.CheckedIn
-            sManager.AddPlayer(c)
-            div.AddPlayerID(div.PlayerIDs.Count, c.ID)
-        Next
-        Return div
+        Return AddDivision("Open", Enumerable.Range(1, n).Select(Function(i) "P L" & i).ToArray, type)
     End Function
 
     Private Shared Function Id(lastName As String) As String

@@ -8,10 +8,10 @@ Imports Xunit
 Friend Module FightManagerProgram
 
     ''' <summary>
-    ''' Adds to the open tournament one round-robin division of new checked-in competitors, each named
+    ''' Adds to the open tournament one division (round robin unless said) of new checked-in competitors, each named
     ''' "First Last" or "First Last Club".
     ''' </summary>
-    Function AddDivision(description As String, names As String()) As Division
+    Function AddDivision(description As String, names As String(), Optional type As JudoTimer.Messaging.Common.eBracketType = JudoTimer.Messaging.Common.eBracketType.RoundRobin) As Division
         Dim div As New Division()
         ' As frmEditDivision's UpdateDivision fills a new division.
         div.Description = description
@@ -22,7 +22,7 @@ Friend Module FightManagerProgram
         div.MinWeight = 0
         div.MaxWeight = 999
         div.WeightClass = "Open"
-        div.BracketType = JudoTimer.Messaging.Common.eBracketType.RoundRobin
+        div.BracketType = type
         sManager.AddDivision(div)
         For Each name In names
             Dim parts = name.Split(" "c)
