@@ -73,7 +73,7 @@ Partial Class DisplayFormJiuJitsu_JJIF
         Me.txtRightPlayerName.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtRightPlayerName.Font = New System.Drawing.Font("Microsoft Sans Serif", 30.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtRightPlayerName.ForeColor = System.Drawing.Color.Cyan
-        Me.txtRightPlayerName.Location = New System.Drawing.Point(9, 0)
+        Me.txtRightPlayerName.Location = New System.Drawing.Point(3, 144)
         Me.txtRightPlayerName.Name = "txtRightPlayerName"
         Me.txtRightPlayerName.Size = New System.Drawing.Size(584, 46)
         Me.txtRightPlayerName.TabIndex = 2
@@ -159,7 +159,7 @@ Partial Class DisplayFormJiuJitsu_JJIF
         Me.P2Ippon3.FadedColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         Me.P2Ippon3.ForeColor = System.Drawing.Color.White
         Me.P2Ippon3.HighlightOpaque = CType(50, Byte)
-        Me.P2Ippon3.Location = New System.Drawing.Point(480, 52)
+        Me.P2Ippon3.Location = New System.Drawing.Point(480, 3)
         Me.P2Ippon3.Name = "P2Ippon3"
         Me.P2Ippon3.NoFillIfBlank = False
         Me.P2Ippon3.OffSegmentBrightness = 25
@@ -175,7 +175,7 @@ Partial Class DisplayFormJiuJitsu_JJIF
         Me.P2Ippon2.FadedColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         Me.P2Ippon2.ForeColor = System.Drawing.Color.White
         Me.P2Ippon2.HighlightOpaque = CType(50, Byte)
-        Me.P2Ippon2.Location = New System.Drawing.Point(381, 52)
+        Me.P2Ippon2.Location = New System.Drawing.Point(381, 3)
         Me.P2Ippon2.Name = "P2Ippon2"
         Me.P2Ippon2.NoFillIfBlank = False
         Me.P2Ippon2.OffSegmentBrightness = 25
@@ -191,7 +191,7 @@ Partial Class DisplayFormJiuJitsu_JJIF
         Me.P2Chui.FadedColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(64, Byte), Integer))
         Me.P2Chui.ForeColor = System.Drawing.Color.Blue
         Me.P2Chui.HighlightOpaque = CType(50, Byte)
-        Me.P2Chui.Location = New System.Drawing.Point(282, 151)
+        Me.P2Chui.Location = New System.Drawing.Point(282, 102)
         Me.P2Chui.Name = "P2Chui"
         Me.P2Chui.NoFillIfBlank = False
         Me.P2Chui.OffSegmentBrightness = 25
@@ -207,7 +207,7 @@ Partial Class DisplayFormJiuJitsu_JJIF
         Me.P2Shido.FadedColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(64, Byte), Integer))
         Me.P2Shido.ForeColor = System.Drawing.Color.Blue
         Me.P2Shido.HighlightOpaque = CType(50, Byte)
-        Me.P2Shido.Location = New System.Drawing.Point(209, 124)
+        Me.P2Shido.Location = New System.Drawing.Point(209, 75)
         Me.P2Shido.Name = "P2Shido"
         Me.P2Shido.NoFillIfBlank = False
         Me.P2Shido.OffSegmentBrightness = 25
@@ -223,7 +223,7 @@ Partial Class DisplayFormJiuJitsu_JJIF
         Me.P2Wazari.FadedColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         Me.P2Wazari.ForeColor = System.Drawing.Color.White
         Me.P2Wazari.HighlightOpaque = CType(50, Byte)
-        Me.P2Wazari.Location = New System.Drawing.Point(209, 52)
+        Me.P2Wazari.Location = New System.Drawing.Point(209, 3)
         Me.P2Wazari.Name = "P2Wazari"
         Me.P2Wazari.NoFillIfBlank = False
         Me.P2Wazari.OffSegmentBrightness = 25
@@ -239,7 +239,7 @@ Partial Class DisplayFormJiuJitsu_JJIF
         Me.P2Ippon1.FadedColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         Me.P2Ippon1.ForeColor = System.Drawing.Color.White
         Me.P2Ippon1.HighlightOpaque = CType(50, Byte)
-        Me.P2Ippon1.Location = New System.Drawing.Point(282, 52)
+        Me.P2Ippon1.Location = New System.Drawing.Point(282, 3)
         Me.P2Ippon1.Name = "P2Ippon1"
         Me.P2Ippon1.NoFillIfBlank = False
         Me.P2Ippon1.OffSegmentBrightness = 25
@@ -424,7 +424,7 @@ Partial Class DisplayFormJiuJitsu_JJIF
         'DisplayFormJiuJitsu_JJIF
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.Color.Black
         Me.ClientSize = New System.Drawing.Size(800, 600)
         Me.Controls.Add(Me.TableLayoutPanel1)

@@ -482,10 +482,14 @@ Public Class JudoTimerTests
             Assert.IsType(board, shown)
             Assert.True(shown.Visible)
             Key(Keys.D7)
-            Dim name As Control = shown.Controls.Find("txtRightPlayerName", True)(0)
-            Assert.Equal("Player 2", name.Text)
-            ' Player 2's name box lies wholly inside its row of the board, where it is seen.
-            Assert.True(name.Bottom <= name.Parent.ClientSize.Height, name.Bounds.ToString)
+            Assert.Equal("Player 2", shown.Controls.Find("txtRightPlayerName", True)(0).Text)
+            ' The names, the point totals and the clock lie inside their rows of the board, where they are
+            ' seen (the design lets the digit boxes pass their row's edges by a few pixels).
+            For Each name As String In {"txtLeftPlayerName", "txtRightPlayerName", "P1Total", "P2Total", "ledTimer"}
+                For Each c As Control In shown.Controls.Find(name, True)
+                    Assert.True(Rectangle.Inflate(c.Parent.ClientRectangle, 8, 8).Contains(c.Bounds), name & " " & c.Bounds.ToString)
+                Next
+            Next
         Finally
             rules.Layout = old
         End Try
