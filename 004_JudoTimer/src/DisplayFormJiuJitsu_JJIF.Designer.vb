@@ -280,7 +280,7 @@ Partial Class DisplayFormJiuJitsu_JJIF
         '
         'P1Ippon3
         '
-        Me.P1Ippon3.BackColor = System.Drawing.Color.Black
+        Me.P1Ippon3.BackColor = System.Drawing.Color.Red
         Me.P1Ippon3.BackColor_1 = System.Drawing.Color.Black
         Me.P1Ippon3.BackColor_2 = System.Drawing.Color.DimGray
         Me.P1Ippon3.BevelRate = 0.5!
