@@ -104,6 +104,8 @@ Public Class frmMatches
         AddHandler Common.sManager.FightEnded, AddressOf OnFightEnd
         AddHandler Common.sManager.FightChanged, AddressOf OnFightChanged
         AddHandler Common.sManager.DivisionChanged, AddressOf OnDivisionChanged
+        ' A division can come with its fights (a team match set up before it was added).
+        AddHandler Common.sManager.DivisionAdded, Sub(div) OnDivisionChanged(div, Nothing)
         AddHandler Common.sManager.DivisionDeleted, AddressOf OnDivisionDelete
         AddHandler Common.sManager.FileLoaded, AddressOf OnFileLoad
         AddHandler Common.sManager.DB.Fight.FightRowDeleting, AddressOf OnFightRowDeleting

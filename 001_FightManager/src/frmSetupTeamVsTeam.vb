@@ -419,7 +419,8 @@ Public Class frmSetupTeamVsTeam
             ' Rows with no bound item, such as the new-row placeholder, are skipped.
             If rowview IsNot Nothing Then
                 Dim fightRow As TournamentDB.FightViewRow = CType(rowview.Row, TournamentDB.FightViewRow)
-                If fightRow.IsPlayerANull OrElse fightRow.IsPlayerBNull Then
+                ' Under Mono a drop-down closed without a pick leaves its player empty rather than null.
+                If fightRow.IsPlayerANull OrElse fightRow.IsPlayerBNull OrElse fightRow.PlayerA = "" OrElse fightRow.PlayerB = "" Then
                     row.ErrorText = "Match needs two competitors"
                     isValid = False
                 Else
@@ -475,7 +476,10 @@ Public Class frmSetupTeamVsTeam
         If e.Control.GetType Is GetType(DataGridViewComboBoxEditingControl) Then
             Dim ctrl As DataGridViewComboBoxEditingControl = CType(e.Control, DataGridViewComboBoxEditingControl)
             ctrl.DrawMode = DrawMode.OwnerDrawVariable
-            ctrl.MaxDropDownItems = 20
+            ' Mono sizes the open list of items of varying height from MaxDropDownItems and ItemHeight, not from
+            ' DropDownHeight: so up to five items of 40 px are shown, with a scroll bar past five.
+            ctrl.MaxDropDownItems = 5
+            ctrl.ItemHeight = 40
             ' The drop-down shows at most five items at 40 px each. For example, 3 players give
             ' 120 px and 8 players give 200 px.
             ctrl.DropDownHeight = Math.Min(5, ctrl.Items.Count) * 40

@@ -305,28 +305,43 @@ Public Class CompetitorTests
 
     <Fact> Public Sub TeamVsTeamSetupPairsTheTeamsMembers()
         Dim frm = NewCompetitorsForm()
+        ' Set up from Add division: the division is added after the wizard.
         Dim div As New Division With {.Description = "Reds v Blues", .BracketType = JudoTimer.Messaging.Common.eBracketType.TeamVsTeam, .CompetitorsAreTeams = True}
         div.Row.Rules = sRules
-        sManager.AddDivision(div)
-        For Each team In {AddCompetitor("", "Reds", True), AddCompetitor("", "Blues", True)}
-            div.AddPlayerID(div.PlayerIDs.Count, team.ID)
-        Next
+        AddCompetitor("", "Reds", True)
+        AddCompetitor("", "Blues", True)
         Dim ann = AddCompetitor("Ann", "A"), ben = AddCompetitor("Ben", "B")
         Using tvt As New frmSetupTeamVsTeam(div)
             tvt.Show()
-            Dim reds = tvt.cboTeamA.SelectedItem
-            tvt.cboTeamA.SelectedItem = Nothing
             tvt.btnNext.PerformClick()
             Assert.Equal(FightManager.My.Resources.Error_MustSelectTeam, ErrorShown(tvt.ErrorProvider1, tvt.cboTeamA))
-            tvt.cboTeamA.SelectedItem = reds
+            tvt.cboTeamA.SelectedIndex = 0
+            tvt.cboTeamB.SelectedIndex = 1
             tvt.btnNext.PerformClick()
             tvt.lstAvailableCompetitors.Items.Cast(Of ListViewItem).Single(Function(i) i.Tag Is ann).Selected = True
             tvt.btnAddToTeamA.PerformClick()
             tvt.lstAvailableCompetitors.Items.Cast(Of ListViewItem).Single(Function(i) i.Tag Is ben).Selected = True
             tvt.btnAddToTeamB.PerformClick()
             tvt.btnNext.PerformClick()
-            TypeRow(tvt.dgvMatches, tvt.colPlayerA.Index, ann.ID, tvt.colPlayerB.Index, ben.ID)
+            ' Team B's drop-down closed without a pick: refused.
+            TypeRow(tvt.dgvMatches, tvt.colPlayerA.Index, ann.ID, tvt.colPlayerB.Index, "")
             tvt.btnFinish.PerformClick()
+            Assert.Equal("Match needs two competitors", tvt.dgvMatches.Rows(0).ErrorText)
+            tvt.dgvMatches.CurrentCell = tvt.dgvMatches(tvt.colPlayerB.Index, 0)
+            tvt.dgvMatches.BeginEdit(True)
+            Dim combo = DirectCast(tvt.dgvMatches.EditingControl, ComboBox)
+            combo.DroppedDown = True
+            ' The open list is as tall as its player.
+            Dim list = DirectCast(GetType(ComboBox).GetField("listbox_ctrl", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(combo), Control)
+            Assert.True(list.ClientSize.Height >= combo.GetItemHeight(0))
+            combo.DroppedDown = False
+            combo.SelectedItem = ben
+            tvt.dgvMatches.EndEdit()
+            tvt.btnFinish.PerformClick()
+        End Using
+        Using matches As New frmMatches
+            sManager.AddDivision(div)
+            Assert.Equal(1, matches.lvwMatches.Items.Count)
         End Using
         Assert.Equal("Reds/Blues", CType(div.Bracket, BracketTeamVsTeam).TeamA.TeamCompetitorRecord.LastName & "/" & CType(div.Bracket, BracketTeamVsTeam).TeamB.TeamCompetitorRecord.LastName)
         Assert.Equal("Ann/Ben", String.Join(";", div.Fights.Select(Function(f) sManager.Players(f.Player1ID).FirstName & "/" & sManager.Players(f.Player2ID).FirstName)))
