@@ -15,6 +15,9 @@ Public Class frmTournamentInfo
         colCategory.DataPropertyName = "CategoryName"
         colCategory.ValueMember = "ID"
         colCategory.DisplayMember = "Name"
+        ' The tournament holds the head referee as the text "True" or "False", and Mono's check box cell ticks only a
+        ' Boolean value: the column is unbound, and dgvReferees_CellValueNeeded and _CellValueChanged read and set the text.
+        colHeadRef.DataPropertyName = ""
         bsReferees.DataSource = sManager.DB.Referees
         bsRanks.DataSource = sManager.DB.Ranks
         bsCupPoints.DataSource = sManager.DB.CupPoints
@@ -108,6 +111,16 @@ Public Class frmTournamentInfo
 
         ' Add any initialization after the InitializeComponent() call.
         cboRules.AutoCompleteMode = AutoCompleteMode.Suggest
+    End Sub
+
+    Private Sub dgvReferees_CellValueNeeded(sender As Object, e As DataGridViewCellValueEventArgs) Handles dgvReferees.CellValueNeeded
+        Dim referee = TryCast(dgvReferees.Rows(e.RowIndex).DataBoundItem, DataRowView)
+        If e.ColumnIndex = colHeadRef.Index AndAlso referee IsNot Nothing Then e.Value = "True".Equals(referee("IsHeadRef"))
+    End Sub
+
+    Private Sub dgvReferees_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles dgvReferees.CellValueChanged
+        Dim referee = TryCast(dgvReferees.Rows(e.RowIndex).DataBoundItem, DataRowView)
+        If e.ColumnIndex = colHeadRef.Index AndAlso referee IsNot Nothing Then referee("IsHeadRef") = dgvReferees(e.ColumnIndex, e.RowIndex).Value.ToString
     End Sub
 
     Private Sub grdRanks_CellMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles grdRanks.CellMouseClick

@@ -133,6 +133,7 @@ Public Class ReportTests
                        frm.txtNumMats.Value = 2
                        frm.tabPages.SelectedTab = frm.tabReferees
                        TypeRow(frm.dgvReferees, frm.colRefName.Index, "Ref One")
+                       frm.dgvReferees(frm.colHeadRef.Index, 0).Value = True
                        frm.tabPages.SelectedTab = frm.TabPage2
                        TypeRow(frm.DataGridView1, frm.colPlace.Index, "1", frm.colPoints.Index, "10")
                        frm.tabPages.SelectedTab = frm.TabPage1
@@ -142,11 +143,12 @@ Public Class ReportTests
                    End Sub)
         Dim masters = sManager.DB.AgeCategory.FindByName("Masters")
         said.Add(String.Format("{0} mats {1} rules {2} referees {3} cup points for 1st {4} masters {5}-{6}", sManager.TournamentInfo.Title, sManager.NumberOfMats,
-                               sManager.TournamentInfo.Rules = sRules.Name AndAlso FightManager.My.Settings.Rules = sRules.Name, String.Join(",", sManager.DB.Referees.Select(Function(r) r.Name)), sManager.DB.CupPoints.FindByPlace(1).Points, masters.MinAge, masters.MaxAge))
+                               sManager.TournamentInfo.Rules = sRules.Name AndAlso FightManager.My.Settings.Rules = sRules.Name, String.Join(",", sManager.DB.Referees.Select(Function(r) r.Name & " " & r.IsHeadRef)), sManager.DB.CupPoints.FindByPlace(1).Points, masters.MinAge, masters.MaxAge))
         ' Cancel drops what was typed.
         WithDialog(AddressOf main.mnuTouramentProperties.PerformClick,
                    Sub(dlg)
                        Dim frm = DirectCast(dlg, frmTournamentInfo)
+                       said.Add("head referee " & Equals(True, frm.dgvReferees(frm.colHeadRef.Index, 0).FormattedValue))
                        frm.txtTitle.Text = "Autumn Open"
                        frm.tabPages.SelectedTab = frm.tabReferees
                        TypeRow(frm.dgvReferees, frm.colRefName.Index, "Ref Two")
@@ -157,7 +159,7 @@ Public Class ReportTests
     End Function
 
     <Fact> Public Sub TournamentPropertiesKeepTitleMatsRulesRefereesAndCupPoints()
-        Assert.Equal("ranks 20 rank categories 3 age categories 3|Spring Open mats 2 rules True referees Ref One cup points for 1st 10 masters 30-40|Spring Open referees 1",
+        Assert.Equal("ranks 20 rank categories 3 age categories 3|Spring Open mats 2 rules True referees Ref One True cup points for 1st 10 masters 30-40|head referee True|Spring Open referees 1",
                      InProgram(AddressOf TournamentProperties))
     End Sub
 
