@@ -126,13 +126,13 @@ Public Class Bracket2Pool
 
         AddSubWinners(winners, subgroup, windata)
 
-        If poolAwinners.Count > 2 Then subgroup.Add(poolAwinners(2))
-        If poolBwinners.Count > 2 Then subgroup.Add(poolBwinners(2))
+        If poolAwinners IsNot Nothing AndAlso poolAwinners.Count > 2 Then subgroup.Add(poolAwinners(2))
+        If poolBwinners IsNot Nothing AndAlso poolBwinners.Count > 2 Then subgroup.Add(poolBwinners(2))
 
         AddSubWinners(winners, subgroup, windata)
 
-        If poolAwinners.Count > 3 Then subgroup.Add(poolAwinners(3))
-        If poolBwinners.Count > 3 Then subgroup.Add(poolBwinners(3))
+        If poolAwinners IsNot Nothing AndAlso poolAwinners.Count > 3 Then subgroup.Add(poolAwinners(3))
+        If poolBwinners IsNot Nothing AndAlso poolBwinners.Count > 3 Then subgroup.Add(poolBwinners(3))
 
         AddSubWinners(winners, subgroup, windata)
 
@@ -197,15 +197,23 @@ Public Class Bracket2Pool
                 AddFight(mPoolB.Fights(i))
             Next
         Else
-            ' Takes two Pool A fights per Pool B fight, which fits 7 players: 4 in Pool A give 6
-            ' fights, 3 in Pool B give 3.
+            ' Takes up to two Pool A fights per Pool B fight, which fits 7 players: 4 in Pool A give 6
+            ' fights, 3 in Pool B give 3. Any Pool A fights left over are registered afterwards.
             For i As Integer = 0 To mPoolB.Fights.Count - 1
-                mPoolA.Fights(i * 2).BracketData = "PoolA"
-                mPoolA.Fights(i * 2 + 1).BracketData = "PoolA"
+                If i * 2 < mPoolA.Fights.Count Then
+                    mPoolA.Fights(i * 2).BracketData = "PoolA"
+                    AddFight(mPoolA.Fights(i * 2))
+                End If
+                If i * 2 + 1 < mPoolA.Fights.Count Then
+                    mPoolA.Fights(i * 2 + 1).BracketData = "PoolA"
+                    AddFight(mPoolA.Fights(i * 2 + 1))
+                End If
                 mPoolB.Fights(i).BracketData = "PoolB"
-                AddFight(mPoolA.Fights(i * 2))
-                AddFight(mPoolA.Fights(i * 2 + 1))
                 AddFight(mPoolB.Fights(i))
+            Next
+            For i As Integer = mPoolB.Fights.Count * 2 To mPoolA.Fights.Count - 1
+                mPoolA.Fights(i).BracketData = "PoolA"
+                AddFight(mPoolA.Fights(i))
             Next
         End If
         For i As Integer = 0 To mFinal.Fights.Count - 1

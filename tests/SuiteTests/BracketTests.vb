@@ -305,4 +305,13 @@ Public Class BracketTests
             IO.File.Delete(file)
         End Using
     End Sub
+
+    <Fact> Public Sub TwoPoolsWithAnOddCountPlayEveryPoolFight()
+        For Each n In {5, 9}
+            Dim div = NewDivision(BT.DoublePool, n)
+            PlayAll(div)
+            Assert.True(div.IsDone, n.ToString)
+            Assert.Equal("L1", Winners(div).Split(","c)(0))
+        Next
+    End Sub
 End Class
