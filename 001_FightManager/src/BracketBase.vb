@@ -183,7 +183,11 @@ Public MustInherit Class BracketBase
         ' With the default rule, 5 players give 1 bye slot, so 6 entries are passed on.
         Dim numByeSlots As Integer = NumberOfByeSlots(PlayerIDs.Count)
 
+        For Each f In mFights
+            f.Delete()
+        Next
         mFights.Clear()
+        mFightHash.Clear()
 
         If numByeSlots = 0 Then
             v_GenerateBracket(PlayerIDs)
