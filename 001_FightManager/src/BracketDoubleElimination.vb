@@ -87,11 +87,11 @@ Public Class BracketDoubleElimination
             If f.BracketData.Contains("ThirdPlace") Then mThirdPlaceMatch = f
         End If
         ' Three playoff fights are mapped by position, overriding the tag checks above. Position 0
-        ' is third place, 1 is first place and 2 is the tiebreaker.
+        ' is third place when there is a winners bracket, 1 is first place and 2 is the tiebreaker.
         If mPlayoffMatches.Count = 3 Then
             mTieBreakerMatch = mPlayoffMatches(2)
             mFirstPlaceMatch = mPlayoffMatches(1)
-            mThirdPlaceMatch = mPlayoffMatches(0)
+            If mWinnersBracket.Count > 0 Then mThirdPlaceMatch = mPlayoffMatches(0)
         End If
     End Sub
 
@@ -331,7 +331,7 @@ Public Class BracketDoubleElimination
     Public Overrides Sub v_RenderBracket(ByVal e As RenderArgs)
         Select Case e.PageNum
             Case 1
-                If mWinnersBracket Is Nothing Then RenderPage3(e) Else RenderBracketSub(e, mWinnersBracket)
+                If mWinnersBracket Is Nothing OrElse mWinnersBracket.Count = 0 Then RenderPage3(e) Else RenderBracketSub(e, mWinnersBracket)
             Case 2
                 If mLosersBracket.Count = 0 Then RenderPage3(e) Else RenderBracketSub(e, mLosersBracket)
             Case 3 : RenderPage3(e)
@@ -340,7 +340,12 @@ Public Class BracketDoubleElimination
 
     Public Overrides Function GetPageName(ByVal PageNum As Integer) As String
         Select Case PageNum
-            Case 1 : Return My.Resources.WinnersBracket
+            Case 1
+                If mWinnersBracket Is Nothing OrElse mWinnersBracket.Count = 0 Then
+                    Return My.Resources.FinalRounds
+                Else
+                    Return My.Resources.WinnersBracket
+                End If
             Case 2
                 If mLosersBracket.Count = 0 Then
                     Return My.Resources.FinalRounds
@@ -591,8 +596,8 @@ Public Class BracketDoubleElimination
 
 
     ''' <summary>
-    ''' Orders fights by the second BracketData field as ordinal text. Null data or a missing field
-    ''' counts as equal.
+    ''' Orders fights by the second BracketData field as a number, else as ordinal text. Null data or
+    ''' a missing field counts as equal.
     ''' </summary>
     Private Class CompareBracketOrder
         Implements IComparer(Of FightRow)
@@ -602,6 +607,8 @@ Public Class BracketDoubleElimination
             Dim xvals() As String = x.BracketData.Split(","c)
             Dim yvals() As String = y.BracketData.Split(","c)
             If xvals.Length < 2 Or yvals.Length < 2 Then Return 0
+            Dim xi, yi As Integer
+            If Integer.TryParse(xvals(1), xi) AndAlso Integer.TryParse(yvals(1), yi) Then Return xi.CompareTo(yi)
             Return String.CompareOrdinal(xvals(1), yvals(1))
         End Function
     End Class

@@ -314,4 +314,14 @@ Public Class BracketTests
             Assert.Equal("L1", Winners(div).Split(","c)(0))
         Next
     End Sub
+
+    <Fact> Public Sub DoubleEliminationOfTwoRanksBothFinalistsOnceAfterReopening()
+        PlayAll(NewDivision(BT.DoubleElimination, 2))
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "fm-de2.tmd")
+        sManager.Save(file, Manager.eFileFormat.V70)
+        sManager = New Manager(True)
+        sManager.Load(file)
+        IO.File.Delete(file)
+        Assert.Equal("L1,L2", Winners(sManager.Divisions.Values.Single))
+    End Sub
 End Class
