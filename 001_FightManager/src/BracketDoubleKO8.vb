@@ -42,8 +42,8 @@ Public Class BracketDoubleKO8
 
         Dim res As New List(Of String)
 
-        ' Only option 0 fills the list; with option 1 an empty list is returned.
-        If My.Settings.DoubleKOOption = 0 Then
+        ' Options 0 and 1 fill the list.
+        If My.Settings.DoubleKOOption = 0 OrElse My.Settings.DoubleKOOption = 1 Then
             res.Add(mFirstPlaceMatch.Winner)
             res.Add(mFirstPlaceMatch.Loser)
             If My.Settings.DoubleKOOption = 0 Then
@@ -163,9 +163,9 @@ Public Class BracketDoubleKO8
         mThirdPlaceMatch2 = CreateFight(2, 2, "W-" & Fights(5).ID, "L-" & Fights(6).ID, "2")
 
         mFirstPlaceMatch = CreateFight(3, 1, "W-" & Fights(6).ID, "W-" & Fights(7).ID, "1")
-        ' Option 1 adds a match between the losers of the two third-place matches.
+        ' Option 1 adds a match between the winners of the two third-place matches.
         If My.Settings.DoubleKOOption = 1 Then
-            mThirdPlaceMatch = CreateFight(3, 1, "L-" & Fights(8).ID, "L-" & Fights(9).ID, "2")
+            mThirdPlaceMatch = CreateFight(3, 1, "W-" & Fights(8).ID, "W-" & Fights(9).ID, "2")
         End If
 
         RemoveByeMatches()
@@ -226,11 +226,6 @@ Public Class BracketDoubleKO8
         For n = 0 To NumRows - 1
             YPos(n) = n * RowHeight + RowHeight / 2 + HeadingHeight + e.Rect.Top
         Next
-        ' Captured before the rows are averaged. The last-round fight with Index 2 is drawn at
-        ' these first two original rows, with a light grey dashed line.
-        Dim FinalEndY As Single = YPos(0)
-        Dim FinalBeginY As Single = YPos(1)
-
         For n = 1 To NumberOfGroups
             Dim X1 As Single = ColumnWidth * (n - 1) + 20 + e.Rect.Left
             Dim X2 As Single = ColumnWidth * n + e.Rect.Left
@@ -247,18 +242,8 @@ Public Class BracketDoubleKO8
                     Dim Player1Place As Integer = 0
                     Dim Player2Place As Integer = 0
 
-                    If n = NumberOfGroups AndAlso f.Index = 2 Then
-                        Y1 = FinalEndY
-                        Y2 = FinalBeginY
-
-                        Using p = New Pen(Color.LightGray)
-                            p.DashPattern = New Single() {4.0F, 4.0F}
-                            g.DrawLine(p, X1, Y2, X3, FinalEndY)
-                        End Using
-                    Else
-                        Y1 = YPos((Index - 1) * 3)
-                        Y2 = YPos((Index - 1) * 3 + 1)
-                    End If
+                    Y1 = YPos((Index - 1) * 3)
+                    Y2 = YPos((Index - 1) * 3 + 1)
                     Dim Y3 As Single = (Y1 + Y2) / 2
                     ' Places only show beside the winner in the last column; entry names use 0.
                     TestPlaces(f, Player1Place, Player2Place)

@@ -324,4 +324,15 @@ Public Class BracketTests
         IO.File.Delete(file)
         Assert.Equal("L1,L2", Winners(sManager.Divisions.Values.Single))
     End Sub
+
+    <Fact> Public Sub DoubleKO8WithAFightForThirdPlaceRanksEveryCompetitor()
+        FightManager.My.MySettings.Default.DoubleKOOption = 1
+        Try
+            Dim div = NewDivision(BT.DoubleKO8, 8)
+            PlayAll(div)
+            Assert.Equal("L1,L2,L3,L4,L5,L6,L7,L8", Winners(div))
+        Finally
+            FightManager.My.MySettings.Default.DoubleKOOption = 0
+        End Try
+    End Sub
 End Class
