@@ -97,7 +97,7 @@ Public Class BracketExhibition
                 Dim msgSize As SizeF = g.MeasureString(winMsg, msgFont, r.Width - 2 * left)
                 ' The message is anchored 10 pixels above the bottom and wrapped to the width
                 ' minus the 40-pixel margin on each side.
-                Dim r2 As New RectangleF(left, r.Height - 10 - msgSize.Height, r.Width - 2 * left, msgSize.Height)
+                Dim r2 As New RectangleF(left, r.Bottom - 10 - msgSize.Height, r.Width - 2 * left, msgSize.Height)
                 g.DrawString(winMsg, msgFont, e.DrawBrush, r2)
             End Using
 
