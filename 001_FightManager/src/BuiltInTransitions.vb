@@ -171,7 +171,7 @@ Public MustInherit Class MaskedTransition
         Data.TargetImage.UnlockBits(Data.TargBits)
         Data.DestBits = Nothing
         Data.TargBits = Nothing
-        g.DrawImage(Data.TempImage, rect, 0, 0, OrigImg.Width, OrigImg.Height, GraphicsUnit.Pixel)
+        g.DrawImage(Data.TempImage, rect, 0, 0, Data.TempImage.Width, Data.TempImage.Height, GraphicsUnit.Pixel)
     End Sub
 
 End Class
@@ -216,13 +216,13 @@ Public Class TransitionFade
     Private mColorMatrix As New ColorMatrix
     Private mImageAttributes As New ImageAttributes
     Protected Overrides Sub OnRenderFrame(frac As Double, OrigImg As Drawing.Image, TargetImg As Drawing.Image, g As Drawing.Graphics, PrivData As Object)
-        Dim rect = New Rectangle(0, 0, OrigImg.Width, OrigImg.Height)
+        Dim rect = New Rectangle(0, 0, TargetImg.Width, TargetImg.Height)
         g.DrawImage(OrigImg, rect, 0, 0, OrigImg.Width, OrigImg.Height, GraphicsUnit.Pixel)
 
         ' Target opacity rises with frac: at 0.3 the new page is drawn at 30% over the old one.
         mColorMatrix.Matrix33 = CSng(frac)
         mImageAttributes.SetColorMatrix(mColorMatrix, ColorMatrixFlag.Default, ColorAdjustType.Bitmap)
-        g.DrawImage(TargetImg, rect, 0, 0, OrigImg.Width, OrigImg.Height, GraphicsUnit.Pixel, mImageAttributes)
+        g.DrawImage(TargetImg, rect, 0, 0, TargetImg.Width, TargetImg.Height, GraphicsUnit.Pixel, mImageAttributes)
 
     End Sub
 
