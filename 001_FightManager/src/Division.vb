@@ -159,6 +159,7 @@ Public Class Division
             mRow.RequestedBracketType = mRow.BracketType
         End If
         If mRow.MatNumber = 0 Then mRow.MatNumber = 1 ' default it to Mat 1.
+        mCustomDescription = Not String.IsNullOrEmpty(mRow.Description) AndAlso mRow.Description <> DefaultDescription
     End Sub
 
     Public Sub New(ByVal row As TournamentDB.DivisionRow)
@@ -202,17 +203,17 @@ Public Class Division
         Dim sb As New System.Text.StringBuilder
         Dim tmp As String
         ' & is escaped first so that the &lt; and &gt; added next are not escaped a second time.
-        ' Only Description is escaped. The other values are written as they are.
+        ' The free-text values below are escaped as they are written.
         tmp = mRow.Description.Replace("&", "&amp;")
         tmp = tmp.Replace("<", "&lt;")
         tmp = tmp.Replace(">", "&gt;")
 
         sb.AppendLine("<Division>")
-        sb.AppendLine(String.Format("   <ID>{0}</ID>", mRow.ID))
+        sb.AppendLine(String.Format("   <ID>{0}</ID>", System.Security.SecurityElement.Escape(mRow.ID)))
         sb.AppendLine(String.Format("   <Gender>{0}</Gender>", mRow.GenderStr))
-        sb.AppendLine(String.Format("   <AgeGroup>{0}</AgeGroup>", mRow.AgeGroup))
+        sb.AppendLine(String.Format("   <AgeGroup>{0}</AgeGroup>", System.Security.SecurityElement.Escape(mRow.AgeGroup)))
         sb.AppendLine(String.Format("   <RankGeneral>{0}</RankGeneral>", Me.RankGeneral.ToString))
-        sb.AppendLine(String.Format("   <WeightClass>{0}</WeightClass>", mRow.WeightClass))
+        sb.AppendLine(String.Format("   <WeightClass>{0}</WeightClass>", System.Security.SecurityElement.Escape(mRow.WeightClass)))
         sb.AppendLine(String.Format("   <Descriptoin>{0}</Descriptoin>", tmp))
         sb.AppendLine(String.Format("   <MinAge>{0}</MinAge>", mRow.MinAge))
         sb.AppendLine(String.Format("   <MaxAge>{0}</MaxAge>", mRow.MaxAge))
@@ -221,7 +222,7 @@ Public Class Division
         sb.AppendLine(String.Format("   <MatNumber>{0}</MatNumber>", mRow.MatNumber))
         sb.AppendLine(String.Format("   <BracketType>{0}</BracketType>", Me.BracketType.ToString))
         For Each player As String In mPlayerIDs
-            sb.AppendLine(String.Format("   <Player>{0}</Player>", player))
+            sb.AppendLine(String.Format("   <Player>{0}</Player>", System.Security.SecurityElement.Escape(player)))
         Next
         ' Fight elements are written before the Bracket element, so the loader has added every
         ' fight before the bracket's own Load runs.
@@ -664,7 +665,7 @@ Public Class Division
             End If
         End If
 
-        If competitorGender = Me.Gender Then
+        If competitorGender = Me.Gender Or Me.Gender = eGender.Mixed Then
             hardMatches += 1
         Else
             If competitorGender = eGender.Female Then
@@ -705,6 +706,7 @@ Public Class Division
         ' A player who is already in the division is ignored. An index past the end appends the
         ' player.
         If mPlayerIDs.Contains(val) Then Return
+        If BracketType <> eBracketType.TeamVsTeam AndAlso MatchesStarted Then Throw New Exception(My.Resources.Error_CannotChangeBracketOnceMatchesStarted)
         If index < mPlayerIDs.Count Then
             mPlayerIDs.Insert(index, val)
         Else
@@ -968,6 +970,9 @@ Public Class Division
             ' Fewer than two players and not a team match means nothing is built. mBracket keeps its
             ' current value, which is Nothing when called from RecomputeBracket or the BracketType
             ' setter.
+            For Each f As TournamentDB.FightRow In iFights
+                f.Delete()
+            Next
             Return
         End If
         Dim idx As Integer = 0

@@ -375,4 +375,51 @@ Public Class CompetitorTests
         IO.File.Delete(file)
     End Sub
 
+    <Fact> Public Sub DivisionWithAnAmpersandInItsWeightClassOpensAgainWithItsOwnDescription()
+        Dim frm = NewCompetitorsForm()
+        Dim div = AddDivision(frm, "Open", "Ann", "Ben")
+        div.WeightClass = "Light & Middle"
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "fma-division.tmd")
+        sManager.Save(file, Manager.eFileFormat.V60)
+        frm.Close()
+        sManager = New Manager(True)
+        WithDialogs(Sub() sManager.Load(file), Sub(dlg) dlg.Close())
+        div = sManager.Divisions.Values.Single
+        div.Gender = JudoTimer.Messaging.Common.eGender.Female
+        Assert.Equal("Open Light & Middle", div.Description & " " & div.WeightClass)
+        IO.File.Delete(file)
+    End Sub
+
+    <Fact> Public Sub MixedDivisionFitsMenAndWomenAlike()
+        Dim frm = NewCompetitorsForm()
+        Dim div = AddDivision(frm, "Open")
+        div.Gender = JudoTimer.Messaging.Common.eGender.Mixed
+        Assert.Equal("ExactFit ExactFit", String.Join(" ", {JudoTimer.Messaging.Common.eGender.Male, JudoTimer.Messaging.Common.eGender.Female}.Select(Function(g) div.CheckEligability(20, g, 70, div.RankGeneral))))
+        frm.Close()
+    End Sub
+
+    <Fact> Public Sub DivisionLeftWithOneCompetitorKeepsNoMatches()
+        Dim frm = NewCompetitorsForm()
+        Dim div = AddDivision(frm, "Open", "Ann", "Ben")
+        Assert.NotEmpty(div.Fights)
+        frm.treDivisions.SelectedNode = DivisionNode(frm, div).Nodes(1)
+        WithDialogs(AddressOf frm.mnuDivCtxRemoveCompetitor.PerformClick, Sub(dlg) dlg.DialogResult = DialogResult.OK)
+        Assert.Equal("Ann/Ann", Members(frm, div))
+        Assert.Empty(sManager.DB.Fight.Where(Function(f) f.RowState <> DataRowState.Deleted))
+        frm.Close()
+    End Sub
+
+    <Fact> Public Sub StartedDivisionRefusesANewCompetitorAndStaysAsItWas()
+        Dim frm = NewCompetitorsForm()
+        Dim div = AddDivision(frm, "Open", "Ann", "Ben", "Cy")
+        Dim f = div.Fights(0)
+        f.Player1Score.Ippon = 1
+        sManager.EndFight(f, False)
+        Dim dee = AddCompetitor("Dee", "X")
+        WithDialogs(Sub() Assert.ThrowsAny(Of Exception)(Sub() div.AddPlayerID(0, dee.ID)), Sub(dlg) dlg.Close())
+        Assert.Equal("Ann,Ben,Cy/Ann,Ben,Cy", Members(frm, div))
+        Assert.Null(sManager.DB.CompetitorDivisionLink.FindByDivIDPlayerID(div.ID, dee.ID))
+        frm.Close()
+    End Sub
+
 End Class
