@@ -134,20 +134,25 @@ Public MustInherit Class Renderable
 
         Select Case Renderable.BackgroundType
             Case eBackgroundType.Solid
-                g.FillRectangle(New SolidBrush(c1), rect)
+                Using solidBrush As New SolidBrush(c1)
+                    g.FillRectangle(solidBrush, rect)
+                End Using
                 ' Just go with a solid color...
             Case eBackgroundType.HorizontalGradient
-                Dim hGradient As New LinearGradientBrush(rect, c1, c2, LinearGradientMode.Horizontal)
+                Using hGradient As New LinearGradientBrush(rect, c1, c2, LinearGradientMode.Horizontal)
 
-                g.FillRectangle(hGradient, rect)
+                    g.FillRectangle(hGradient, rect)
+                End Using
             Case eBackgroundType.VerticalGradient
-                Dim vGradient As New LinearGradientBrush(rect, c1, c2, LinearGradientMode.Vertical)
-                g.FillRectangle(vGradient,
-                                rect)
+                Using vGradient As New LinearGradientBrush(rect, c1, c2, LinearGradientMode.Vertical)
+                    g.FillRectangle(vGradient,
+                                    rect)
+                End Using
             Case eBackgroundType.DiagonalGradient
-                Dim dGradient As New LinearGradientBrush(rect, c1, c2, LinearGradientMode.ForwardDiagonal)
+                Using dGradient As New LinearGradientBrush(rect, c1, c2, LinearGradientMode.ForwardDiagonal)
 
-                g.FillRectangle(dGradient, rect)
+                    g.FillRectangle(dGradient, rect)
+                End Using
             Case eBackgroundType.Image
                 Try
                     SyncLock sSyncLock
@@ -157,12 +162,16 @@ Public MustInherit Class Renderable
                         If (sBackgroundImage Is Nothing) OrElse (sBackgroundImageFileName <> My.Settings.BackgroundImage) Then
                             ' Load the image
                             sBackgroundImageFileName = My.Settings.BackgroundImage
+                            If sBackgroundImage IsNot Nothing Then sBackgroundImage.Dispose()
+                            sBackgroundImage = Nothing
 
                             If (Not String.IsNullOrEmpty(sBackgroundImageFileName) AndAlso IO.File.Exists(sBackgroundImageFileName)) Then
                                 sBackgroundImage = New Bitmap(My.Settings.BackgroundImage)
                             Else ' No usable image - shouldn't happen, but
                                 ' just in case fall back to a solid color ...
-                                g.FillRectangle(New SolidBrush(c1), rect)
+                                Using fallbackBrush As New SolidBrush(c1)
+                                    g.FillRectangle(fallbackBrush, rect)
+                                End Using
                                 ' Leaving through Exit Select still releases the lock and skips
                                 ' the image draw.
                                 Exit Select
@@ -171,7 +180,7 @@ Public MustInherit Class Renderable
                     End SyncLock
 
                     ' For transparency
-                    Dim attr As New Imaging.ImageAttributes
+                    Using attr As New Imaging.ImageAttributes
                     Dim values()() As Single = {New Single() {1, 0, 0, 0, 0}, New Single() {0, 1, 0, 0, 0}, New Single() {0, 0, 1, 0, 0}, New Single() {0, 0, 0, 1, 0}, New Single() {0, 0, 0, 0, 1}}
                     ' Alpha is scaled by 1 - lightness/100, so lightness 25 draws the image at 75%
                     ' opacity over white. This lightens it the same way as the colours.
@@ -198,6 +207,7 @@ Public MustInherit Class Renderable
                             GraphicsUnit.Pixel,
                             attr)
                     End SyncLock
+                    End Using
 
                 Catch ex As Exception
                     ' Errors are logged and swallowed so a bad image file never stops painting.
