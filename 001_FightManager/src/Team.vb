@@ -55,7 +55,7 @@ Public Class Team
                     ' player is already out of the dictionary.
                     RemoveCompetitor(e.Row)
                 End If
-            ElseIf e.Row("Club", DataRowVersion.Proposed).ToString = mTeamCompetitorRec.Club Then
+            ElseIf e.Row("Club", DataRowVersion.Proposed).ToString = mTeamCompetitorRec.Club AndAlso Not e.Row.IsTeam Then
                 AddCompetitor(e.Row)
             End If
         End If
