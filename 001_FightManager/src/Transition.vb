@@ -31,7 +31,7 @@ Public MustInherit Class Transition
                 ' because workers only draw while the control's Image is this source bitmap.
                 If ctrl.Image Is Nothing Then
                     OldImg = New Bitmap(ctrl.Width, ctrl.Height, PixelFormat.Format32bppRgb)
-                    ctrl.DrawToBitmap(DirectCast(OldImg, Bitmap), ctrl.Bounds)
+                    ctrl.DrawToBitmap(DirectCast(OldImg, Bitmap), New Rectangle(0, 0, ctrl.Width, ctrl.Height))
                     ctrl.Image = OldImg
                 Else
                     OldImg = ctrl.Image
@@ -40,7 +40,7 @@ Public MustInherit Class Transition
                 'Capture the new image
                 Dim NewImg As New Bitmap(ctrl.Width, ctrl.Height, PixelFormat.Format32bppRgb)
                 Using g As Graphics = Graphics.FromImage(NewImg)
-                    Using args As New RenderArgs(Common.sManager, g, ctrl.Bounds, TargetPageNum)
+                    Using args As New RenderArgs(Common.sManager, g, New Rectangle(0, 0, ctrl.Width, ctrl.Height), TargetPageNum)
                         target.PaintBackground(args)
                         target.OnPaint(args)
                     End Using
@@ -95,10 +95,11 @@ Public MustInherit Class Transition
         End Sub
 
         Private Sub OnTimerTick(obj As Object)
+            Dim workers As List(Of Worker) = Me.mWorkers
             If Me.IsDone Then
                 Me.StopTransition(False)
-            Else
-                For Each worker As Worker In Me.mWorkers
+            ElseIf workers IsNot Nothing Then
+                For Each worker As Worker In workers
                     worker.OnTimerTick()
                 Next
             End If
@@ -236,8 +237,8 @@ Public MustInherit Class Transition
                 Me.mbStopped = True
                 RemoveHandler Me.mCtrl.Paint, AddressOf Me.OnPaint
                 RemoveHandler Me.mCtrl.Disposed, AddressOf Me.OnDisposing
-                Me.mCtrl = Nothing
                 Me.Dispose()
+                Me.mCtrl = Nothing
             End SyncLock
         End Sub
 
