@@ -37,7 +37,7 @@ Public Class frmBracket
             btnPrevPage.Enabled = (mPageNum > 1)
             btnNextPage.Enabled = (mPageNum < mDiv.Bracket.PageCount)
 
-            mDiv.Bracket.RenderBracket(sManager, e.Graphics, Me.ClientRectangle, mPageNum)
+            mDiv.Bracket.RenderBracket(sManager, e.Graphics, pnlCanvas.ClientRectangle, mPageNum)
         Catch ex As Exception
             ' Render errors are written to the audit log, not thrown from the paint handler.
             JudoTimer.Messaging.Common.WriteAudit(ex)
