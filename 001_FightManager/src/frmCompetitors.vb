@@ -163,6 +163,7 @@ Public Class frmCompetitors
 
         '---------main player list----------------
         lvwPlayers.Items.Clear()
+        treDivisions.Nodes.Clear()
         For Each player As CompetitorRow In sManager.DB.Competitor
             lvwPlayers.Items.Add(CreatePlayerListViewItem(player))
         Next
@@ -556,6 +557,8 @@ Public Class frmCompetitors
                 Else
                     Node.ImageIndex = IconID.Group
                 End If
+                If div.CompetitorsAreTeams Then Node.ImageIndex = IconID.Clubs
+                Node.SelectedImageIndex = Node.ImageIndex
                 Exit For
             End If
         Next
@@ -1770,12 +1773,12 @@ Public Class frmCompetitors
                     ' The swatch is 25 pixels wide and inset 2 pixels from the left.
                     Dim rect As New Rectangle(e.Bounds.X + 2, e.Bounds.Top + 1, 25, e.Bounds.Height - 4)
                     ' Rank colors are HTML color strings read through ColorTranslator.
-                    Using br As New SolidBrush(ColorTranslator.FromHtml(rank.MainColor))
+                    Using br As New SolidBrush(If(rank.IsMainColorNull, Color.White, ColorTranslator.FromHtml(rank.MainColor)))
                         e.Graphics.FillRectangle(br, rect)
                     End Using
 
                     If rank.NumStripes > 0 Then
-                        Using br As New SolidBrush(ColorTranslator.FromHtml(rank.StripeColor))
+                        Using br As New SolidBrush(If(rank.IsStripeColorNull, Color.White, ColorTranslator.FromHtml(rank.StripeColor)))
                             For i = 1 To rank.NumStripes
                                 ' Stripes are spaced by integer division. Example: 2 stripes on a
                                 ' 25-pixel swatch give 25 \ 3 = 8, so 3-pixel stripes at x offsets

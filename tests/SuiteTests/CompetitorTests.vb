@@ -422,4 +422,12 @@ Public Class CompetitorTests
         frm.Close()
     End Sub
 
+    <Fact> Public Sub DivisionsAreListedOnceWhenAFileIsLoadedAgain()
+        Dim frm = NewCompetitorsForm()
+        AddDivision(frm, "Open", "Ann")
+        frm.OnFileLoaded()
+        Assert.Equal(1, frm.treDivisions.Nodes.Count)
+        frm.Close()
+    End Sub
+
 End Class
