@@ -239,9 +239,6 @@ Public Class frmEditDivision
 
         Div.WeightClass = cboWeight.Text
 
-        ' TeamVsTeam is never stored as the shared default bracket type.
-        If Div.BracketType <> eBracketType.TeamVsTeam Then sDefaultBracketType = Div.BracketType
-
         If cboRules.SelectedItem IsNot Nothing Then
             Div.Row.Rules = CType(cboRules.SelectedItem, RulesBase)
             If Div.Row.Rules.NoGiMatchesAllowed Then
@@ -256,6 +253,8 @@ Public Class frmEditDivision
         End If
 
         Div.BracketType = CInt(cboBracketType.SelectedItem)
+        ' TeamVsTeam is never stored as the shared default bracket type.
+        If Div.BracketType <> eBracketType.TeamVsTeam Then sDefaultBracketType = Div.BracketType
         ' Relies on Team being the second entry in the list.
         Div.CompetitorsAreTeams = cboDivType.SelectedIndex = 1
         ' With no mat chosen, the division keeps its current mat number.
