@@ -8,6 +8,7 @@ Public Class frmMain
     Private mInitDone As New Threading.ManualResetEvent(False)
     Private mInitException As Exception
     Private mMessagesForm As frmMessages
+    Private mSavePromptDone As Boolean
 
 #End Region
 
@@ -170,14 +171,16 @@ Public Class frmMain
     End Sub
     Private Sub mnuExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuExit.Click
         If (PromptForSaveOnClose()) Then
+            mSavePromptDone = True
             Me.Close()
+            mSavePromptDone = False
         End If
     End Sub
 
     Private Sub frmMain_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' The check-in station has no tournament file of its own, so it closes without a save
         ' prompt.
-        If (Not sIsSatelliteCheckInStation) Then
+        If (Not sIsSatelliteCheckInStation AndAlso Not mSavePromptDone) Then
             e.Cancel = Not PromptForSaveOnClose()
         End If
         If Not e.Cancel AndAlso sWebServer IsNot Nothing Then sWebServer.Stop()
@@ -650,15 +653,20 @@ Public Class frmMain
 
     Private Sub mnuCheckDivisions_Click(sender As Object, e As EventArgs) Handles mnuCheckDivisions.Click
         Try
+            Dim failedDivisions As New List(Of String)
             For Each DivKey As String In sManager.Divisions.Keys
                 Dim div As Division = sManager.Divisions(DivKey)
                 ' A division that fails to recompute is skipped so the rest are still processed.
                 Try
                     div.RecomputeBracket()
                 Catch ex As Exception
-
+                    JudoTimer.Messaging.Common.WriteAudit(ex)
+                    failedDivisions.Add(DivKey & ": " & ex.Message)
                 End Try
             Next
+            If (failedDivisions.Count > 0) Then
+                MessageBox.Show(String.Join(vbCrLf, failedDivisions), "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try

@@ -101,4 +101,21 @@ Public Class FightManagerTests
         Assert.Equal("Tournament Manager Version " & GetType(frmAbout).Assembly.GetName.Version.ToString, shown)
     End Sub
 
+    Private Shared Function ExitPrompts(main As frmMain) As String
+        Dim prompts As New HashSet(Of Form)
+        ' The window is kept open here, so that the test closes it after.
+        Dim keepOpen As FormClosingEventHandler = Sub(sender, e) e.Cancel = True
+        AddHandler main.FormClosing, keepOpen
+        WithDialogs(AddressOf main.mnuExit.PerformClick, Sub(dlg)
+                                                             prompts.Add(dlg)
+                                                             dlg.DialogResult = DialogResult.No
+                                                         End Sub)
+        RemoveHandler main.FormClosing, keepOpen
+        Return "prompts " & prompts.Count
+    End Function
+
+    <Fact> Public Sub ExitAsksOnceWhetherToSave()
+        Assert.Equal("prompts 1", InProgram(AddressOf ExitPrompts))
+    End Sub
+
 End Class
