@@ -35,6 +35,10 @@ Public Class frmPrefs
         End If
     End Sub
 
+    Private Sub frmPrefs_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        RemoveHandler My.Settings.PropertyChanged, AddressOf OnPrefsChanged
+    End Sub
+
     Private Sub frmPrefs_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' make the button bar fit more nicely
@@ -160,9 +164,7 @@ Public Class frmPrefs
         Dim btn As ToolStripButton, t As System.Type, item As ToolStripItem
         btn = CType(sender, ToolStripButton)
 
-        ' Reloads the name, port, mats and units fields from My.Settings, discarding unsaved edits
-        ' in them on every toolbar click.
-        SetControls()
+        ' Unsaved edits in the name, port, mats and units fields are kept across toolbar clicks.
 
         For Each p As TabPage In tabPages.TabPages
             ' A tab is found by caption, so each button's text must equal its tab's text in every

@@ -288,4 +288,24 @@ Public Class ReportTests
         Assert.Equal("aux True {Width=640, Height=480} {X=10,Y=20}|saved 640 480 10 20", InProgram(AddressOf AuxWindowSizeAndPosition))
     End Sub
 
+    Private Shared Function PortTypedBeforeSwitchingTabs(main As frmMain) As String
+        Dim settings = FightManager.My.Settings, old = settings.ServerPort
+        WithDialog(AddressOf main.mnuPreferences.PerformClick,
+                   Sub(dlg)
+                       Dim frm = DirectCast(dlg, frmPrefs)
+                       frm.btnNetwork.PerformClick()
+                       frm.txtServerPort.Text = "8093"
+                       frm.btnDisplay.PerformClick()
+                       frm.btnOK.PerformClick()
+                   End Sub)
+        Dim saved = settings.ServerPort
+        settings.ServerPort = old
+        settings.Save()
+        Return "port " & saved
+    End Function
+
+    <Fact> Public Sub PreferencesTypedBeforeSwitchingTabsAreSaved()
+        Assert.Equal("port 8093", InProgram(AddressOf PortTypedBeforeSwitchingTabs))
+    End Sub
+
 End Class
