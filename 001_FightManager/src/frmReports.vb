@@ -28,7 +28,7 @@ Public Class frmReports
 
 
             Cycle = 0
-            Args = New RenderArgs(sManager, Gr(0), box.Bounds, PageNum)
+            Args = New RenderArgs(sManager, Gr(0), New Rectangle(0, 0, box.Width, box.Height), PageNum)
             Args.LastFrame = bLastFrame
         End Sub
 
@@ -236,7 +236,7 @@ Public Class frmReports
                     ' The change is painted straight into each box's current image, skipping the
                     ' transition, so a new background shows at once.
                     Using g As Graphics = Graphics.FromImage(box.Image)
-                        Using Args As New RenderArgs(sManager, g, box.Bounds, mCurPage)
+                        Using Args As New RenderArgs(sManager, g, New Rectangle(0, 0, box.Width, box.Height), mCurPage)
                             item.PaintBackground(Args)
                             item.OnPaint(Args)
                         End Using
@@ -400,6 +400,9 @@ Public Class frmReports
     End Sub
 
     Private Sub OnFileLoaded()
+        For Each listItem In lstSlides.Items.Cast(Of ListViewItem).Where(Function(i) TypeOf i.Tag Is BracketBase OrElse TypeOf i.Tag Is rptDivisionResults).ToList
+            DeleteReport(listItem.Tag)
+        Next
         For Each div As Division In sManager.Divisions.Values
             If div.Bracket IsNot Nothing Then
                 AddReport(div.Bracket, ReportGroup.Brackets)
@@ -652,7 +655,7 @@ Public Class frmReports
 
     Private Sub pnlTransitionControls_MouseLeave(sender As Object, e As EventArgs) Handles pnlTransitionControls.MouseLeave, btnTransitions.MouseLeave
         If mCurPanelState = PanelAnimationState.SpringLoaded Then
-            If Not mCurPanel.RectangleToScreen(mCurPanel.Bounds).Contains(Cursor.Position) Then
+            If Not mCurPanel.RectangleToScreen(mCurPanel.ClientRectangle).Contains(Cursor.Position) Then
                 tmrTransitionPopup.Stop()
                 tmrTransitionPopup.Interval = 1000
                 tmrTransitionPopup.Start()
@@ -707,9 +710,12 @@ Public Class frmReports
         ' The title bar gradient runs from the caption colour down to 70% of each channel. For
         ' example, (153,180,209) becomes (107,126,146).
         c = Color.FromArgb(c.R * 0.7, c.G * 0.7, c.B * 0.7)
-        Dim brush As New Drawing2D.LinearGradientBrush(ctrl.Bounds, SystemColors.ActiveCaption, c, Drawing2D.LinearGradientMode.Vertical)
-        e.Graphics.FillRectangle(brush, ctrl.Bounds)
-        e.Graphics.DrawString(ctrl.Text, ctrl.Font, New SolidBrush(ctrl.ForeColor), New RectangleF(0, 0, ctrl.Width, ctrl.Handle))
+        Using brush As New Drawing2D.LinearGradientBrush(ctrl.Bounds, SystemColors.ActiveCaption, c, Drawing2D.LinearGradientMode.Vertical)
+            e.Graphics.FillRectangle(brush, ctrl.Bounds)
+        End Using
+        Using textBrush As New SolidBrush(ctrl.ForeColor)
+            e.Graphics.DrawString(ctrl.Text, ctrl.Font, textBrush, New RectangleF(0, 0, ctrl.Width, ctrl.Height))
+        End Using
     End Sub
 
     Private Sub btnAuxDisplay_Click(sender As Object, e As EventArgs) Handles btnAuxDisplay.Click
@@ -752,6 +758,9 @@ Public Class frmReports
         Dim grp As ListViewGroup = lstSlides.SelectedItems(0).Group
         Dim item As ListViewItem = grp.Items(grp.Items.Count - 1)
         Dim slide As Renderable = item.Tag
+        ' The current selection is cleared first, so selecting the last item always raises a
+        ' selection change.
+        lstSlides.SelectedItems.Clear()
         ' This is set before selecting, so the selection handler opens the last item at its final
         ' page.
         mNextPage = slide.PageCount

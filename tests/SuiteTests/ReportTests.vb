@@ -308,4 +308,18 @@ Public Class ReportTests
         Assert.Equal("port 8093", InProgram(AddressOf PortTypedBeforeSwitchingTabs))
     End Sub
 
+    Private Shared Function LastPage(main As frmMain) As String
+        AddDivision("Men's Open", {"Ann Abe", "Ben Bo", "Cy Cole", "Dan Dorn"}, JudoTimer.Messaging.Common.eBracketType.DoubleElimination)
+        main.btnReports.PerformClick()
+        Dim frm = DirectCast(main.ActiveMdiChild, frmReports)
+        Dim item = frm.lstSlides.Groups("grpBrackets").Items(0)
+        item.Selected = True
+        frm.btnLast.PerformClick()
+        Return "pages " & CType(item.Tag, Renderable).PageCount & " shown " & GetType(frmReports).GetField("mCurPage", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm)
+    End Function
+
+    <Fact> Public Sub LastShowsTheLastPageOfTheLastSlide()
+        Assert.Equal("pages 3 shown 3", InProgram(AddressOf LastPage, closeUnansweredDialogs:=True))
+    End Sub
+
 End Class
