@@ -206,8 +206,16 @@ Public Class frmSetupTeamVsTeam
     '   Tab 2:  Select Players
     '
     Private Sub InitializeSelectPlayersTab()
-        mTeamA = CType(cboTeamA.SelectedItem, Team)
-        mTeamB = CType(cboTeamB.SelectedItem, Team)
+        Dim selectedTeamA As Team = CType(cboTeamA.SelectedItem, Team)
+        Dim selectedTeamB As Team = CType(cboTeamB.SelectedItem, Team)
+        ' A different team choice empties the lists so they are rebuilt for the chosen teams.
+        If selectedTeamA IsNot mTeamA OrElse selectedTeamB IsNot mTeamB Then
+            lstTeamA.Items.Clear()
+            lstTeamB.Items.Clear()
+            lstAvailableCompetitors.Items.Clear()
+        End If
+        mTeamA = selectedTeamA
+        mTeamB = selectedTeamB
 
         ' The lists are built only while all three are empty, so moves the user has made survive
         ' going back and forth between tabs.

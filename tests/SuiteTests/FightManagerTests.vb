@@ -118,4 +118,27 @@ Public Class FightManagerTests
         Assert.Equal("prompts 1", InProgram(AddressOf ExitPrompts))
     End Sub
 
+    <Fact> Public Sub TeamVsTeamSetupListsTheMembersOfTheTeamPickedAfterGoingBack()
+        NewTournament()
+        For Each name In {"Reds", "Blues", "Greens"}
+            Dim team = sManager.NewCompetitor()
+            team.LastName = name
+            team.IsTeam = True
+            sManager.AddPlayer(team)
+        Next
+        Using tvt As New frmSetupTeamVsTeam(New Division With {.BracketType = JudoTimer.Messaging.Common.eBracketType.TeamVsTeam})
+            tvt.Show()
+            tvt.cboTeamA.SelectedIndex = 0
+            tvt.cboTeamB.SelectedIndex = 1
+            tvt.btnNext.PerformClick()
+            tvt.lstAvailableCompetitors.Items(0).Selected = True
+            tvt.btnAddToTeamB.PerformClick()
+            tvt.btnPrev.PerformClick()
+            tvt.cboTeamA.SelectedIndex = 0
+            tvt.cboTeamB.SelectedIndex = 2
+            tvt.btnNext.PerformClick()
+            Assert.Equal("Greens 0", tvt.lblTeamB1.Text & " " & tvt.lstTeamB.Items.Count)
+        End Using
+    End Sub
+
 End Class
