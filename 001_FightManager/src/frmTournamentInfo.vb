@@ -124,7 +124,7 @@ Public Class frmTournamentInfo
     End Sub
 
     Private Sub grdRanks_CellMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles grdRanks.CellMouseClick
-        If e.ColumnIndex = colMainColor.Index Or e.ColumnIndex = colStripeColor.Index Then
+        If e.RowIndex >= 0 AndAlso (e.ColumnIndex = colMainColor.Index Or e.ColumnIndex = colStripeColor.Index) Then
             Dim dlgColor As New ColorDialog
             Dim row As DataGridViewRow = grdRanks.Rows(e.RowIndex)
             ' The new-row placeholder has no bound row, so no colour can be picked there.
@@ -192,14 +192,14 @@ Public Class frmTournamentInfo
         ' The colour columns are unbound. A swatch is built from the row's colour strings only
         ' while the cell holds no image yet.
         If cellColor.Value Is Nothing Then
-            If _rank Is Nothing Then
+            If _rank Is Nothing OrElse _rank.IsMainColorNull Then
                 SetCellImage(cellColor, Color.White)
             Else
                 SetCellImage(cellColor, ColorTranslator.FromHtml(_rank.MainColor))
             End If
         End If
         If cellStripe.Value Is Nothing Then
-            If _rank Is Nothing Then
+            If _rank Is Nothing OrElse _rank.IsStripeColorNull Then
                 SetCellImage(cellStripe, Color.White)
             Else
                 SetCellImage(cellStripe, ColorTranslator.FromHtml(_rank.StripeColor))

@@ -141,4 +141,16 @@ Public Class FightManagerTests
         End Using
     End Sub
 
+    <Fact> Public Sub TournamentPropertiesShowARankWithoutColoursWhite()
+        NewTournament()
+        sManager.SetDefaultRanksJudo()
+        sManager.DB.Ranks(0).SetMainColorNull()
+        sManager.DB.Ranks(0).SetStripeColorNull()
+        Using info As New frmTournamentInfo
+            info.Show()
+            info.grdRanks.DrawToBitmap(New Bitmap(info.grdRanks.Width, info.grdRanks.Height), info.grdRanks.ClientRectangle)
+            Assert.Equal(Color.White.ToArgb, DirectCast(info.grdRanks.Rows(0).Cells(info.colMainColor.Index).Value, Bitmap).GetPixel(1, 1).ToArgb)
+        End Using
+    End Sub
+
 End Class
