@@ -64,13 +64,13 @@ Public Class frmWindowSizePos
 
 
         If mForm.Visible Then
-            numHeight.Value = mForm.Height
-            numWidth.Value = mForm.Width
+            numHeight.Value = ClampTo(numHeight, mForm.Height)
+            numWidth.Value = ClampTo(numWidth, mForm.Width)
             ' Left and Top are offsets from the chosen screen's origin, so a form at X 2020 on a
             ' screen starting at 1920 shows 100. Each value must lie within that control's Minimum
             ' and Maximum, or the assignment throws.
-            numLeft.Value = mForm.Left - lbound.X
-            numTop.Value = mForm.Top - lbound.Y
+            numLeft.Value = ClampTo(numLeft, mForm.Left - lbound.X)
+            numTop.Value = ClampTo(numTop, mForm.Top - lbound.Y)
         Else
             numHeight.Value = My.Settings.AuxHeight
             numWidth.Value = My.Settings.AuxWidth
@@ -133,4 +133,8 @@ Public Class frmWindowSizePos
     Private Sub btnVisible_CheckedChanged(sender As Object, e As EventArgs) Handles btnVisible.CheckedChanged
         mForm.Visible = btnVisible.Checked
     End Sub
+
+    Private Function ClampTo(ByVal num As NumericUpDown, ByVal value As Integer) As Decimal
+        Return Math.Max(num.Minimum, Math.Min(num.Maximum, CDec(value)))
+    End Function
 End Class

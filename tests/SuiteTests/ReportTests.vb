@@ -322,4 +322,22 @@ Public Class ReportTests
         Assert.Equal("pages 3 shown 3", InProgram(AddressOf LastPage, closeUnansweredDialogs:=True))
     End Sub
 
+    Private Shared Function SmallAuxWindowOffScreen(main As frmMain) As String
+        Dim settings = FightManager.My.Settings
+        Dim old = {settings.AuxWidth, settings.AuxHeight, settings.AuxLeft, settings.AuxTop}
+        main.mnuOpenAuxWindow.PerformClick()
+        sAuxDisplay.Bounds = New Rectangle(-50, -20, 200, 150)
+        main.mnuAuxWindowPos.PerformClick()
+        Dim frm = Application.OpenForms.OfType(Of frmWindowSizePos).First
+        Dim said = String.Format("{0}x{1} at {2},{3}", frm.numWidth.Value, frm.numHeight.Value, frm.numLeft.Value, frm.numTop.Value)
+        frm.btnCancel.PerformClick()
+        settings.AuxWidth = old(0) : settings.AuxHeight = old(1) : settings.AuxLeft = old(2) : settings.AuxTop = old(3)
+        settings.Save()
+        Return said
+    End Function
+
+    <Fact> Public Sub AuxWindowSizeAndPositionOpensForASmallWindowPartlyOffScreen()
+        Assert.Equal("400x300 at 0,0", InProgram(AddressOf SmallAuxWindowOffScreen, closeUnansweredDialogs:=True))
+    End Sub
+
 End Class
