@@ -17,6 +17,7 @@ Public Class pnlScore
             mRules = value
             If Me.DesignMode = False Then
                 Dim status As JudoTimer.Messaging.Score.eStatus
+                cboStatus.Items.Clear()
                 For Each status In [Enum].GetValues(GetType(JudoTimer.Messaging.Score.eStatus))
                     cboStatus.Items.Add(New StatusInfo(status))
                 Next
