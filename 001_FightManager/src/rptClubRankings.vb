@@ -282,7 +282,7 @@ Public Class rptClubRankings
             Next
 
             ' Starts below the title and subtitle.
-            Dim y As Integer = 3 * e.NameFont.Height
+            Dim y As Integer = e.Rect.Top + 3 * e.NameFont.Height
             For i = 0 To nColumns - 1
                 Dim sf As StringFormat = New StringFormat()
                 sf.Alignment = If(i = 1, StringAlignment.Near, StringAlignment.Center)
@@ -324,7 +324,7 @@ Public Class rptClubRankings
                     Dim sf As New StringFormat()
                     sf.Alignment = If(i = 1, StringAlignment.Near, StringAlignment.Center)
 
-                    g.DrawString(data(i), e.NameFont, Brushes.Black, New RectangleF(cellX(i), y, cellWidth(i), height), sf)
+                    g.DrawString(data(i), e.NameFont, Brushes.Black, New RectangleF(cellX(i), y, cellWidth(i), Math.Max(height, g.MeasureString(data(i), e.NameFont, CInt(cellWidth(i))).Height)), sf)
                     ' Row height grows to fit text that wraps within the cell width.
                     maxHeight = Math.Max(maxHeight, g.MeasureString(data(i), e.NameFont, CInt(cellWidth(i))).Height)
                     sf.Dispose()
