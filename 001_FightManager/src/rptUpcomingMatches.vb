@@ -30,8 +30,7 @@ Public Class rptUpcomingMatches
             Dim lineHeight As Integer = rc.Height \ 3 \ 3
             Dim fontSize As Integer = lineHeight * 0.8
             Dim nameIndent As Integer = rc.Width \ 12
-            Dim boldFont As New Font("Arial", fontSize, FontStyle.Bold, GraphicsUnit.Pixel)
-            Dim regFont As New Font("Arial", fontSize, FontStyle.Regular, GraphicsUnit.Pixel)
+            Using boldFont As New Font("Arial", fontSize, FontStyle.Bold, GraphicsUnit.Pixel), regFont As New Font("Arial", fontSize, FontStyle.Regular, GraphicsUnit.Pixel)
             Dim yPos As Integer = rc.Top()
 
             'Clear Screen
@@ -68,6 +67,7 @@ Public Class rptUpcomingMatches
                     yPos += 2 * lineHeight
                 End If
             Next status
+            End Using
         Catch ex As Exception
             JudoTimer.Messaging.Common.WriteAudit(ex)
         End Try
@@ -77,10 +77,12 @@ Public Class rptUpcomingMatches
         Dim rc As New Rectangle(x, y, width, height)
         Dim lgb As New Drawing2D.LinearGradientBrush(rc, Color.White, color2, Drawing2D.LinearGradientMode.Vertical)
         g.FillRectangle(lgb, rc)
+        lgb.Dispose()
         rc.Height = rc.Height \ 2
         lgb = New Drawing2D.LinearGradientBrush(rc, color2, Color.White, Drawing2D.LinearGradientMode.Vertical)
         rc.Height = height \ 3
         g.FillRectangle(lgb, rc)
+        lgb.Dispose()
     End Sub
 
     ''' <summary>
