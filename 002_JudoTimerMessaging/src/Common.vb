@@ -156,6 +156,9 @@ Public Module Common
                 stream = Nothing
             End If
         Loop
+        If stream IsNot Nothing Then
+            stream.Close()
+        End If
     End Sub
 
     Public Sub SaveSettings(ByVal mysettings As System.Configuration.ApplicationSettingsBase, ByVal rules As RulesBase, ByVal filename As String)
@@ -164,6 +167,7 @@ Public Module Common
         settings.CloseOutput = True
         settings.Indent = True
         Dim writer As System.Xml.XmlWriter = System.Xml.XmlWriter.Create(filename, settings)
+        Try
         writer.WriteStartDocument()
         writer.WriteStartElement("Settings")
         For Each p As System.Reflection.PropertyInfo In mysettings.GetType.GetProperties(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.GetProperty)
@@ -188,7 +192,9 @@ Public Module Common
         End If
         writer.WriteEndElement()
         writer.WriteEndDocument()
-        writer.Close()
+        Finally
+            writer.Close()
+        End Try
     End Sub
 
     Public Const PORT As Integer = 8080
