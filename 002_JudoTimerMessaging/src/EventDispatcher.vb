@@ -58,8 +58,6 @@ Public Class EventDispatcher
                     Me.MessageEvent = CType([Delegate].Remove(Me.MessageEvent, h), MessageEventHandler)
                 End Try
             Next
-
-            RaiseEvent Message(msg, TextColor)
         Catch ex As System.Exception
             WriteAudit(ex)
         End Try
