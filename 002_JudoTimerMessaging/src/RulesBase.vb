@@ -1184,8 +1184,9 @@ Public Class RulesBase
 
 
       ' now handle the effect this has on the other player
-      Select Case playerScore.Shido
-         ' The opponent adjustment is chosen by the shido count after this change. It applies only
+      Select Case If(dir > 0, playerScore.Shido, playerScore.Shido + 2)
+         ' The opponent adjustment is chosen by the shido count after an increase; a decrease from
+         ' n shidos takes case n + 1, whose dir = -1 branch undoes case n. It applies only
          ' to the Standard and JiuJitsu layouts; other layouts get no opponent effect.
          Case 0
             ' do nothing

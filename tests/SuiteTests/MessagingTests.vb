@@ -169,4 +169,18 @@ Public Class MessagingTests
         Next
         Assert.True(found)
     End Sub
+
+    <Fact> Public Sub TakingBackShidosTakesBackWhatTheOpponentWasGiven()
+        Dim rules As RulesBase = New RulesUSAJudo2010
+        Dim s1 As New Score, s2 As New Score
+        For i As Integer = 1 To 3
+            rules.AdjustScore(Enums.ScoreLevel.Shido, 1, s2, s1)
+        Next
+        rules.AdjustScore(Enums.ScoreLevel.Shido, -1, s2, s1)
+        Assert.Equal({0, 1, 0}, {s1.Yuko, s1.WazaAri, s1.Ippon})
+        rules.AdjustScore(Enums.ScoreLevel.Shido, -1, s2, s1)
+        Assert.Equal({1, 0, 0}, {s1.Yuko, s1.WazaAri, s1.Ippon})
+        rules.AdjustScore(Enums.ScoreLevel.Shido, -1, s2, s1)
+        Assert.Equal({0, 0, 0}, {s1.Yuko, s1.WazaAri, s1.Ippon})
+    End Sub
 End Class
