@@ -130,6 +130,7 @@ Imports System.Runtime.Serialization
     End Sub
 
     Public Sub New(ByVal row As TournamentDB.ScoreRow)
+        ClearShidos()
         If Not row.IsAdvantageNull Then Advantage = row.Advantage
         If Not row.IsChuiNull Then Chui = row.Chui
         If Not row.IsforfeitNull Then forfeit = row.forfeit
@@ -212,10 +213,10 @@ Imports System.Runtime.Serialization
         Dim outputString As New System.Text.StringBuilder
 
         outputString.AppendLine("<Score>")
-        outputString.AppendLine(String.Format("<PlayerID>{0}</PlayerID>", mPlayerID))
-        outputString.AppendLine(String.Format("<Name>{0}</Name>", mName))
+        outputString.AppendLine(String.Format("<PlayerID>{0}</PlayerID>", System.Security.SecurityElement.Escape(mPlayerID)))
+        outputString.AppendLine(String.Format("<Name>{0}</Name>", System.Security.SecurityElement.Escape(mName)))
         outputString.AppendLine(String.Format("<Status>{0}</Status>", mStatus.ToString))
-        outputString.AppendLine(String.Format("<StatusText>{0}</StatusText>", mStatusText))
+        outputString.AppendLine(String.Format("<StatusText>{0}</StatusText>", System.Security.SecurityElement.Escape(mStatusText)))
         If Points > 0 Then
             outputString.AppendLine(String.Format("<Points>{0}</Points>", Points.ToString))
         End If
@@ -254,6 +255,9 @@ Imports System.Runtime.Serialization
     Public Sub Reset(ByVal rules As RulesBase)
 
         Ippon = 0
+        Ippon2 = 0
+        Ippon3 = 0
+        Chui = 0
         Yuko = 0
         TsukiAri = 0
         WazaAri = 0
@@ -465,7 +469,7 @@ Imports System.Runtime.Serialization
                     Dim i As Integer
                     Dim total As Double = 0
 
-                    For i = 0 To mYuko
+                    For i = 1 To mYuko
                         total += factor
                         factor /= 2
                     Next
@@ -495,6 +499,8 @@ Imports System.Runtime.Serialization
             lhs.IsDirectLoss = rhs.IsDirectLoss AndAlso
             lhs.mPoints = rhs.mPoints AndAlso
             lhs.mIppon = rhs.mIppon AndAlso
+            lhs.mIppon2 = rhs.mIppon2 AndAlso
+            lhs.mIppon3 = rhs.mIppon3 AndAlso
             lhs.mWazaAri = rhs.mWazaAri AndAlso
             lhs.mTsukiAri = rhs.mTsukiAri AndAlso
             lhs.mYuko = rhs.mYuko

@@ -183,4 +183,11 @@ Public Class MessagingTests
         rules.AdjustScore(Enums.ScoreLevel.Shido, -1, s2, s1)
         Assert.Equal({0, 0, 0}, {s1.Yuko, s1.WazaAri, s1.Ippon})
     End Sub
+
+    <Fact> Public Sub ScoreXmlKeepsANameWithAnAmpersand()
+        Dim s As New Score With {.PlayerID = "P8", .Name = "Lee & Kim"}
+        Dim xml As New XmlDocument
+        xml.LoadXml(s.GetXML())
+        Assert.Equal("Lee & Kim", New Score(xml.ChildNodes.Item(0)).Name)
+    End Sub
 End Class
