@@ -130,7 +130,12 @@ Partial Public Class TournamentDB
             Yuko = 0
             WazaAri = 0
             Ippon = 0
+            Ippon2 = 0
+            Ippon3 = 0
             Shido = 0
+            Chui = 0
+            Points = 0
+            Advantage = 0
             StatusText = ""
             forfeit = False
             Status = JudoTimer.Messaging.Score.eStatus.Blank
@@ -188,13 +193,13 @@ Partial Public Class TournamentDB
             sb.AppendLine("<Score>")
             sb.AppendLine(String.Format("<PlayerID>{0}</PlayerID>", PlayerID))
             If Not IsNameNull() Then
-                sb.AppendLine(String.Format("<Name>{0}</Name>", Name))
+                sb.AppendLine(String.Format("<Name>{0}</Name>", System.Security.SecurityElement.Escape(Name)))
             End If
             If Not IsStatusRawNull() Then
                 sb.AppendLine(String.Format("<Status>{0}</Status>", StatusRaw))
             End If
             If Not IsStatusTextNull() Then
-                sb.AppendLine(String.Format("<StatusText>{0}</StatusText>", StatusText))
+                sb.AppendLine(String.Format("<StatusText>{0}</StatusText>", System.Security.SecurityElement.Escape(StatusText)))
             End If
             sb.AppendLine(String.Format("<Yuko>{0}</Yuko>", Yuko))
             sb.AppendLine(String.Format("<WazaAri>{0}</WazaAri>", WazaAri))
