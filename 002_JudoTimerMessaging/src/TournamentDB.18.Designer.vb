@@ -339,7 +339,7 @@ Partial Public Class TournamentDB
                 Return result
             End Get
             Set
-                CategoryName = value.ToString()
+                CategoryName = CType(value, Common.eRankGeneral).ToString()
                 Advanced = (value = 2)
             End Set
         End Property
