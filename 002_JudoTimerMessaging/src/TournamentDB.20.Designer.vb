@@ -126,8 +126,8 @@ Public Class DataSetSynchronizer
             Next
             Dim rowKey As New List(Of Object)
             For Each pkCol As DataColumn In tab.PrimaryKey
-                If values.ContainsKey(pkCol.ColumnName) Then
-                    rowKey.Add(ComponentModel.TypeDescriptor.GetConverter(pkCol.DataType).ConvertFromString(values(pkCol.ColumnName)))
+                If values.ContainsKey(pkCol.ColumnName.Replace(" ", "")) Then
+                    rowKey.Add(ComponentModel.TypeDescriptor.GetConverter(pkCol.DataType).ConvertFromString(values(pkCol.ColumnName.Replace(" ", ""))))
                 Else
                     rowKey.Add(DBNull.Value)
                 End If
@@ -153,7 +153,7 @@ Public Class DataSetSynchronizer
                 Catch ex As Exception
                     Common.WriteAudit(ex)
                 End Try
-                RaiseEvent RowAdded(Me, New System.Data.DataRowChangeEventArgs(trow, DataRowAction.Add))
+                If trow.RowState <> DataRowState.Detached Then RaiseEvent RowAdded(Me, New System.Data.DataRowChangeEventArgs(trow, DataRowAction.Add))
                 mInternalRowChange = Nothing
             End If
         End If

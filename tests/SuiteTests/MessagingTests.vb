@@ -190,4 +190,5 @@ Public Class MessagingTests
         xml.LoadXml(s.GetXML())
         Assert.Equal("Lee & Kim", New Score(xml.ChildNodes.Item(0)).Name)
     End Sub
-End Class
+
+nd Class
