@@ -457,8 +457,8 @@ Partial Public Class TournamentDB
         ''' </summary>
         Public Function GetXML() As String
             Dim Builder As Text.StringBuilder = New Text.StringBuilder
-            ' Only Notes is entity-escaped here. The other values go into the markup exactly as
-            ' stored.
+            ' Notes is entity-escaped here; the other text columns are escaped as they are written,
+            ' and numbers, dates and booleans go into the markup as formatted.
             Dim strNotes As String = ""
             If (Not (IsNotesNull)) Then
                 strNotes = Notes
@@ -471,12 +471,12 @@ Partial Public Class TournamentDB
             End If
             Builder.AppendLine("<Competitor>")
             ' ID is written with no null check, unlike every other column.
-            Builder.AppendLine(String.Format("   <ID>{0}</ID>", ID))
+            Builder.AppendLine(String.Format("   <ID>{0}</ID>", Global.System.Security.SecurityElement.Escape(ID.ToString)))
             If (Not (IsLastNameNull)) Then
-                Builder.AppendLine(String.Format("   <LastName>{0}</LastName>", LastName))
+                Builder.AppendLine(String.Format("   <LastName>{0}</LastName>", Global.System.Security.SecurityElement.Escape(LastName)))
             End If
             If (Not (IsFirstNameNull)) Then
-                Builder.AppendLine(String.Format("   <FirstName>{0}</FirstName>", FirstName))
+                Builder.AppendLine(String.Format("   <FirstName>{0}</FirstName>", Global.System.Security.SecurityElement.Escape(FirstName)))
             End If
             If (Not (IsAgeNull)) Then
                 Builder.AppendLine(String.Format("   <Age>{0}</Age>", Age))
@@ -485,7 +485,7 @@ Partial Public Class TournamentDB
                 Builder.AppendLine(String.Format("   <Weight>{0}</Weight>", Weight))
             End If
             If (Not (IsGenderStrNull)) Then
-                Builder.AppendLine(String.Format("   <Gender>{0}</Gender>", GenderStr))
+                Builder.AppendLine(String.Format("   <Gender>{0}</Gender>", Global.System.Security.SecurityElement.Escape(GenderStr)))
             End If
             If (Not (IsRankGeneralNumNull)) Then
                 ' RankGeneral is written as its number, not the enum name; LoadFromXML relies on
@@ -493,7 +493,7 @@ Partial Public Class TournamentDB
                 Builder.AppendLine(String.Format("   <RankGeneral>{0}</RankGeneral>", RankGeneralNum.ToString))
             End If
             If (Not (IsRankNull)) Then
-                Builder.AppendLine(String.Format("   <Rank>{0}</Rank>", Rank))
+                Builder.AppendLine(String.Format("   <Rank>{0}</Rank>", Global.System.Security.SecurityElement.Escape(Rank)))
             End If
             If (Not (IsHasBlueGiNull)) Then
                 ' Booleans format as "True" or "False", which Boolean.Parse accepts on the reading

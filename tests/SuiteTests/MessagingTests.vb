@@ -191,4 +191,14 @@ Public Class MessagingTests
         Assert.Equal("Lee & Kim", New Score(xml.ChildNodes.Item(0)).Name)
     End Sub
 
-nd Class
+    <Fact> Public Sub CompetitorXmlKeepsANameWithAnAmpersand()
+        Dim db As New TournamentDB
+        Dim c As TournamentDB.CompetitorRow = db.Competitor.NewCompetitorRow
+        c.ID = "C5" : c.FirstName = "Ann" : c.LastName = "Lee & Kim"
+        Dim xml As New XmlDocument
+        xml.LoadXml(c.GetXML())
+        Dim back As TournamentDB.CompetitorRow = db.Competitor.NewCompetitorRow
+        back.LoadFromXML(xml.DocumentElement)
+        Assert.Equal("Lee & Kim", back.LastName)
+    End Sub
+End Class
