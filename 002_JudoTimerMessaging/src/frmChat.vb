@@ -16,6 +16,9 @@ Public Class frmChat
         InitializeComponent()
         ' An exception from a NetworkConnected handler counts as a failed connection and starts
         ' the 10-second retry timer.
+        ' No handler can be attached until the constructor returns, so the timer is started here and
+        ' its first tick raises NetworkConnected.
+        Timer1.Enabled = True
         Try
             RaiseEvent NetworkConnected()
         Catch ex As Exception
@@ -45,7 +48,9 @@ Public Class frmChat
         mMainForm.BeginInvoke(New AddTextDelegate(AddressOf AddText), msg, TextColor)
     End Sub
     Private Sub AddText(msg As String, TextColor As Color)
-        ' The colour is set before appending so the new text takes it.
+        ' The caret is moved to the end and the colour set before appending so the new text takes it.
+        rtfLog.SelectionStart = rtfLog.TextLength
+        rtfLog.SelectionLength = 0
         rtfLog.SelectionColor = TextColor
         rtfLog.AppendText(msg & vbCrLf)
         rtfLog.ScrollToCaret()
