@@ -43,7 +43,7 @@ Public Class pnlRulesEditor
         settings.CloseOutput = True
         settings.Indent = True
 
-        Dim writer As XmlWriter = XmlWriter.Create(filename, settings)
+        Using writer As XmlWriter = XmlWriter.Create(filename, settings)
         writer.WriteStartDocument()
         writer.WriteStartElement("RulesSet")
 
@@ -54,6 +54,7 @@ Public Class pnlRulesEditor
         ' This also closes the still-open RulesSet element.
         writer.WriteEndDocument()
         writer.Close()
+        End Using
 
         mRulesEdited = False
     End Sub
@@ -110,7 +111,7 @@ Public Class pnlRulesEditor
             settings.CloseOutput = True
             settings.Indent = True
 
-            Dim writer As XmlWriter = XmlWriter.Create(lSelect.FileName, settings)
+            Using writer As XmlWriter = XmlWriter.Create(lSelect.FileName, settings)
             writer.WriteStartDocument()
             writer.WriteStartElement("RulesSet")
 
@@ -120,6 +121,7 @@ Public Class pnlRulesEditor
 
             writer.WriteEndDocument()
             writer.Close()
+            End Using
         End If
     End Sub
 
