@@ -69,14 +69,12 @@ Public Class DataRowWrapper : Implements ICustomTypeDescriptor
     Public Function GetProperties(ByVal attributes() As System.Attribute) As System.ComponentModel.PropertyDescriptorCollection Implements System.ComponentModel.ICustomTypeDescriptor.GetProperties
         Dim props As PropertyDescriptorCollection
         Dim prop As PropertyDescriptor
-        If mProps Is Nothing Then
-            props = TypeDescriptor.GetProperties(mRow, attributes, True)
-            mProps = New PropertyDescriptorCollection(Nothing)
-            For Each prop In props
-                If mRow.Table.Columns.Contains(prop.Name) Then mProps.Add(prop)
-            Next
-        End If
-        Return mProps
+        Dim filtered As New PropertyDescriptorCollection(Nothing)
+        props = TypeDescriptor.GetProperties(mRow, attributes, True)
+        For Each prop In props
+            If mRow.Table.Columns.Contains(prop.Name) Then filtered.Add(prop)
+        Next
+        Return filtered
     End Function
 
     ''' <summary>
