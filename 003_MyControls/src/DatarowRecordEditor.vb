@@ -12,7 +12,8 @@ Public Class DataRowRecordEditor
 			mRow = value
 			If mRow Is Nothing Then Return
 			rowTable = mRow.Table
-			If rowTable Is mTable Then Return
+			If Not rowTable Is mTable Then SetTable(rowTable)
+			SetRow(mRow)
 		End Set
 	End Property
 	Property Table() As DataTable

@@ -105,4 +105,16 @@ Public Class MyControlsTests
         Dim expected As String = If(String.IsNullOrEmpty(xdg), IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), ".config"), xdg)
         Assert.Equal(expected, path.ToString())
     End Sub
+
+    <Fact>
+    Public Sub DataRowRecordEditorShowsTheValuesOfTheRowAssigned()
+        Dim table As New DataTable()
+        table.Columns.Add("Name")
+        table.Columns.Add("Club")
+        Using ed As New DataRowRecordEditor()
+            ed.Row = table.Rows.Add("Anna", "Budokan")
+            Dim lvw As ListView = ed.Controls.OfType(Of ListView)().Single()
+            Assert.Equal("Budokan", lvw.Items(1).SubItems(1).Text)
+        End Using
+    End Sub
 End Class
