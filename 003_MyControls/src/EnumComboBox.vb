@@ -38,7 +38,7 @@ Public Class EnumComboBox : Inherits Windows.Forms.ComboBox
 			End If
 		End Get
 		Set(ByVal value As Object)
-			If mMap.ContainsKey(value) Then
+			If value IsNot Nothing AndAlso mMap.ContainsKey(value) Then
 				MyBase.SelectedItem = mMap(value)
 			Else
 				MyBase.SelectedItem = value

@@ -117,4 +117,14 @@ Public Class MyControlsTests
             Assert.Equal("Budokan", lvw.Items(1).SubItems(1).Text)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub EnumComboBoxClearsTheSelectionWhenSetToNothing()
+        Using cbo As New EnumComboBox()
+            cbo.EnumType = GetType(Placing)
+            cbo.SelectedItem = Placing.OnDeck
+            cbo.SelectedItem = Nothing
+            Assert.Null(cbo.SelectedItem)
+        End Using
+    End Sub
 End Class
