@@ -17,16 +17,22 @@ Public Module ShellAPI
         Dim attribs As Object() = t.GetCustomAttributes(GetType(GuidAttribute), True)
         ' Without a GuidAttribute there is no IID to ask for, so the caller gets Nothing
         ' rather than an exception.
-        If attribs.Length = 0 Then Return Nothing
+        If attribs.Length = 0 Then
+            Marshal.Release(pUnk)
+            Return Nothing
+        End If
         Dim strGuid As String = CType(attribs(0), GuidAttribute).Value
         Dim RIID As Guid = New Guid(strGuid)
         Dim hr As Integer
         Dim pObj As IntPtr
         hr = Marshal.QueryInterface(pUnk, RIID, pObj)
+        Marshal.Release(pUnk)
         ' Only an HRESULT of exactly 0 counts as success. Any other result, including other
         ' success codes, yields Nothing.
         If hr = 0 Then 'succeeded
-            Return CType(Marshal.GetTypedObjectForIUnknown(pObj, t), _T)
+            Dim result As _T = CType(Marshal.GetTypedObjectForIUnknown(pObj, t), _T)
+            Marshal.Release(pObj)
+            Return result
         Else
             Return Nothing
         End If
@@ -47,11 +53,15 @@ Public Module ShellAPI
                 Dim icmptr As IntPtr = IntPtr.Zero
                 ' A count of 1 asks for the menu of this single item only.
                 ishFolder.GetUIObjectOf(IntPtr.Zero, 1, lastid, IID_IContextMenu, 0, icmptr)
+                Marshal.FreeCoTaskMem(idl)
                 ' Releases the raw pointer from SHBindToParent. The typed wrapper made from it
                 ' holds its own reference.
                 Marshal.Release(ppv)
-                Return CType(Marshal.GetTypedObjectForIUnknown(icmptr, GetType(IContextMenu)), IContextMenu)
+                Dim icm As IContextMenu = CType(Marshal.GetTypedObjectForIUnknown(icmptr, GetType(IContextMenu)), IContextMenu)
+                Marshal.Release(icmptr)
+                Return icm
             End If
+            Marshal.FreeCoTaskMem(idl)
         End If
         Return Nothing
     End Function
