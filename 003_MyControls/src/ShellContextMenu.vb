@@ -23,9 +23,9 @@ Public Class ShellContextMenu
             ' on any exception, the menu stays empty.
             Dim icm3 As IContextMenu3 = QueryInterface(Of IContextMenu3)(mIContextMenu)
             If icm3 IsNot Nothing Then
-                ' Command IDs start at 0, so a command ID returned later is passed straight
-                ' back as the menu offset.
-                icm3.QueryContextMenu(Handle, 0, 0, Integer.MaxValue, 256)
+                ' Command IDs start at 1, so a command ID returned later is passed back
+                ' less 1 as the menu offset.
+                icm3.QueryContextMenu(Handle, 0, 1, Integer.MaxValue, 256)
             End If
         Catch ex As Exception
 
@@ -41,9 +41,9 @@ Public Class ShellContextMenu
                 Dim ici As New CMINVOKECOMMANDINFOEX()
                 ici.cbSize = Marshal.SizeOf(ici)
                 ' A numeric lpVerb tells the shell this is a menu offset, not a verb string.
-                ' This works because idCmdFirst was 0.
-                ici.lpVerb = CType(effectiveID, IntPtr)
-                ici.lpVerbW = CStr(effectiveID)
+                ' The offset is the command ID less idCmdFirst, which was 1.
+                ici.lpVerb = CType(effectiveID - 1, IntPtr)
+                ici.lpVerbW = CStr(effectiveID - 1)
                 ici.lpDirectory = Path.GetDirectoryName(filename)
                 ici.lpDirectoryW = Path.GetDirectoryName(filename)
                 ici.ptInvoke = pt
@@ -98,7 +98,10 @@ Public Class ShellContextMenu
                             Dim res As IntPtr = IntPtr.Zero
                             Dim err As Integer = mnu3.HandleMenuMsg2(m.Msg, m.WParam, m.LParam, res)
                             Marshal.ReleaseComObject(mnu3)
-                            If err = 0 Then Return True
+                            If err = 0 Then
+                                m.Result = res
+                                Return True
+                            End If
                         End If
                     Catch ex As Exception
                     End Try
