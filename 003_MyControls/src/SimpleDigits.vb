@@ -19,14 +19,6 @@ Public Class SimpleDigits
 
     Protected Overrides Sub OnPaint(e As System.Windows.Forms.PaintEventArgs)
 
-        ' draw in the border, if needed.
-
-        If Me.BorderColor <> Drawing.Color.Transparent Then
-            Using pen As New Pen(Me.BorderColor)
-                e.Graphics.DrawRectangle(pen, Me.ClientRectangle)
-            End Using
-        End If
-
         ' Fill and text are skipped only when the text is empty and NoFillIfBlank is set; the
         ' border is drawn either way.
         If Not String.IsNullOrEmpty(Me.Text) OrElse Not Me.NoFillIfBlank Then
@@ -59,7 +51,16 @@ Public Class SimpleDigits
                     End Using
                     ' Restores the saved transform so the scaling does not affect later painting.
                     e.Graphics.Transform = t
+                    t.Dispose()
                 End Using
+            End Using
+        End If
+
+        ' draw in the border, if needed.
+
+        If Me.BorderColor <> Drawing.Color.Transparent Then
+            Using pen As New Pen(Me.BorderColor)
+                e.Graphics.DrawRectangle(pen, Me.ClientRectangle)
             End Using
         End If
     End Sub

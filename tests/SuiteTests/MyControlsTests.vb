@@ -127,4 +127,18 @@ Public Class MyControlsTests
             Assert.Null(cbo.SelectedItem)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub SimpleDigitsDrawsItsBorderOverTheBackground()
+        Using sd As New SimpleDigits()
+            sd.Size = New Size(40, 20)
+            sd.BackColor = Color.White
+            sd.BorderColor = Color.Red
+            sd.Text = "1"
+            Using bmp As New Bitmap(sd.Width, sd.Height)
+                sd.DrawToBitmap(bmp, New Rectangle(0, 0, bmp.Width, bmp.Height))
+                Assert.Equal(Color.Red.ToArgb(), bmp.GetPixel(0, 10).ToArgb())
+            End Using
+        End Using
+    End Sub
 End Class
