@@ -86,7 +86,12 @@ Public Class TrackBar2 : Inherits Windows.Forms.TrackBar
                 ' The 22 px thumb starts 8 px above the track. With the track at Y 10 the thumb
                 ' spans 2 to 24, so lower ticks start at 25.
                 ThumbRect.Y = TrackRect.Y - 8
-                ThumbRect.X = TrackRect.X
+                If Maximum > Minimum Then
+                    Dim Scale As Double = (Maximum - Minimum) / (ClientRectangle.Width - 26)
+                    ThumbRect.X = 13 + (Value - Minimum) / Scale - ThumbRect.Width / 2
+                Else
+                    ThumbRect.X = TrackRect.X
+                End If
                 ' These rectangles change only when ticks are shown. OnPaint reads them only in
                 ' that same case.
                 If Not TickStyle = TickStyle.None Then
@@ -114,7 +119,12 @@ Public Class TrackBar2 : Inherits Windows.Forms.TrackBar
                 ThumbRect.Width = 22
                 ThumbRect.Height = 10
                 ThumbRect.X = TrackRect.X - 8
-                ThumbRect.Y = TrackRect.Y
+                If Maximum > Minimum Then
+                    Dim Scale As Double = (Maximum - Minimum) / (ClientRectangle.Height - 26)
+                    ThumbRect.Y = ClientRectangle.Height - 13 - (Value - Minimum) / Scale - ThumbRect.Height / 2
+                Else
+                    ThumbRect.Y = TrackRect.Y
+                End If
                 If Not TickStyle = TickStyle.None Then
                     TickRectTop.Width = 4
                     TickRectTop.Y = TrackRect.Y
@@ -143,7 +153,7 @@ Public Class TrackBar2 : Inherits Windows.Forms.TrackBar
                 Dim Scale As Double = (Maximum - Minimum) / (ClientRectangle.Height - 26)
                 ' Values grow upward here. With height 226, Minimum 0 and Maximum 100, Value 0
                 ' centres the thumb at 213, so Y is 208.
-                ThumbRect.Y = ClientRectangle.Height - 13 - Value / Scale - ThumbRect.Height / 2 - Minimum / Scale
+                ThumbRect.Y = ClientRectangle.Height - 13 - Value / Scale - ThumbRect.Height / 2 + Minimum / Scale
             End If
             Invalidate()
         End If
@@ -291,7 +301,7 @@ Public Class TrackBar2 : Inherits Windows.Forms.TrackBar
                         Dim Scale As Double = (Maximum - Minimum) / (ClientRectangle.Height - 26)
                         ' Tick positions are subtracted from the bottom offset so they follow the
                         ' upward-growing thumb position.
-                        Dim Offset As Integer = ClientRectangle.Height - 13 - Minimum / Scale
+                        Dim Offset As Integer = ClientRectangle.Height - 13 + Minimum / Scale
                         Dim TickPen As Pen = New Pen(TrackVsr.GetColor(ColorProperty.EdgeShadowColor))
                         'Draw upper ticks
                         If TickStyle = TickStyle.TopLeft Or TickStyle = TickStyle.Both Then
