@@ -48,6 +48,7 @@ Public Class DisplayFormHelper
   Private mMarginBottom As Integer
   Private mMarginRight As Integer
   Private mScaledShidoImages As ImageList
+  Private mScaledShidoBitmaps As New List(Of Bitmap)
 
   Private mbGoldenScoreRound As Boolean
 
@@ -242,6 +243,9 @@ Public Class DisplayFormHelper
       'Create resized indicator images
       Dim height As Integer = mLeftPlayerDisp.ledShido1.Height
       Dim width As Integer = mLeftPlayerDisp.ledShido1.Width
+      Dim oldImages As ImageList = mScaledShidoImages
+      Dim oldBitmaps As List(Of Bitmap) = mScaledShidoBitmaps
+      mScaledShidoBitmaps = New List(Of Bitmap)
       mScaledShidoImages = New ImageList()
       mScaledShidoImages.ImageSize = New Size(width, height)
       mScaledShidoImages.ColorDepth = mOrigImageList.ColorDepth
@@ -259,12 +263,14 @@ Public Class DisplayFormHelper
             ' 2.72, 200 gives about 0.37.
             attr.SetGamma(Math.Exp(1 - (brightness / 100)))
             g.DrawImage(origImg, destRect, 0, 0, origImg.Width, origImg.Height, GraphicsUnit.Pixel, attr)
+            attr.Dispose()
             firstImage = False
           Else
             g.DrawImage(origImg, 0, 0, scaledImage.Width, scaledImage.Height)
           End If
         End Using
         mScaledShidoImages.Images.Add(scaledImage)
+        mScaledShidoBitmaps.Add(scaledImage)
       Next
 
       'Assign the newly created images
@@ -276,6 +282,10 @@ Public Class DisplayFormHelper
       If mRightPlayerDisp.ledShido2 IsNot Nothing Then mRightPlayerDisp.ledShido2.ImageList = mScaledShidoImages
       If mRightPlayerDisp.ledShido3 IsNot Nothing Then mRightPlayerDisp.ledShido3.ImageList = mScaledShidoImages
       If mRightPlayerDisp.ledShido4 IsNot Nothing Then mRightPlayerDisp.ledShido4.ImageList = mScaledShidoImages
+      If oldImages IsNot Nothing Then oldImages.Dispose()
+      For Each bmp As Bitmap In oldBitmaps
+        bmp.Dispose()
+      Next
 
       ' The crawl band runs from the status label's top to the bottom margin. It is only set when
       ' shido LEDs exist; otherwise it stays empty and painting skips it.
@@ -337,7 +347,7 @@ Public Class DisplayFormHelper
   ''' repaint of the bitmap. For the logo, its object hash stands in for the image content.
   ''' </summary>
   Private Function CalcBackgroundHash() As String
-    Dim s As String = String.Join(":", New Object() {mForm.Height, mForm.Width, mbGoldenScoreRound, My.MySettings.Default.Color_Player1.ToString(), My.MySettings.Default.Color_Player2.ToString(), SwapPlayerSides.ToString()})
+    Dim s As String = String.Join(":", New Object() {mForm.Height, mForm.Width, mbGoldenScoreRound, My.MySettings.Default.Color_Player1.ToString(), My.MySettings.Default.Color_Player2.ToString(), SwapPlayerSides.ToString(), mMarginTop, mMarginLeft, mMarginBottom, mMarginRight})
 
     If gCurrentRules IsNot Nothing AndAlso gCurrentRules.NumberOfRounds > 1 AndAlso ledRound IsNot Nothing Then
       s &= " +ROUNDS+"
@@ -468,6 +478,8 @@ Public Class DisplayFormHelper
         path2.AddArc(sideLimit2, top, topBorder, topBorder, 180, 90)
         path.CloseFigure()
         g.FillPath(brRightPlayerBackground, path2)
+        path.Dispose()
+        path2.Dispose()
       End Using
     End Using
 
@@ -951,8 +963,18 @@ Public Class DisplayFormHelper
   End Sub
 
   Private Sub DisplayForm_Load(ByVal sender As Object, ByVal e As EventArgs) Handles mForm.Load
-    ' Removed nowhere in this class, so the settings object keeps a reference to this helper.
+    ' Removed again in DisplayForm_FormClosed.
     AddHandler My.MySettings.Default.PropertyChanged, AddressOf OnPropertyChanged
+    If Not mbIsMainDisplay Then
+      mMarginTop = My.MySettings.Default.Display_2ndDispMargin_Top
+      mMarginLeft = My.MySettings.Default.Display_2ndDispMargin_Left
+      mMarginBottom = My.MySettings.Default.Display_2ndDispMargin_Bottom
+      mMarginRight = My.MySettings.Default.Display_2ndDispMargin_Right
+    End If
+  End Sub
+
+  Private Sub DisplayForm_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles mForm.FormClosed
+    RemoveHandler My.MySettings.Default.PropertyChanged, AddressOf OnPropertyChanged
   End Sub
 
   Private Sub OnPropertyChanged(ByVal sender As Object, ByVal e As System.ComponentModel.PropertyChangedEventArgs)
@@ -1024,9 +1046,10 @@ Public Class DisplayFormHelper
 
     'The size of the RoundsLabel may be off.  For instance, if the golden score rules have a different
     'lable than the regular round rules.  So update our original sizes, and resize everything
-    mOrigFormSize = mForm.Size
+    mOrigFormSize = New Size(mForm.Width - mMarginLeft - mMarginRight, mForm.Height - mMarginTop - mMarginBottom)
     For Each ctrl As Control In mForm.Controls
       RecordOrigLayout(ctrl)
+      mOrigCtrlRec(ctrl) = New Rectangle(ctrl.Left - mMarginLeft, ctrl.Top - mMarginTop, ctrl.Width, ctrl.Height)
     Next
     If ledRound IsNot Nothing Then
       ledRound.Text = _round.ToString()
@@ -1231,7 +1254,7 @@ Public Class DisplayFormHelper
 
   ''' <summary>
   ''' Tries bold fonts from 60pt down in 0.2pt steps to 11pt, about 246 measurements, and returns
-  ''' the first whose wrapped height fits. If none fits, the font passed in is returned as is.
+  ''' the first whose wrapped height fits. If none fits, a copy of the font passed in is returned.
   ''' </summary>
   Private Shared Function FindOptimalFontSize(ByVal text As String, ByVal bounds As SizeF, ByVal font As Font, ByVal g As Graphics) As Font
     Using sf As New StringFormat()
@@ -1247,7 +1270,7 @@ Public Class DisplayFormHelper
         fontsize -= 0.2!
       Loop While fontsize >= 11
 
-      Return font
+      Return CType(font.Clone(), Font)
     End Using
   End Function
 #End Region
