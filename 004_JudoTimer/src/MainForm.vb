@@ -111,12 +111,14 @@ Public Class MainForm
         End If
     End Sub
     ''' <summary>
-    ''' If the current display can show the system, only its mode changes. Otherwise both display
-    ''' forms are closed and rebuilt, keeping the second display's visibility, size and position.
+    ''' If the current display can show the system and the rules are kept, only the display modes
+    ''' change. Otherwise both display forms are closed and rebuilt, keeping the second display's
+    ''' visibility, size and position.
     ''' </summary>
     Private Sub SetScoreSystem(ByVal sys As Enums.ScoreSystem, ByVal bSetRules As Boolean)
-        If mMainDisp IsNot Nothing AndAlso mMainDisp.SupportsScoreSystem(sys) Then
+        If Not bSetRules AndAlso mMainDisp IsNot Nothing AndAlso mMainDisp.SupportsScoreSystem(sys) Then
             mMainDisp.ScoreSystem = sys
+            mSecondDisp.ScoreSystem = sys
             Return
         End If
         Dim visSec As Boolean = False
@@ -291,7 +293,7 @@ Public Class MainForm
         mExtraHeight = Me.Height - mMainDispForm.Height
         ' The display area is made 800x600. For example, 16 px of extra width and 90 px of extra
         ' height give an 816x690 form.
-        If mMainDispForm.Width <> 800 And mMainDispForm.Height <> 600 Then
+        If mMainDispForm.Width <> 800 Or mMainDispForm.Height <> 600 Then
             Me.Size = New Size(mExtraWidth + 800, mExtraHeight + 600)
         End If
         SetPresetMenus()
@@ -1133,12 +1135,12 @@ Public Class MainForm
         Next
         Dim sOsaekomi As String = ""
         If mRules.Layout = Enums.ScoreSystem.Sambo Then
-            If timer.Value >= mRules.OsaekomiIpponTime Then
+            If mOsaekomiPlayer <> 0 AndAlso timer.Value >= mRules.OsaekomiIpponTime Then
                 mScore(mOsaekomiPlayer).Points += 2
                 mbOsaekomiScoreAwarded = True
                 mOsaekomiTimer.StopTimer()
                 UpdateDisplays(mOsaekomiPlayer)
-            ElseIf timer.Value >= mRules.OsaekomiWazaAriTime And Not mOsaekmoiWazaAriSounded Then
+            ElseIf mOsaekomiPlayer <> 0 AndAlso timer.Value >= mRules.OsaekomiWazaAriTime And Not mOsaekmoiWazaAriSounded Then
                 mOsaekmoiWazaAriSounded = True
                 mScore(mOsaekomiPlayer).Points += 2
                 UpdateDisplays(mOsaekomiPlayer)
@@ -1631,6 +1633,9 @@ Public Class MainForm
     End Sub
 
     Private Sub mnuClearOsaekomiTimer_Click(sender As System.Object, e As System.EventArgs) Handles mnuClearOsaekomiTimer.Click
+        If mnuClearOsaekomiTimer.Text = My.Resources.AwardScoreAndClear Then
+            AwardOsaekomiScore()
+        End If
         ResetOsaekomiTimer()
     End Sub
 
@@ -1971,6 +1976,7 @@ Public Class MainForm
                                 End If
                             End If
                         Catch exp As Exception
+                            Messaging.Common.WriteAudit(exp)
                         End Try
                     Next
             End Select

@@ -702,4 +702,37 @@ Public Class JudoTimerTests
         Assert.True(onTheMat())
     End Sub
 
+    ''' <summary>
+    ''' A sambo hold started with no holder passes waza-ari time; once the holder is chosen, the
+    ''' holder gets the 2 points.
+    ''' </summary>
+    <Fact> Public Sub SamboHoldWithoutAHolderScoresOnceTheHolderIsChosen()
+        UseRules(Of RulesSambo)()
+        Key(Keys.Enter)
+        Key(Keys.NumPad0)
+        Dim wazaAri As TimeSpan = RulesBase.GetInstance(Of RulesSambo)().OsaekomiWazaAriTime
+        HoldTimer.Value = wazaAri
+        WaitFor(Function() Board.Helper.OsaekomiTime = wazaAri.Seconds.ToString())
+        Click(Ctl("lblRightOsaekomiPointer"))
+        WaitFor(Function() frm.mScore(2).Points = 2)
+        Assert.Equal(2, frm.mScore(2).Points)
+    End Sub
+
+    ''' <summary>
+    ''' After matte during a hold (sono-mama) past waza-ari time, the hold clock's menu item that
+    ''' awards the score and clears gives the holder the waza-ari.
+    ''' </summary>
+    <Fact> Public Sub HoldClockMenuAwardsTheScoreAndClears()
+        UseRules(Of RulesJudoIJFMens)()
+        Key(Keys.Enter)
+        Key(Keys.NumPad6)
+        HoldTimer.Value = RulesBase.GetInstance(Of RulesJudoIJFMens)().OsaekomiWazaAriTime
+        Key(Keys.Enter)
+        Click(Ctl("ledOsaekomiTime"), MouseButtons.Right, "OnMouseDown")
+        Menu("mnuClearOsaekomiTimer")
+        Assert.Equal(1, frm.mScore(2).WazaAri)
+        Assert.Equal("1", Ctl("ledRightWazaAri").Text)
+        Assert.Equal("", Board.Helper.OsaekomiTime)
+    End Sub
+
 End Class
