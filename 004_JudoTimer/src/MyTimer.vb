@@ -43,6 +43,8 @@ Public Class MyTimer
     Public Property CountDown As Boolean
 
     Public Sub Reset()
+        Me.mTimer.Enabled = False
+        Me.mUpdateTimer.Enabled = False
         Me.mIsRunning = False
         Me.mAccumulatedTime = New TimeSpan
         RaiseEvent UpdateTimer(Me)
@@ -73,14 +75,16 @@ Public Class MyTimer
     End Sub
 
     Public Sub StopTimer()
-        If Me.mIsRunning Then
-            ' Elapsed time is added only while running, so a second StopTimer call does not count
-            ' the same span twice.
-            Me.mAccumulatedTime += (Now - Me.mStartTime)
-        End If
-        Me.mTimer.Enabled = False
-        Me.mUpdateTimer.Enabled = False
-        Me.mIsRunning = False
+        SyncLock Me
+            If Me.mIsRunning Then
+                ' Elapsed time is added only while running, so a second StopTimer call does not count
+                ' the same span twice.
+                Me.mAccumulatedTime += (Now - Me.mStartTime)
+            End If
+            Me.mTimer.Enabled = False
+            Me.mUpdateTimer.Enabled = False
+            Me.mIsRunning = False
+        End SyncLock
     End Sub
 
     Public Property Value As TimeSpan
@@ -88,7 +92,14 @@ Public Class MyTimer
             If CountDown Then
                 ' The end is moved so the remaining time equals value; for example, 1:00 used and
                 ' 2:00 set gives an end of 3:00.
-                mEndTime = mAccumulatedTime + value
+                Dim used = mAccumulatedTime
+                If mIsRunning Then
+                    used += Now - mStartTime
+                End If
+                mEndTime = used + value
+                If mIsRunning AndAlso UnlimitedTime = False AndAlso value > TimeSpan.Zero Then
+                    Me.mTimer.Interval = value.TotalMilliseconds
+                End If
             Else
                 mAccumulatedTime = value
             End If
@@ -119,10 +130,10 @@ Public Class MyTimer
                 interval = interval.Add(OneSecond)
             End If
 
-            If interval.Minutes > 99 Then
+            If Math.Truncate(interval.TotalMinutes) > 99 Then
                 Return "--:--"
             Else
-                Return interval.Minutes & ":" & interval.Seconds.ToString().PadLeft(2, "0"c)
+                Return CInt(Math.Truncate(interval.TotalMinutes)) & ":" & interval.Seconds.ToString().PadLeft(2, "0"c)
             End If
         Else
             Return interval.Seconds.ToString()
