@@ -50,7 +50,7 @@ Public Class PlayerDisplay
     End Sub
 
     Public Sub SetScore(ByVal score As Score)
-        PlayerName.Text = score.Name
+        If PlayerName IsNot Nothing Then PlayerName.Text = score.Name
         ' With no ippon digit on this layout, an ippon is shown as status text instead. This
         ' writes into the caller's Score object.
         If score.Ippon > 0 And ledIppon Is Nothing Then
@@ -62,7 +62,7 @@ Public Class PlayerDisplay
         End If
         ' Visibility is read from the label after the helper runs, so it follows whatever text the
         ' helper left there.
-        If score.StatusText <> StatusLabel.Text Then
+        If StatusLabel IsNot Nothing AndAlso score.StatusText <> StatusLabel.Text Then
             DisplayFormHelper.ResizeLabelTextToFit(StatusLabel, score.StatusText)
             StatusLabel.Visible = Not String.IsNullOrEmpty(StatusLabel.Text)
         End If
@@ -127,6 +127,7 @@ Public Class PlayerDisplay
     End Property
     Public Property OsaekomiPointerVisible As Boolean
         Get
+            If Me.OsaekomiPointer Is Nothing Then Return mbOsaekomiPointerVisible
             Return Me.OsaekomiPointer.Visible
         End Get
         Set(ByVal value As Boolean)
