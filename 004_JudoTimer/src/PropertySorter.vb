@@ -26,7 +26,7 @@ Public Class PropertySorter
         If value.GetType.IsSubclassOf(GetType(GlobalizedObject)) Then
             result = DirectCast(value, GlobalizedObject).GetProperties(attributes)
         Else
-            result = TypeDescriptor.GetProperties(context, attributes)
+            result = TypeDescriptor.GetProperties(value, attributes)
         End If
 
         Dim propertyNames As New List(Of String)
