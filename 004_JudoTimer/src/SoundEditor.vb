@@ -139,7 +139,7 @@ Public Class SettingsMetaData
     <DisplayName("Hilight Opacity")>
     <Category("Colors")>
     <Description("Opacity of the highlight on LED displays (0-100)")>
-    <DefaultValue(GetType(Integer), "24")>
+    <DefaultValue(GetType(Byte), "24")>
     Public Property Color07_HighlightOpacity As Byte
         Get
             Return My.Settings.Color_LED_HighlightOpacity
