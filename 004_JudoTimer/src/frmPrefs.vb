@@ -185,7 +185,6 @@ Public Class frmPrefs
         ' An empty or unknown saved language falls back to the default entry. Setting the index
         ' here raises SelectedIndexChanged during load.
         If cboLanguage.SelectedIndex = -1 Then cboLanguage.SelectedIndex = 0
-        SetControls(True)
         CustomColors(0) = ColorToInt(My.Settings.Color_LED_Background)
         CustomColors(1) = ColorToInt(My.Settings.Color_MatchTimer)
         CustomColors(2) = ColorToInt(My.Settings.Color_Player1)
@@ -254,6 +253,7 @@ Public Class frmPrefs
             End If
         Next
 
+        SetControls(True)
         If Not String.IsNullOrEmpty(My.Settings.LogoFile) Then
             UpdateLogo()
         End If
