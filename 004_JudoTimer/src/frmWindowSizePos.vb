@@ -85,10 +85,10 @@ Public Class frmWindowSizePos
         cboAspect.SelectedItem = My.Settings.Display_2ndDispAspect
 
         If mForm.Visible Then
-            numHeight.Value = mForm.Height
-            numWidth.Value = mForm.Width
-            numLeft.Value = mForm.Left - rctScreen.X
-            numTop.Value = mForm.Top - rctScreen.Y
+            numHeight.Value = ClampTo(numHeight, mForm.Height)
+            numWidth.Value = ClampTo(numWidth, mForm.Width)
+            numLeft.Value = ClampTo(numLeft, mForm.Left - rctScreen.X)
+            numTop.Value = ClampTo(numTop, mForm.Top - rctScreen.Y)
         Else
             Dim NewWidth As Integer = rctScreen.Width
             Dim newHeight As Integer = rctScreen.Height
@@ -157,7 +157,12 @@ Public Class frmWindowSizePos
             ' value is updated.
             mbIgnoreSizeChange = True
             If Common.SecondaryDisplayAspect Then
-                numWidth.Value = CInt(Convert.ToDouble(numHeight.Value) * Common.SecondaryDisplayAspect)
+                Dim iWidth As Integer = CInt(Convert.ToDouble(numHeight.Value) * Common.SecondaryDisplayAspect)
+                If iWidth > numWidth.Maximum Then
+                    iWidth = CInt(numWidth.Maximum)
+                    numHeight.Value = CInt(iWidth / Common.SecondaryDisplayAspect)
+                End If
+                numWidth.Value = iWidth
             End If
             ' Cleared before resizing, so one edit applies one Size change.
             mbIgnoreSizeChange = False
@@ -212,5 +217,8 @@ Public Class frmWindowSizePos
         End If
     End Sub
 
+    Private Function ClampTo(ByVal num As NumericUpDown, ByVal value As Integer) As Decimal
+        Return Math.Max(num.Minimum, Math.Min(num.Maximum, CDec(value)))
+    End Function
 
 End Class

@@ -735,4 +735,19 @@ Public Class JudoTimerTests
         Assert.Equal("", Board.Helper.OsaekomiTime)
     End Sub
 
+    ''' <summary>
+    ''' A second display height raised to the box's maximum at 16:9 stops at the widest width
+    ''' allowed, keeping the aspect.
+    ''' </summary>
+    <Fact> Public Sub SecondDisplayHeightStopsAtTheWidestWidth()
+        Settings("Display_2ndDispAspect") = "16:9"
+        Menu("mnuOpen2ndDisplay")
+        Dim sizePos As Form = OpenForm("frmWindowSizePos")
+        Dim width As NumericUpDown = CType(sizePos.Controls.Find("numWidth", True)(0), NumericUpDown)
+        Dim height As NumericUpDown = CType(sizePos.Controls.Find("numHeight", True)(0), NumericUpDown)
+        height.Value = height.Maximum
+        Assert.Equal(width.Maximum, width.Value)
+        Assert.Equal(CInt(width.Maximum * 9 / 16), CInt(height.Value))
+    End Sub
+
 End Class
