@@ -729,7 +729,7 @@ Partial Public Class Manager
                 mFileFormat = Format
             End If
             If mFileFormat = eFileFormat.V60 Then
-                Dim sw As New StreamWriter(filename)
+                Using sw As New StreamWriter(filename)
                 sw.WriteLine("<FightManager>")
                 For Each p In mPlayers.Values
                     sw.WriteLine(p.GetXML)
@@ -745,6 +745,7 @@ Partial Public Class Manager
                 sw.WriteLine("  </FightOrder>")
                 sw.WriteLine("</FightManager>")
                 sw.Close()
+                End Using
             Else
                 mDB.WriteXml(filename)
             End If
