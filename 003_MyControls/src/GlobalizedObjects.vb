@@ -178,16 +178,12 @@ Public Class GlobalizedObject
         Return Me.mGlobalizedProps
     End Function
     Public Function GetProperties(ByVal attributes() As Attribute) As PropertyDescriptorCollection Implements ICustomTypeDescriptor.GetProperties
-        ' Shares the cache with the overload above. The first call decides the collection, and
-        ' attributes passed to later calls have no effect.
-        If Me.mGlobalizedProps Is Nothing Then
-            Dim baseProps As PropertyDescriptorCollection = TypeDescriptor.GetProperties(Me, attributes, True)
-            Me.mGlobalizedProps = New PropertyDescriptorCollection(Nothing)
-            For Each oProp As PropertyDescriptor In baseProps
-                Me.mGlobalizedProps.Add(New GlobalizedPropertyDescriptor(Me.GetType(), oProp))
-            Next
-        End If
-        Return Me.mGlobalizedProps
+        Dim baseProps As PropertyDescriptorCollection = TypeDescriptor.GetProperties(Me, attributes, True)
+        Dim globalizedProps As New PropertyDescriptorCollection(Nothing)
+        For Each oProp As PropertyDescriptor In baseProps
+            globalizedProps.Add(New GlobalizedPropertyDescriptor(Me.GetType(), oProp))
+        Next
+        Return globalizedProps
     End Function
     Public Function GetPropertyOwner(ByVal pd As PropertyDescriptor) As Object Implements ICustomTypeDescriptor.GetPropertyOwner
         ' Property values live on this object itself.
