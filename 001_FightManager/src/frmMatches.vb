@@ -536,6 +536,7 @@ Public Class frmMatches
         Dim lstToDelete As New List(Of TournamentDB.FightRow)
 
         ' Add all the matches to the listview
+        lvwMatches.Items.Clear()
         For Each f As TournamentDB.FightRow In Common.sManager.FightList
 
             If f.DivisionRow Is Nothing Then
