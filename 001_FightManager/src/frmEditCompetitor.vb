@@ -681,12 +681,12 @@ Public Class frmEditCompetitor
 
             ' MainColor and StripeColor are parsed with ColorTranslator.FromHtml, which accepts
             ' "#RRGGBB" or a named color.
-            Using b As New SolidBrush(ColorTranslator.FromHtml(rank.MainColor))
+            Using b As New SolidBrush(If(rank.IsMainColorNull, Color.White, ColorTranslator.FromHtml(rank.MainColor)))
                 e.Graphics.FillRectangle(b, rec)
             End Using
 
             If rank.NumStripes > 0 Then
-                Using b As New SolidBrush(ColorTranslator.FromHtml(rank.StripeColor))
+                Using b As New SolidBrush(If(rank.IsStripeColorNull, Color.White, ColorTranslator.FromHtml(rank.StripeColor)))
                     For i As Integer = 1 To rank.NumStripes
                         ' The stripes are spaced evenly across the swatch. With 25 px and 2
                         ' stripes, the step is 25\3 = 8, so 3 px stripes are drawn at offsets 8
