@@ -305,4 +305,34 @@ Public Class BracketTests
             IO.File.Delete(file)
         End Using
     End Sub
+
+    <Fact> Public Sub TwoPoolsWithAnOddCountPlayEveryPoolFight()
+        For Each n In {5, 9}
+            Dim div = NewDivision(BT.DoublePool, n)
+            PlayAll(div)
+            Assert.True(div.IsDone, n.ToString)
+            Assert.Equal("L1", Winners(div).Split(","c)(0))
+        Next
+    End Sub
+
+    <Fact> Public Sub DoubleEliminationOfTwoRanksBothFinalistsOnceAfterReopening()
+        PlayAll(NewDivision(BT.DoubleElimination, 2))
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "fm-de2.tmd")
+        sManager.Save(file, Manager.eFileFormat.V70)
+        sManager = New Manager(True)
+        sManager.Load(file)
+        IO.File.Delete(file)
+        Assert.Equal("L1,L2", Winners(sManager.Divisions.Values.Single))
+    End Sub
+
+    <Fact> Public Sub DoubleKO8WithAFightForThirdPlaceRanksEveryCompetitor()
+        FightManager.My.MySettings.Default.DoubleKOOption = 1
+        Try
+            Dim div = NewDivision(BT.DoubleKO8, 8)
+            PlayAll(div)
+            Assert.Equal("L1,L2,L3,L4,L5,L6,L7,L8", Winners(div))
+        Finally
+            FightManager.My.MySettings.Default.DoubleKOOption = 0
+        End Try
+    End Sub
 End Class

@@ -101,4 +101,56 @@ Public Class FightManagerTests
         Assert.Equal("Tournament Manager Version " & GetType(frmAbout).Assembly.GetName.Version.ToString, shown)
     End Sub
 
+    Private Shared Function ExitPrompts(main As frmMain) As String
+        Dim prompts As New HashSet(Of Form)
+        ' The window is kept open here, so that the test closes it after.
+        Dim keepOpen As FormClosingEventHandler = Sub(sender, e) e.Cancel = True
+        AddHandler main.FormClosing, keepOpen
+        WithDialogs(AddressOf main.mnuExit.PerformClick, Sub(dlg)
+                                                             prompts.Add(dlg)
+                                                             dlg.DialogResult = DialogResult.No
+                                                         End Sub)
+        RemoveHandler main.FormClosing, keepOpen
+        Return "prompts " & prompts.Count
+    End Function
+
+    <Fact> Public Sub ExitAsksOnceWhetherToSave()
+        Assert.Equal("prompts 1", InProgram(AddressOf ExitPrompts))
+    End Sub
+
+    <Fact> Public Sub TeamVsTeamSetupListsTheMembersOfTheTeamPickedAfterGoingBack()
+        NewTournament()
+        For Each name In {"Reds", "Blues", "Greens"}
+            Dim team = sManager.NewCompetitor()
+            team.LastName = name
+            team.IsTeam = True
+            sManager.AddPlayer(team)
+        Next
+        Using tvt As New frmSetupTeamVsTeam(New Division With {.BracketType = JudoTimer.Messaging.Common.eBracketType.TeamVsTeam})
+            tvt.Show()
+            tvt.cboTeamA.SelectedIndex = 0
+            tvt.cboTeamB.SelectedIndex = 1
+            tvt.btnNext.PerformClick()
+            tvt.lstAvailableCompetitors.Items(0).Selected = True
+            tvt.btnAddToTeamB.PerformClick()
+            tvt.btnPrev.PerformClick()
+            tvt.cboTeamA.SelectedIndex = 0
+            tvt.cboTeamB.SelectedIndex = 2
+            tvt.btnNext.PerformClick()
+            Assert.Equal("Greens 0", tvt.lblTeamB1.Text & " " & tvt.lstTeamB.Items.Count)
+        End Using
+    End Sub
+
+    <Fact> Public Sub TournamentPropertiesShowARankWithoutColoursWhite()
+        NewTournament()
+        sManager.SetDefaultRanksJudo()
+        sManager.DB.Ranks(0).SetMainColorNull()
+        sManager.DB.Ranks(0).SetStripeColorNull()
+        Using info As New frmTournamentInfo
+            info.Show()
+            info.grdRanks.DrawToBitmap(New Bitmap(info.grdRanks.Width, info.grdRanks.Height), info.grdRanks.ClientRectangle)
+            Assert.Equal(Color.White.ToArgb, DirectCast(info.grdRanks.Rows(0).Cells(info.colMainColor.Index).Value, Bitmap).GetPixel(1, 1).ToArgb)
+        End Using
+    End Sub
+
 End Class

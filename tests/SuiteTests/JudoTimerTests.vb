@@ -702,4 +702,52 @@ Public Class JudoTimerTests
         Assert.True(onTheMat())
     End Sub
 
+    ''' <summary>
+    ''' A sambo hold started with no holder passes waza-ari time; once the holder is chosen, the
+    ''' holder gets the 2 points.
+    ''' </summary>
+    <Fact> Public Sub SamboHoldWithoutAHolderScoresOnceTheHolderIsChosen()
+        UseRules(Of RulesSambo)()
+        Key(Keys.Enter)
+        Key(Keys.NumPad0)
+        Dim wazaAri As TimeSpan = RulesBase.GetInstance(Of RulesSambo)().OsaekomiWazaAriTime
+        HoldTimer.Value = wazaAri
+        WaitFor(Function() Board.Helper.OsaekomiTime = wazaAri.Seconds.ToString())
+        Click(Ctl("lblRightOsaekomiPointer"))
+        WaitFor(Function() frm.mScore(2).Points = 2)
+        Assert.Equal(2, frm.mScore(2).Points)
+    End Sub
+
+    ''' <summary>
+    ''' After matte during a hold (sono-mama) past waza-ari time, the hold clock's menu item that
+    ''' awards the score and clears gives the holder the waza-ari.
+    ''' </summary>
+    <Fact> Public Sub HoldClockMenuAwardsTheScoreAndClears()
+        UseRules(Of RulesJudoIJFMens)()
+        Key(Keys.Enter)
+        Key(Keys.NumPad6)
+        HoldTimer.Value = RulesBase.GetInstance(Of RulesJudoIJFMens)().OsaekomiWazaAriTime
+        Key(Keys.Enter)
+        Click(Ctl("ledOsaekomiTime"), MouseButtons.Right, "OnMouseDown")
+        Menu("mnuClearOsaekomiTimer")
+        Assert.Equal(1, frm.mScore(2).WazaAri)
+        Assert.Equal("1", Ctl("ledRightWazaAri").Text)
+        Assert.Equal("", Board.Helper.OsaekomiTime)
+    End Sub
+
+    ''' <summary>
+    ''' A second display height raised to the box's maximum at 16:9 stops at the widest width
+    ''' allowed, keeping the aspect.
+    ''' </summary>
+    <Fact> Public Sub SecondDisplayHeightStopsAtTheWidestWidth()
+        Settings("Display_2ndDispAspect") = "16:9"
+        Menu("mnuOpen2ndDisplay")
+        Dim sizePos As Form = OpenForm("frmWindowSizePos")
+        Dim width As NumericUpDown = CType(sizePos.Controls.Find("numWidth", True)(0), NumericUpDown)
+        Dim height As NumericUpDown = CType(sizePos.Controls.Find("numHeight", True)(0), NumericUpDown)
+        height.Value = height.Maximum
+        Assert.Equal(width.Maximum, width.Value)
+        Assert.Equal(CInt(width.Maximum * 9 / 16), CInt(height.Value))
+    End Sub
+
 End Class

@@ -169,4 +169,36 @@ Public Class MessagingTests
         Next
         Assert.True(found)
     End Sub
+
+    <Fact> Public Sub TakingBackShidosTakesBackWhatTheOpponentWasGiven()
+        Dim rules As RulesBase = New RulesUSAJudo2010
+        Dim s1 As New Score, s2 As New Score
+        For i As Integer = 1 To 3
+            rules.AdjustScore(Enums.ScoreLevel.Shido, 1, s2, s1)
+        Next
+        rules.AdjustScore(Enums.ScoreLevel.Shido, -1, s2, s1)
+        Assert.Equal({0, 1, 0}, {s1.Yuko, s1.WazaAri, s1.Ippon})
+        rules.AdjustScore(Enums.ScoreLevel.Shido, -1, s2, s1)
+        Assert.Equal({1, 0, 0}, {s1.Yuko, s1.WazaAri, s1.Ippon})
+        rules.AdjustScore(Enums.ScoreLevel.Shido, -1, s2, s1)
+        Assert.Equal({0, 0, 0}, {s1.Yuko, s1.WazaAri, s1.Ippon})
+    End Sub
+
+    <Fact> Public Sub ScoreXmlKeepsANameWithAnAmpersand()
+        Dim s As New Score With {.PlayerID = "P8", .Name = "Lee & Kim"}
+        Dim xml As New XmlDocument
+        xml.LoadXml(s.GetXML())
+        Assert.Equal("Lee & Kim", New Score(xml.ChildNodes.Item(0)).Name)
+    End Sub
+
+    <Fact> Public Sub CompetitorXmlKeepsANameWithAnAmpersand()
+        Dim db As New TournamentDB
+        Dim c As TournamentDB.CompetitorRow = db.Competitor.NewCompetitorRow
+        c.ID = "C5" : c.FirstName = "Ann" : c.LastName = "Lee & Kim"
+        Dim xml As New XmlDocument
+        xml.LoadXml(c.GetXML())
+        Dim back As TournamentDB.CompetitorRow = db.Competitor.NewCompetitorRow
+        back.LoadFromXML(xml.DocumentElement)
+        Assert.Equal("Lee & Kim", back.LastName)
+    End Sub
 End Class

@@ -105,4 +105,40 @@ Public Class MyControlsTests
         Dim expected As String = If(String.IsNullOrEmpty(xdg), IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), ".config"), xdg)
         Assert.Equal(expected, path.ToString())
     End Sub
+
+    <Fact>
+    Public Sub DataRowRecordEditorShowsTheValuesOfTheRowAssigned()
+        Dim table As New DataTable()
+        table.Columns.Add("Name")
+        table.Columns.Add("Club")
+        Using ed As New DataRowRecordEditor()
+            ed.Row = table.Rows.Add("Anna", "Budokan")
+            Dim lvw As ListView = ed.Controls.OfType(Of ListView)().Single()
+            Assert.Equal("Budokan", lvw.Items(1).SubItems(1).Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EnumComboBoxClearsTheSelectionWhenSetToNothing()
+        Using cbo As New EnumComboBox()
+            cbo.EnumType = GetType(Placing)
+            cbo.SelectedItem = Placing.OnDeck
+            cbo.SelectedItem = Nothing
+            Assert.Null(cbo.SelectedItem)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SimpleDigitsDrawsItsBorderOverTheBackground()
+        Using sd As New SimpleDigits()
+            sd.Size = New Size(40, 20)
+            sd.BackColor = Color.White
+            sd.BorderColor = Color.Red
+            sd.Text = "1"
+            Using bmp As New Bitmap(sd.Width, sd.Height)
+                sd.DrawToBitmap(bmp, New Rectangle(0, 0, bmp.Width, bmp.Height))
+                Assert.Equal(Color.Red.ToArgb(), bmp.GetPixel(0, 10).ToArgb())
+            End Using
+        End Using
+    End Sub
 End Class

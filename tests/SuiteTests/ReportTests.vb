@@ -288,4 +288,56 @@ Public Class ReportTests
         Assert.Equal("aux True {Width=640, Height=480} {X=10,Y=20}|saved 640 480 10 20", InProgram(AddressOf AuxWindowSizeAndPosition))
     End Sub
 
+    Private Shared Function PortTypedBeforeSwitchingTabs(main As frmMain) As String
+        Dim settings = FightManager.My.Settings, old = settings.ServerPort
+        WithDialog(AddressOf main.mnuPreferences.PerformClick,
+                   Sub(dlg)
+                       Dim frm = DirectCast(dlg, frmPrefs)
+                       frm.btnNetwork.PerformClick()
+                       frm.txtServerPort.Text = "8093"
+                       frm.btnDisplay.PerformClick()
+                       frm.btnOK.PerformClick()
+                   End Sub)
+        Dim saved = settings.ServerPort
+        settings.ServerPort = old
+        settings.Save()
+        Return "port " & saved
+    End Function
+
+    <Fact> Public Sub PreferencesTypedBeforeSwitchingTabsAreSaved()
+        Assert.Equal("port 8093", InProgram(AddressOf PortTypedBeforeSwitchingTabs))
+    End Sub
+
+    Private Shared Function LastPage(main As frmMain) As String
+        AddDivision("Men's Open", {"Ann Abe", "Ben Bo", "Cy Cole", "Dan Dorn"}, JudoTimer.Messaging.Common.eBracketType.DoubleElimination)
+        main.btnReports.PerformClick()
+        Dim frm = DirectCast(main.ActiveMdiChild, frmReports)
+        Dim item = frm.lstSlides.Groups("grpBrackets").Items(0)
+        item.Selected = True
+        frm.btnLast.PerformClick()
+        Return "pages " & CType(item.Tag, Renderable).PageCount & " shown " & GetType(frmReports).GetField("mCurPage", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm)
+    End Function
+
+    <Fact> Public Sub LastShowsTheLastPageOfTheLastSlide()
+        Assert.Equal("pages 3 shown 3", InProgram(AddressOf LastPage, closeUnansweredDialogs:=True))
+    End Sub
+
+    Private Shared Function SmallAuxWindowOffScreen(main As frmMain) As String
+        Dim settings = FightManager.My.Settings
+        Dim old = {settings.AuxWidth, settings.AuxHeight, settings.AuxLeft, settings.AuxTop}
+        main.mnuOpenAuxWindow.PerformClick()
+        sAuxDisplay.Bounds = New Rectangle(-50, -20, 200, 150)
+        main.mnuAuxWindowPos.PerformClick()
+        Dim frm = Application.OpenForms.OfType(Of frmWindowSizePos).First
+        Dim said = String.Format("{0}x{1} at {2},{3}", frm.numWidth.Value, frm.numHeight.Value, frm.numLeft.Value, frm.numTop.Value)
+        frm.btnCancel.PerformClick()
+        settings.AuxWidth = old(0) : settings.AuxHeight = old(1) : settings.AuxLeft = old(2) : settings.AuxTop = old(3)
+        settings.Save()
+        Return said
+    End Function
+
+    <Fact> Public Sub AuxWindowSizeAndPositionOpensForASmallWindowPartlyOffScreen()
+        Assert.Equal("400x300 at 0,0", InProgram(AddressOf SmallAuxWindowOffScreen, closeUnansweredDialogs:=True))
+    End Sub
+
 End Class
