@@ -4,7 +4,6 @@ Imports System.Xml
 Imports System.IO
 Imports System.ServiceModel
 Imports System.ServiceModel.Discovery
-Imports K = JudoTimer.Messaging.Enums
 
 <Serializable()>
 Partial Public Class Manager
@@ -466,30 +465,30 @@ Partial Public Class Manager
         If mPlayers.ContainsKey(f.Player1ID) AndAlso mPlayers.ContainsKey(f.Player2ID) Then
 
             Select Case mPlayers(f.Player1ID).Status
-                Case K.CompetitorStatus.NoShow
+                Case Enums.CompetitorStatus.NoShow
                     f.Status = FightRow.eStatus.Done
                     f.SetScores(JudoTimer.Messaging.Score.eStatus.NoShow, JudoTimer.Messaging.Score.eStatus.FusenGachi)
                     RaiseEvent FightChanged(f)
-                Case K.CompetitorStatus.Injured
+                Case Enums.CompetitorStatus.Injured
                     f.Status = FightRow.eStatus.Done
                     f.SetScores(JudoTimer.Messaging.Score.eStatus.InjuredWithdrawn, JudoTimer.Messaging.Score.eStatus.FusenGachi)
                     RaiseEvent FightChanged(f)
-                Case K.CompetitorStatus.HadToLeave, K.CompetitorStatus.CheckedIn
+                Case Enums.CompetitorStatus.HadToLeave, Enums.CompetitorStatus.CheckedIn
                     f.Status = FightRow.eStatus.Done
                     f.SetScores(JudoTimer.Messaging.Score.eStatus.Blank, JudoTimer.Messaging.Score.eStatus.FusenGachi)
                     RaiseEvent FightChanged(f)
             End Select
 
             Select Case mPlayers(f.Player2ID).Status
-                Case K.CompetitorStatus.NoShow
+                Case Enums.CompetitorStatus.NoShow
                     f.Status = FightRow.eStatus.Done
                     f.SetScores(JudoTimer.Messaging.Score.eStatus.FusenGachi, JudoTimer.Messaging.Score.eStatus.NoShow)
                     RaiseEvent FightChanged(f)
-                Case K.CompetitorStatus.Injured
+                Case Enums.CompetitorStatus.Injured
                     f.Status = FightRow.eStatus.Done
                     f.SetScores(JudoTimer.Messaging.Score.eStatus.FusenGachi, JudoTimer.Messaging.Score.eStatus.InjuredWithdrawn)
                     RaiseEvent FightChanged(f)
-                Case K.CompetitorStatus.HadToLeave, K.CompetitorStatus.CheckedIn
+                Case Enums.CompetitorStatus.HadToLeave, Enums.CompetitorStatus.CheckedIn
                     f.Status = FightRow.eStatus.Done
                     f.SetScores(JudoTimer.Messaging.Score.eStatus.FusenGachi, JudoTimer.Messaging.Score.eStatus.Blank)
                     RaiseEvent FightChanged(f)
