@@ -461,7 +461,7 @@ Public Class Division
     Public Property ScoringSystem() As Enums.ScoreSystem
         Get
             If mRow.IsScoringSystemNull Then
-                Return CType(0, Enums.ScoreSystem)
+                Return Enums.ScoreSystem.Judo
             Else
                 Return CType(mRow.ScoringSystem, Enums.ScoreSystem)
             End If
@@ -622,7 +622,7 @@ Public Class Division
     ''' </summary>
     Public Function CheckEligability(ByVal competitorAge As Integer, ByVal competitorGender As eGender, ByVal competitorWeight As Decimal, ByVal competitorRank As Int16) As Enums.Eligibility
         Dim hardMatches As Integer = 0
-        Dim result As Enums.Eligibility = CType(1, Enums.Eligibility)
+        Dim result As Enums.Eligibility = Enums.Eligibility.ExactFit
 
         If competitorAge >= Me.MinAge And (competitorAge <= Me.MaxAge Or Me.MaxAge = 0) Then
             hardMatches += 1
@@ -659,7 +659,7 @@ Public Class Division
             End If
 
             If Me.MinAge = targetMinAge Then
-                result = CType(2, Enums.Eligibility)
+                result = Enums.Eligibility.Eligible
             Else
                 Return Enums.Eligibility.NotEligible
             End If
@@ -669,7 +669,7 @@ Public Class Division
             hardMatches += 1
         Else
             If competitorGender = eGender.Female Then
-                result = CType(2, Enums.Eligibility)
+                result = Enums.Eligibility.Eligible
             Else
                 Return Enums.Eligibility.NotEligible
             End If
@@ -679,7 +679,7 @@ Public Class Division
             hardMatches += 1
         Else
             If competitorRank < RankGeneral Then
-                result = CType(2, Enums.Eligibility)
+                result = Enums.Eligibility.Eligible
             Else
                 Return Enums.Eligibility.NotEligible
             End If
@@ -689,7 +689,7 @@ Public Class Division
             hardMatches += 1
         Else
             If competitorWeight < MinWeight Then
-                result = CType(2, Enums.Eligibility)
+                result = Enums.Eligibility.Eligible
             Else
                 Return Enums.Eligibility.NotEligible
             End If
@@ -952,9 +952,9 @@ Public Class Division
                 If Not f.IsOrderWithinTournamentNull Then orderNums.Add(f.OrderWithinTournament)
             Next
         ElseIf mPlayerIDs.Count > 1 Or mRow.BracketType = eBracketType.TeamVsTeam Then
-            ' With exactly two players, type 3 (round robin) becomes best 2 of 3. With more than two,
+            ' With exactly two players, round robin becomes best 2 of 3. With more than two,
             ' best 2 of 3 becomes round robin. The requested type is left as it was.
-            If mPlayerIDs.Count = 2 And Me.BracketType = CType(3, eBracketType) Then mRow.BracketType = eBracketType.Best2OutOf3
+            If mPlayerIDs.Count = 2 And Me.BracketType = eBracketType.RoundRobin Then mRow.BracketType = eBracketType.Best2OutOf3
             If mPlayerIDs.Count > 2 And Me.BracketType = eBracketType.Best2OutOf3 Then mRow.BracketType = eBracketType.RoundRobin
             mBracket = BracketBase.AllocBracket(Me.BracketType, Me)
             For Each f As TournamentDB.FightRow In iFights

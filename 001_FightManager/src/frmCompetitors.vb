@@ -414,16 +414,16 @@ Public Class frmCompetitors
                 If frm.ShowDialog(Me) = DialogResult.OK Then
                     ' Update competitor attributes in its listview item 
                     gChangesMade = True
-                    lvi.SubItems(0).Text = player.LastName
-                    lvi.SubItems(1).Text = player.FirstName
+                    lvi.SubItems(ColumnID.LastName).Text = player.LastName
+                    lvi.SubItems(ColumnID.FirstName).Text = player.FirstName
 
-                    If Not player.IsGenderStrNull Then lvi.SubItems(2).Text = player.Gender.ToString
+                    If Not player.IsGenderStrNull Then lvi.SubItems(ColumnID.Gender).Text = player.Gender.ToString
 
-                    If Not player.IsWeightNull Then lvi.SubItems(3).Text = player.Weight.ToString
+                    If Not player.IsWeightNull Then lvi.SubItems(ColumnID.Weight).Text = player.Weight.ToString
 
-                    If Not player.IsAgeNull Then lvi.SubItems(4).Text = player.Age.ToString
+                    If Not player.IsAgeNull Then lvi.SubItems(ColumnID.Age).Text = player.Age.ToString
 
-                    lvi.SubItems(5).Text = player.RankGeneralDescription
+                    lvi.SubItems(ColumnID.RankGeneral).Text = player.RankGeneralDescription
 
                     If player.ClubDataRow Is Nothing Then
                         lvi.SubItems(6).Text = ""
@@ -743,8 +743,8 @@ Public Class frmCompetitors
         Dim bmp As New Bitmap(iWidth, iHeight)
 
         Using g As Graphics = Graphics.FromImage(bmp)
-            g.DrawImage(ImageList1.Images(0), 0, 0)
-            g.DrawString(player.GetFullName(My.MySettings.Default.NameFormatFirstLast), lvi.Font, Brushes.Black, CSng(17), CSng(1))
+            g.DrawImage(ImageList1.Images(IconID.User), 0, 0)
+            g.DrawString(player.GetFullName(My.MySettings.Default.NameFormatFirstLast), lvi.Font, Brushes.Black, 17, 1)
         End Using
         mImageListDrag.Images.Add(bmp)
 
@@ -1292,8 +1292,8 @@ Public Class frmCompetitors
         Dim bmp As New Bitmap(Width, Height)
 
         Using g As Graphics = Graphics.FromImage(bmp)
-            g.DrawImage(ImageList1.Images(0), 0, 0)
-            g.DrawString(player.GetFullName(My.MySettings.Default.NameFormatFirstLast), treDivisions.Font, Brushes.Black, CSng(17), CSng(1))
+            g.DrawImage(ImageList1.Images(IconID.User), 0, 0)
+            g.DrawString(player.GetFullName(My.MySettings.Default.NameFormatFirstLast), treDivisions.Font, Brushes.Black, 17, 1)
         End Using
         mImageListDrag.Images.Add(bmp)
 

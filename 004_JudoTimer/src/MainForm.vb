@@ -1316,7 +1316,7 @@ Public Class MainForm
     Public Class ScoreStatusItem
         Private mDesc As String
         Private mStatus As Score.eStatus
-        Private mOponStatus As Score.eStatus = 0
+        Private mOponStatus As Score.eStatus = Score.eStatus.Blank
         Public Sub New(ByVal status As Score.eStatus, ByVal OpponentStatus As Score.eStatus)
             mStatus = status
             mDesc = Score.GetScoreDescription(status)
