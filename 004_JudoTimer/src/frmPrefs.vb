@@ -296,9 +296,8 @@ Public Class frmPrefs
                 End If
             Next
         ElseIf [Enum].IsDefined(GetType(Enums.ScoreSystem), My.Settings.ScoreSystem) Then
-            Dim ss As Enums.ScoreSystem = 0
             ' Enum.Parse accepts either the member name or its number as the stored string.
-            ss = CType(CInt([Enum].Parse(GetType(Enums.ScoreSystem), My.Settings.ScoreSystem)), Enums.ScoreSystem)
+            Dim ss As Enums.ScoreSystem = CType([Enum].Parse(GetType(Enums.ScoreSystem), My.Settings.ScoreSystem), Enums.ScoreSystem)
             For Each r As RulesBase In RulesBase.GetAllRules()
                 If r.Layout = ss Then
                     mRules = r
