@@ -92,11 +92,7 @@ Public Class MyTimer
             If CountDown Then
                 ' The end is moved so the remaining time equals value; for example, 1:00 used and
                 ' 2:00 set gives an end of 3:00.
-                Dim used = mAccumulatedTime
-                If mIsRunning Then
-                    used += Now - mStartTime
-                End If
-                mEndTime = used + value
+                mEndTime += value - Me.Value
                 If mIsRunning AndAlso UnlimitedTime = False AndAlso value > TimeSpan.Zero Then
                     Me.mTimer.Interval = value.TotalMilliseconds
                 End If
