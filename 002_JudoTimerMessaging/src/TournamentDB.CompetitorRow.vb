@@ -471,7 +471,7 @@ Partial Public Class TournamentDB
             End If
             Builder.AppendLine("<Competitor>")
             ' ID is written with no null check, unlike every other column.
-            Builder.AppendLine(String.Format("   <ID>{0}</ID>", Global.System.Security.SecurityElement.Escape(ID.ToString)))
+            Builder.AppendLine(String.Format("   <ID>{0}</ID>", Global.System.Security.SecurityElement.Escape(ID)))
             If (Not (IsLastNameNull)) Then
                 Builder.AppendLine(String.Format("   <LastName>{0}</LastName>", Global.System.Security.SecurityElement.Escape(LastName)))
             End If
