@@ -40,10 +40,10 @@ Public Class ShellContextMenu
             If (effectiveID <> 0) And (effectiveID <> -1) Then
                 Dim ici As New CMINVOKECOMMANDINFOEX()
                 ici.cbSize = Marshal.SizeOf(ici)
-                ' A numeric lpVerb tells the shell this is a menu offset, not a verb string.
-                ' The offset is the command ID less idCmdFirst, which was 1.
+                ' A numeric lpVerb (and lpVerbW, which the shell reads with CMIC.UNICODE) tells the shell
+                ' this is a menu offset, not a verb string. The offset is the command ID less idCmdFirst, which was 1.
                 ici.lpVerb = CType(effectiveID - 1, IntPtr)
-                ici.lpVerbW = CStr(effectiveID - 1)
+                ici.lpVerbW = CType(effectiveID - 1, IntPtr)
                 ici.lpDirectory = Path.GetDirectoryName(filename)
                 ici.lpDirectoryW = Path.GetDirectoryName(filename)
                 ici.ptInvoke = pt

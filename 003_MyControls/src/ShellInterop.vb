@@ -75,7 +75,7 @@ Public Structure CMINVOKECOMMANDINFOEX
     Public dwHotKey As Integer
     Public hIcon As IntPtr
     <MarshalAs(UnmanagedType.LPStr)> Public lpTitle As String
-    <MarshalAs(UnmanagedType.LPWStr)> Public lpVerbW As String
+    Public lpVerbW As IntPtr
     <MarshalAs(UnmanagedType.LPWStr)> Public lpParametersW As String
     <MarshalAs(UnmanagedType.LPWStr)> Public lpDirectoryW As String
     <MarshalAs(UnmanagedType.LPWStr)> Public lpTitleW As String
