@@ -495,8 +495,9 @@ Public Class frmMatches
 
     Public Sub OnFightRowDeleting(ByVal sender As Object, ByVal e As TournamentDB.FightRowChangeEvent)
         If Me.InvokeRequired Then
-            ' The handler is re-raised on the UI thread with the same arguments.
-            Me.BeginInvoke(New TournamentDB.FightRowChangeEventHandler(AddressOf OnFightRowDeleting), New Object() {sender, e})
+            ' The handler is re-raised on the UI thread with the same arguments, and waited for, so the row
+            ' can still be read before it is deleted.
+            Me.Invoke(New TournamentDB.FightRowChangeEventHandler(AddressOf OnFightRowDeleting), New Object() {sender, e})
             Return
         End If
 

@@ -207,6 +207,11 @@ Public Class BracketTests
         frm.cboMatNumber.SelectedIndex = 0
         Assert.Equal(6, frm.lvwMatches.Items.Count)
         sManager.NumberOfMats = 1
+        ' A match deleted on another thread, as a station's synchronizer deletes it, leaves the queue.
+        Dim deleting = Task.Run(AddressOf div.Fights(0).Delete)
+        Do Until deleting.IsCompleted : Application.DoEvents() : Loop
+        Application.DoEvents()
+        Assert.Equal(5, frm.lvwMatches.Items.Count)
         frm.Close()
     End Sub
 
