@@ -713,6 +713,13 @@ Partial Public Class Manager
     Public Sub Clear()
         mPlayers.Clear()
         mDivisions.Clear()
+        mTeams.Clear()
+        mFightList.Clear()
+        ' The tables go back to a new tournament's, so a second file opened is not read on top of the first,
+        ' and the windows drop the rows they showed.
+        mDB.Clear()
+        SetDefaultAgeCategories()
+        RaiseEvent FileLoaded()
         gChangesMade = False
     End Sub
 

@@ -22,6 +22,9 @@ Public Class FightManagerTests
     <Fact> Public Sub TournamentSavedAndOpenedAgainHoldsTheSameCompetitorsDivisionsAndFights()
         Dim div = NewTournament()
         Assert.Equal(6, div.Fights.Count)
+        Dim team = sManager.NewCompetitor()
+        team.LastName = "Kodokan" : team.IsTeam = True
+        sManager.AddPlayer(team)
         Dim before = Snapshot()
         For Each fileFormat In {Manager.eFileFormat.V70, Manager.eFileFormat.V60}
             Dim file = Path.Combine(Path.GetTempPath(), "fm-test-" & fileFormat.ToString & ".tmd")
@@ -30,6 +33,11 @@ Public Class FightManagerTests
             sManager.Load(file)
             Assert.Equal(fileFormat, sManager.FileFormat)
             Assert.Equal(before, Snapshot())
+            ' Opened again in the same session, as File > Open does, the tournament is held once.
+            Dim held = sManager.FightList.Count & " " & sManager.Teams.Count
+            sManager.Load(file)
+            Assert.Equal(before, Snapshot())
+            Assert.Equal(held, sManager.FightList.Count & " " & sManager.Teams.Count)
             IO.File.Delete(file)
         Next
     End Sub
