@@ -11,9 +11,9 @@ Public Class WebServer
 
     Public Sub New()
         _virtualDirectory = "/TournamentManager/"
-        ' The "+" host binds every host name on port 80, and HttpListener requires the prefix to
-        ' end with "/", as the virtual directory does.
-        _prefix = String.Format("http://+:80{0}", _virtualDirectory)
+        ' The "+" host binds every host name on the WebPort setting's port, and HttpListener requires the
+        ' prefix to end with "/", as the virtual directory does.
+        _prefix = String.Format("http://+:{0}{1}", My.Settings.WebPort, _virtualDirectory)
 
         _DocFolders.Add("WebPages")
         _DocFolders.Add("Scripts")

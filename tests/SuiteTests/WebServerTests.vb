@@ -9,6 +9,7 @@ Public Class WebServerTests
     ' One server for the whole run: Stop's Thread.Abort fails inside the test host's application
     ' domain under Mono, so the server ends with the process. It reads the current sManager.
     Private Shared mServer As WebServer
+    Private Shared ReadOnly mRoot As String = "http://127.0.0.1:" & FightManager.My.MySettings.Default.WebPort & "/TournamentManager/"
     Private mCookies As New CookieContainer
     Private mJson As New Web.Script.Serialization.JavaScriptSerializer
 
@@ -44,7 +45,7 @@ Public Class WebServerTests
     End Sub
 
     Private Function Ask(page As String, Optional form As String = "") As String
-        Dim request = CType(WebRequest.Create("http://127.0.0.1/TournamentManager/" & page), HttpWebRequest)
+        Dim request = CType(WebRequest.Create(mRoot & page), HttpWebRequest)
         request.CookieContainer = mCookies
         request.Method = "POST"
         Using body = New IO.StreamWriter(request.GetRequestStream)
@@ -57,7 +58,7 @@ Public Class WebServerTests
 
     Private Function StatusOf(page As String) As HttpStatusCode
         Try
-            Dim request = WebRequest.Create("http://127.0.0.1/TournamentManager/" & page)
+            Dim request = WebRequest.Create(mRoot & page)
             request.Timeout = 10000
             Using response = CType(request.GetResponse, HttpWebResponse)
                 Return response.StatusCode
@@ -77,9 +78,9 @@ Public Class WebServerTests
         ' processRequest is run with it here, not on a pool thread: an exception there ends FightManager, but not
         ' the test host.
         Using probe As New HttpListener
-            probe.Prefixes.Add("http://127.0.0.1:8081/TournamentManager/")
+            probe.Prefixes.Add("http://127.0.0.1:8082/TournamentManager/")
             probe.Start()
-            Using client As New Sockets.TcpClient("127.0.0.1", 8081), stream = client.GetStream
+            Using client As New Sockets.TcpClient("127.0.0.1", 8082), stream = client.GetStream
                 Dim post = Text.Encoding.ASCII.GetBytes("POST /TournamentManager/GetDivisions HTTP/1.1" & vbCrLf & "Host: 127.0.0.1" & vbCrLf & vbCrLf)
                 stream.Write(post, 0, post.Length)
                 Assert.Contains("411", New IO.StreamReader(stream).ReadLine)
@@ -116,7 +117,7 @@ Public Class WebServerTests
 
     <Fact> Public Sub MenuKeepsTheScreenSizeInTheSession()
         Assert.Contains("<li>width = 1024", Ask("Menu", "height=768&width=1024"))
-        Assert.NotNull(mCookies.GetCookies(New Uri("http://127.0.0.1/TournamentManager/"))("SessionID"))
+        Assert.NotNull(mCookies.GetCookies(New Uri(mRoot))("SessionID"))
         ' The same cookie finds the same session: the default page counts this client's calls.
         Ask("DefaultPage")
         Assert.Contains("called 2 times", Ask("DefaultPage"))
