@@ -133,7 +133,11 @@ Public Class pnlRulesEditor
             Dim lDoc As New XmlDocument
             ' External resources such as DTDs are not fetched while the file loads.
             lDoc.XmlResolver = Nothing
-            lDoc.Load(lSelect.FileName)
+            Try
+                lDoc.Load(lSelect.FileName)
+            Catch ex As XmlException
+                Common.WriteAudit(ex)
+            End Try
 
             Dim DataCollection As New Dictionary(Of String, XmlNode)
             Dim lRuleSets As New List(Of RulesBase)

@@ -246,6 +246,26 @@ Public Class ReportTests
                        editor.SaveRules(exported)
                        DirectCast(tools.Items.Find("btnSave", True)(0), ToolStripSplitButton).PerformButtonClick()
                        said.Add(String.Format("exported {0} saved {1}", File.ReadAllText(exported).Contains(copy.Description), File.ReadAllText(RulesBase.GetRulesFileName).Contains(copy.Name)))
+                       ' A file that is not well-formed XML offers no rules to import, and none are added.
+                       File.WriteAllText(exported, "<RulesSet><Rules>")
+                       Dim count = RulesBase.GetAllRules.Count
+                       Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory))
+                       Using t As New Windows.Forms.Timer With {.Interval = 100}
+                           AddHandler t.Tick, Sub()
+                                                  Dim shown = Application.OpenForms.Cast(Of Form).Last(Function(f) f.Modal AndAlso f.Visible)
+                                                  If shown.GetType.Name = "DialogForm" Then
+                                                      ' Mono's open file dialog: the path typed into its file name box, then Open.
+                                                      shown.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = exported
+                                                      shown.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
+                                                  ElseIf TypeOf shown Is frmRulesSelect Then
+                                                      said.Add("import choices " & DirectCast(shown, frmRulesSelect).treRules.Nodes.Count)
+                                                      DirectCast(shown, frmRulesSelect).btnCancel.PerformClick()
+                                                  End If
+                                              End Sub
+                           t.Start()
+                           tools.Items.Find("btnImport", True)(0).PerformClick()
+                       End Using
+                       said.Add("added " & (RulesBase.GetAllRules.Count - count))
                        dlg.Close()
                    End Sub)
         File.Delete(exported)
@@ -258,7 +278,7 @@ Public Class ReportTests
         Dim folder = Path.Combine(Path.GetTempPath, "fmc-test-config")
         Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", folder)
         Try
-            Assert.Equal("Copy of " & RulesBase.GetInstance(FightManager.My.Settings.Rules).Description & " True|exported True saved True", InProgram(AddressOf Rules))
+            Assert.Equal("Copy of " & RulesBase.GetInstance(FightManager.My.Settings.Rules).Description & " True|exported True saved True|import choices 0|added 0", InProgram(AddressOf Rules))
         Finally
             Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", config)
             Directory.Delete(folder, True)
