@@ -346,7 +346,7 @@ Public Class frmEditCompetitor
             End If
         End If
 
-        If Me.mCompetitor.IsTeam And String.IsNullOrEmpty(Me.txtLastName.Text) Then Me.txtLastName.Text = Me.mCompetitor.Club
+        If Me.mCompetitor.IsTeam And String.IsNullOrEmpty(Me.txtLastName.Text) Then Me.txtLastName.Text = Me.mCompetitor.Club : Me.mCompetitor.LastName = Me.mCompetitor.Club
 
         Me.ErrorProvider1.SetError(Me.txtLastName, "")
         If Me.mCompetitor.LastName.Length = 0 And Me.mCompetitor.FirstName.Length = 0 Then

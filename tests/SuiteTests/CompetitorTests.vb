@@ -68,6 +68,24 @@ Public Class CompetitorTests
         frm.Close()
     End Sub
 
+    <Fact> Public Sub TeamWithOnlyAClubIsAddedUnderTheClubsName()
+        Dim frm = NewCompetitorsForm()
+        Dim club = sManager.DB.ClubData.NewClubDataRow
+        club.Club = "Kodokan"
+        sManager.DB.ClubData.AddClubDataRow(club)
+        WithDialogs(AddressOf frm.btnAddPlayer.PerformClick,
+                    Sub(dlg)
+                        Dim ed = DirectCast(dlg, frmEditCompetitor)
+                        ed.btnEnterMultiple.Checked = True
+                        ed.cboType.SelectedItem = JudoTimer.Messaging.Common.IndividualOrTeam.Team
+                        ed.cboClub.SelectedItem = club
+                        ed.btnOK.PerformClick()
+                        ed.btnCancel.PerformClick()
+                    End Sub)
+        Assert.Equal("Kodokan ", Listed(frm))
+        frm.Close()
+    End Sub
+
     Private Shared Function AddCompetitor(first As String, last As String, Optional isTeam As Boolean = False) As TournamentDB.CompetitorRow
         Dim c = sManager.NewCompetitor()
         c.FirstName = first
