@@ -263,6 +263,7 @@ Public Class frmEditCompetitor
         If Me.mCompetitor Is Nothing Then
             Me.mCompetitor = Common.sManager.NewCompetitor
         End If
+        If isExisting Then Me.mCompetitor.BeginEdit()
         Me.mCompetitor.LastName = Me.txtLastName.Text
         Me.mCompetitor.FirstName = Me.txtFirstName.Text
 
@@ -368,8 +369,10 @@ Public Class frmEditCompetitor
             ' A new row that fails validation is dropped, so the next OK builds a fresh one from
             ' NewCompetitor.
             If Not isExisting Then Me.mCompetitor = Nothing
+            If isExisting Then Me.mCompetitor.CancelEdit()
             Exit Sub
         End If
+        If isExisting Then Me.mCompetitor.EndEdit()
 
         If Not isExisting AndAlso (Me.txtLastName.Text.Trim.Length > 0 Or Me.txtFirstName.Text.Trim.Length > 0) Then
             Common.sManager.AddPlayer(Me.mCompetitor)

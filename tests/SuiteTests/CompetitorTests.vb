@@ -123,8 +123,18 @@ Public Class CompetitorTests
 
     <Fact> Public Sub CompetitorEditedThenDeletedFromTheList()
         Dim frm = NewCompetitorsForm()
-        AddCompetitor("Ann", "Abe")
+        Dim c = AddCompetitor("Ann", "Abe")
         frm.lvwPlayers.Items(0).Selected = True
+        ' An edit refused for its age and then cancelled leaves the competitor as it was.
+        WithDialogs(AddressOf frm.btnEditPlayer.PerformClick,
+                    Sub(dlg)
+                        Dim ed = DirectCast(dlg, frmEditCompetitor)
+                        ed.txtLastName.Text = "Zed"
+                        ed.txtAge.Text = "x"
+                        ed.btnOK.PerformClick()
+                        ed.btnCancel.PerformClick()
+                    End Sub)
+        Assert.Equal("Abe Ann/Abe", Listed(frm) & "/" & c.LastName)
         WithDialogs(AddressOf frm.btnEditPlayer.PerformClick,
                     Sub(dlg)
                         DirectCast(dlg, frmEditCompetitor).txtFirstName.Text = "Anna"
