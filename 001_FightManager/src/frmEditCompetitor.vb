@@ -479,7 +479,7 @@ Public Class frmEditCompetitor
         Decimal.TryParse(Me.txtWeight.Text, weight)
         Dim gender As JudoTimer.Messaging.Common.eGender = JudoTimer.Messaging.Common.eGender.Mixed
         If Me.cboGender.SelectedItem IsNot Nothing Then gender = CType(Me.cboGender.SelectedItem, JudoTimer.Messaging.Common.eGender)
-        Dim rankGen As Integer = CType(Me.cboRankGeneral.SelectedValue, Integer)
+        Dim rankGen As Integer = Me.RankComboValue
         Dim teamIndiv As Integer = CType(Me.cboType.SelectedItem, Integer)
         Dim divisionsFound As List(Of ToolStripItem) = New List(Of ToolStripItem)
 

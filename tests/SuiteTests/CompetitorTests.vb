@@ -426,6 +426,28 @@ Public Class CompetitorTests
         frm.Close()
     End Sub
 
+    <Fact> Public Sub DivisionMenuOffersTheDivisionsOfTheCompetitorsRank()
+        Dim frm = NewCompetitorsForm()
+        AddDivision(frm, "Novices").RankGeneral = JudoTimer.Messaging.Common.eRankGeneral.Novice
+        Dim advanced = AddDivision(frm, "Advanced")
+        advanced.RankGeneral = JudoTimer.Messaging.Common.eRankGeneral.Advanced
+        Dim offered As List(Of Object) = Nothing
+        WithDialogs(AddressOf frm.btnAddPlayer.PerformClick,
+                    Sub(dlg)
+                        Dim ed = DirectCast(dlg, frmEditCompetitor)
+                        ed.txtAge.Text = "20"
+                        ed.txtWeight.Text = "70"
+                        ed.cboGender.SelectedIndex = 0
+                        ed.cboRankGeneral.SelectedItem = ed.cboRankGeneral.Items.Cast(Of Tuple(Of Short, String)).Single(Function(r) r.Item1 = advanced.RankGeneral)
+                        ed.btnAddDivision.ShowDropDown()
+                        offered = ed.btnAddDivision.DropDownItems.Cast(Of ToolStripItem).Skip(1).Select(Function(i) i.Tag).ToList
+                        ed.btnAddDivision.HideDropDown()
+                        ed.btnCancel.PerformClick()
+                    End Sub)
+        Assert.Equal({advanced}, offered)
+        frm.Close()
+    End Sub
+
     <Fact> Public Sub DivisionLeftWithOneCompetitorKeepsNoMatches()
         Dim frm = NewCompetitorsForm()
         Dim div = AddDivision(frm, "Open", "Ann", "Ben")
