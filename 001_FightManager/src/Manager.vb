@@ -1143,6 +1143,8 @@ Partial Public Class Manager
                             Dim f = div.Fights.Item(opf.Item(div))
                             If Not f.Status = FightRow.eStatus.Done Then
                                 result.Add(f)
+                            Else
+                                highestMatchNumber -= 1
                             End If
                             opf.Item(div) += 1
                         End If

@@ -258,6 +258,17 @@ Public Class BracketTests
             End Using
             Assert.Equal(expected(k), String.Join(" ", sManager.FightList.Select(Function(f) f.DivisionRow.Description & f.MatchNum)))
         Next
+        ' With a match done, keeping rounds together still ends and keeps that match in the queue.
+        Dim done = sManager.FightList(0)
+        EnterResult(done, done.Player1ID)
+        Using opt As New frmShuffleOptions
+            opt.Show()
+            opt.cboAlgorithm.SelectedIndex = 2
+            Dim alg = opt.Algorithm, order = opt.OrderByClause
+            Assert.True(Task.Run(Sub() sManager.Shuffle(alg, order)).Wait(TimeSpan.FromSeconds(20)))
+        End Using
+        Assert.Contains(done, sManager.FightList)
+        Assert.Equal(8, sManager.FightList.Count)
     End Sub
 
     <Fact> Public Sub InjuryReportAndMatchDataAreKeptWithTheMatch()
