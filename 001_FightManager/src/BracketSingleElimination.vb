@@ -166,10 +166,13 @@ Public Class BracketSingleElimination
         Dim ThirdPlaceFight As TournamentDB.FightRow = sManager.NewFight(mDiv.ID)
         ThirdPlaceFight.Round = CurrentFight.Round
         ThirdPlaceFight.Index = 2
-        ' The bronze fight pairs the losers of the two fights that feed the final. It shares the
-        ' final's round with Index 2, and the renderer draws it below the bracket.
-        ThirdPlaceFight.Player1ID = CurrentFight.Player1ID.Replace("W-", "L-")
-        ThirdPlaceFight.Player2ID = CurrentFight.Player2ID.Replace("W-", "L-")
+        ' The bronze fight pairs the losers of the two fights that feed the final. A finalist who
+        ' got there on a bye lost no such fight, so that side is a Bye and the other loser takes
+        ' third; with two players both sides stay the players. It shares the final's round with
+        ' Index 2, and the renderer draws it below the bracket.
+        Dim p1 = CurrentFight.Player1ID, p2 = CurrentFight.Player2ID
+        ThirdPlaceFight.Player1ID = If(p1.StartsWith("W-") OrElse Not p2.StartsWith("W-"), p1.Replace("W-", "L-"), "Bye")
+        ThirdPlaceFight.Player2ID = If(p2.StartsWith("W-") OrElse Not p1.StartsWith("W-"), p2.Replace("W-", "L-"), "Bye")
         ThirdPlaceFight.BracketData = "ThirdPlaceMatch"
         MyBase.AddFight(ThirdPlaceFight)
         mThirdPlaceMatch = ThirdPlaceFight

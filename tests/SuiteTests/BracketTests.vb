@@ -77,6 +77,12 @@ Public Class BracketTests
         Assert.Equal("L1,L2,L3", Winners(div))
     End Sub
 
+    <Fact> Public Sub SingleEliminationOfThreeGivesThirdPlaceToTheFirstLoser()
+        Dim div = NewDivision(BT.SingleElimination, 3)
+        PlayAll(div)
+        Assert.Equal("L1,L2,L3", Winners(div))
+    End Sub
+
     <Fact> Public Sub DoubleEliminationSendsTheLoserToTheLosersBracket()
         Dim div = NewDivision(BT.DoubleElimination, 4)
         Dim first = div.Fights(0)
