@@ -495,7 +495,7 @@ Partial Public Class Manager
             End Select
         End If
 
-        If f.ChildDivisionID IsNot Nothing AndAlso Not f.Player1ID.StartsWith("W-") AndAlso Not f.Player1ID.StartsWith("L-") AndAlso f.Player2ID.StartsWith("W-") AndAlso Not f.Player2ID.StartsWith("L-") Then
+        If Not String.IsNullOrEmpty(f.ChildDivisionID) AndAlso Not f.Player1ID.StartsWith("W-") AndAlso Not f.Player1ID.StartsWith("L-") AndAlso Not f.Player2ID.StartsWith("W-") AndAlso Not f.Player2ID.StartsWith("L-") Then
             Dim TvTBracket = CType(mDivisions(f.ChildDivisionID).Bracket, BracketTeamVsTeam)
             TvTBracket.TeamA.TeamCompetitorRecord = mPlayers(f.Player1ID)
             TvTBracket.TeamB.TeamCompetitorRecord = mPlayers(f.Player2ID)

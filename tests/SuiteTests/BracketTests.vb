@@ -79,6 +79,16 @@ Public Class BracketTests
 
     <Fact> Public Sub SingleEliminationOfThreeGivesThirdPlaceToTheFirstLoser()
         Dim div = NewDivision(BT.SingleElimination, 3)
+        ' Pre-registered competitors, so the check leaves their fights open; the final, a team fight
+        ' with its bouts in a team-vs-team division, holds a competitor and the other semifinal's
+        ' winner still to come.
+        For Each c In sManager.Players.Values
+            c.Status = Enums.CompetitorStatus.PreRegistered
+        Next
+        div.Bracket(div.Fights(0).WinnerToFight).ChildDivisionID = AddDivision("Bouts", {}, BT.TeamVsTeam).ID
+        For Each f In div.Fights
+            sManager.CheckFightStatus(f)
+        Next
         PlayAll(div)
         Assert.Equal("L1,L2,L3", Winners(div))
     End Sub
