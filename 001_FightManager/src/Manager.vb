@@ -473,7 +473,7 @@ Partial Public Class Manager
                     f.Status = FightRow.eStatus.Done
                     f.SetScores(JudoTimer.Messaging.Score.eStatus.InjuredWithdrawn, JudoTimer.Messaging.Score.eStatus.FusenGachi)
                     RaiseEvent FightChanged(f)
-                Case Enums.CompetitorStatus.HadToLeave, Enums.CompetitorStatus.CheckedIn
+                Case Enums.CompetitorStatus.HadToLeave
                     f.Status = FightRow.eStatus.Done
                     f.SetScores(JudoTimer.Messaging.Score.eStatus.Blank, JudoTimer.Messaging.Score.eStatus.FusenGachi)
                     RaiseEvent FightChanged(f)
@@ -488,7 +488,7 @@ Partial Public Class Manager
                     f.Status = FightRow.eStatus.Done
                     f.SetScores(JudoTimer.Messaging.Score.eStatus.FusenGachi, JudoTimer.Messaging.Score.eStatus.InjuredWithdrawn)
                     RaiseEvent FightChanged(f)
-                Case Enums.CompetitorStatus.HadToLeave, Enums.CompetitorStatus.CheckedIn
+                Case Enums.CompetitorStatus.HadToLeave
                     f.Status = FightRow.eStatus.Done
                     f.SetScores(JudoTimer.Messaging.Score.eStatus.FusenGachi, JudoTimer.Messaging.Score.eStatus.Blank)
                     RaiseEvent FightChanged(f)

@@ -79,12 +79,8 @@ Public Class BracketTests
 
     <Fact> Public Sub SingleEliminationOfThreeGivesThirdPlaceToTheFirstLoser()
         Dim div = NewDivision(BT.SingleElimination, 3)
-        ' Pre-registered competitors, so the check leaves their fights open; the final, a team fight
-        ' with its bouts in a team-vs-team division, holds a competitor and the other semifinal's
-        ' winner still to come.
-        For Each c In sManager.Players.Values
-            c.Status = Enums.CompetitorStatus.PreRegistered
-        Next
+        ' The check leaves checked-in competitors' fights open; the final, a team fight with its bouts
+        ' in a team-vs-team division, holds a competitor and the other semifinal's winner still to come.
         div.Bracket(div.Fights(0).WinnerToFight).ChildDivisionID = AddDivision("Bouts", {}, BT.TeamVsTeam).ID
         For Each f In div.Fights
             sManager.CheckFightStatus(f)
