@@ -367,9 +367,8 @@ Public Class frmEditCompetitor
         End If
         If Err Then
             ' A new row that fails validation is dropped, so the next OK builds a fresh one from
-            ' NewCompetitor.
-            If Not isExisting Then Me.mCompetitor = Nothing
-            If isExisting Then Me.mCompetitor.CancelEdit()
+            ' NewCompetitor; an existing row's edit is undone.
+            If isExisting Then Me.mCompetitor.CancelEdit() Else Me.mCompetitor = Nothing
             Exit Sub
         End If
         If isExisting Then Me.mCompetitor.EndEdit()
